@@ -1,0 +1,557 @@
+using PIA = System.Runtime.InteropServices;
+
+namespace MOLTScaleBar
+{
+    using System;
+    using System.Collections;
+
+    [PIA.ComImport]
+    [PIA.GuidAttribute("865526FF-FB60-11D3-BA92-0080C749096F")]
+    [PIA.InterfaceTypeAttribute(PIA.ComInterfaceType.InterfaceIsIDispatch)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(4240)))]
+    public interface __sbScaleBar
+    {
+        [PIA.PreserveSig]
+        [PIA.DispId(1)]
+        void Changed();
+
+        [PIA.PreserveSig]
+        [PIA.DispId(2)]
+        void Click();
+
+        [PIA.PreserveSig]
+        [PIA.DispId(3)]
+        void DblClick();
+
+        [PIA.PreserveSig]
+        [PIA.DispId(4)]
+        void MouseDown([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+
+        [PIA.PreserveSig]
+        [PIA.DispId(5)]
+        void MouseMove([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+
+        [PIA.PreserveSig]
+        [PIA.DispId(6)]
+        void MouseUp([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+    }
+
+    [PIA.ComVisible(false)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
+    public delegate void __sbScaleBar_ChangedEventHandler();
+
+    [PIA.ComVisible(false)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
+    public delegate void __sbScaleBar_ClickEventHandler();
+
+    [PIA.ComVisible(false)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
+    public delegate void __sbScaleBar_DblClickEventHandler();
+
+    [PIA.ComVisible(false)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
+    public delegate void __sbScaleBar_MouseDownEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+
+    [PIA.ComVisible(false)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
+    public delegate void __sbScaleBar_MouseMoveEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+
+    [PIA.ComVisible(false)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
+    public delegate void __sbScaleBar_MouseUpEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+
+    [PIA.GuidAttribute("865526FB-FB60-11D3-BA92-0080C749096F")]
+    public enum sbMapUnits
+    {
+
+        muDecimalDegrees = 0,
+
+        muFeet = 1,
+
+        muMeters = 2,
+    }
+
+    [PIA.ClassInterfaceAttribute(PIA.ClassInterfaceType.None)]
+    public sealed class __sbScaleBar_SinkHelper : MOLTScaleBar.__sbScaleBar
+    {
+        public MOLTScaleBar.__sbScaleBar_MouseUpEventHandler m_MouseUpDelegate;
+
+        public MOLTScaleBar.__sbScaleBar_MouseMoveEventHandler m_MouseMoveDelegate;
+
+        public MOLTScaleBar.__sbScaleBar_MouseDownEventHandler m_MouseDownDelegate;
+
+        public MOLTScaleBar.__sbScaleBar_DblClickEventHandler m_DblClickDelegate;
+
+        public MOLTScaleBar.__sbScaleBar_ClickEventHandler m_ClickDelegate;
+
+        public MOLTScaleBar.__sbScaleBar_ChangedEventHandler m_ChangedDelegate;
+
+        public int m_dwCookie;
+
+        internal __sbScaleBar_SinkHelper()
+        {
+            this.m_dwCookie = 0;
+            this.m_MouseUpDelegate = null;
+            this.m_MouseMoveDelegate = null;
+            this.m_MouseDownDelegate = null;
+            this.m_DblClickDelegate = null;
+            this.m_ClickDelegate = null;
+            this.m_ChangedDelegate = null;
+        }
+
+        public void MouseUp(ref System.Int16 Button, ref System.Int16 Shift, ref float X, ref float Y)
+        {
+            if (this.m_MouseUpDelegate != null)
+            {
+                this.m_MouseUpDelegate(ref Button, ref Shift, ref X, ref Y);
+            }
+        }
+
+        public void MouseMove(ref System.Int16 Button, ref System.Int16 Shift, ref float X, ref float Y)
+        {
+            if (this.m_MouseMoveDelegate != null)
+            {
+                this.m_MouseMoveDelegate(ref Button, ref Shift, ref X, ref Y);
+            }
+        }
+
+        public void MouseDown(ref System.Int16 Button, ref System.Int16 Shift, ref float X, ref float Y)
+        {
+            if (this.m_MouseDownDelegate != null)
+            {
+                this.m_MouseDownDelegate(ref Button, ref Shift, ref X, ref Y);
+            }
+        }
+
+        public void DblClick()
+        {
+            if (this.m_DblClickDelegate != null)
+            {
+                this.m_DblClickDelegate();
+            }
+        }
+
+        public void Click()
+        {
+            if (this.m_ClickDelegate != null)
+            {
+                this.m_ClickDelegate();
+            }
+        }
+
+        public void Changed()
+        {
+            if (this.m_ChangedDelegate != null)
+            {
+                this.m_ChangedDelegate();
+            }
+        }
+    }
+
+    internal sealed partial class __sbScaleBar_EventProvider : MOLTScaleBar.__sbScaleBar_Event, System.IDisposable
+    {
+        private PIA.UCOMIConnectionPointContainer m_ConnectionPointContainer;
+
+        private ArrayList m_aEventSinkHelpers;
+
+        private PIA.UCOMIConnectionPoint m_ConnectionPoint;
+
+        private void Init()
+        {
+            PIA.UCOMIConnectionPoint connectionPoint = null;
+            System.Guid iid = new System.Guid(new System.Byte[] { 255, 38, 85, 134, 96, 251, 211, 17, 186, 146, 0, 128, 199, 73, 9, 111 });
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            this.m_ConnectionPoint = ((PIA.UCOMIConnectionPoint)(connectionPoint));
+            this.m_aEventSinkHelpers = new ArrayList();
+        }
+
+        public void add_MouseUp(MOLTScaleBar.__sbScaleBar_MouseUpEventHandler handler)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+
+                MOLTScaleBar.__sbScaleBar_SinkHelper sinkHelper = new MOLTScaleBar.__sbScaleBar_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_MouseUpDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
+            }
+        }
+
+        public void remove_MouseUp(MOLTScaleBar.__sbScaleBar_MouseUpEventHandler handler)
+        {
+            lock (this)
+            {
+                int count = this.m_aEventSinkHelpers.Count;
+                int index = 0;
+                if (index < count)
+                {
+                    do
+                    {
+                        MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                        if (item.m_MouseUpDelegate != null && ((System.Delegate)(item.m_MouseUpDelegate)).Equals(((System.Delegate)(handler))))
+                        {
+                            this.m_aEventSinkHelpers.RemoveAt(index);
+                            this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                            if (count == 1)
+                            {
+                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                            }
+
+                            break;
+                        }
+
+                        index = index + 1;
+                    } 
+                    while (index < count);
+                }
+            }
+        }
+
+        public void add_MouseMove(MOLTScaleBar.__sbScaleBar_MouseMoveEventHandler handler)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+
+                MOLTScaleBar.__sbScaleBar_SinkHelper sinkHelper = new MOLTScaleBar.__sbScaleBar_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_MouseMoveDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
+            }
+        }
+
+        public void remove_MouseMove(MOLTScaleBar.__sbScaleBar_MouseMoveEventHandler handler)
+        {
+            lock (this)
+            {
+                int count = this.m_aEventSinkHelpers.Count;
+                int index = 0;
+                if (index < count)
+                {
+                    do
+                    {
+                        MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                        if (item.m_MouseMoveDelegate != null && ((System.Delegate)(item.m_MouseMoveDelegate)).Equals(((System.Delegate)(handler))))
+                        {
+                            this.m_aEventSinkHelpers.RemoveAt(index);
+                            this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                            if (count == 1)
+                            {
+                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                            }
+
+                            break;
+                        }
+
+                        index = index + 1;
+                    } 
+                    while (index < count);
+                }
+            }
+        }
+
+        public void add_MouseDown(MOLTScaleBar.__sbScaleBar_MouseDownEventHandler handler)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+
+                MOLTScaleBar.__sbScaleBar_SinkHelper sinkHelper = new MOLTScaleBar.__sbScaleBar_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_MouseDownDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
+            }
+        }
+
+        public void remove_MouseDown(MOLTScaleBar.__sbScaleBar_MouseDownEventHandler handler)
+        {
+            lock (this)
+            {
+                int count = this.m_aEventSinkHelpers.Count;
+                int index = 0;
+                if (index < count)
+                {
+                    do
+                    {
+                        MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                        if (item.m_MouseDownDelegate != null && ((System.Delegate)(item.m_MouseDownDelegate)).Equals(((System.Delegate)(handler))))
+                        {
+                            this.m_aEventSinkHelpers.RemoveAt(index);
+                            this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                            if (count == 1)
+                            {
+                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                            }
+
+                            break;
+                        }
+
+                        index = index + 1;
+                    } 
+                    while (index < count);
+                }
+            }
+        }
+
+        public void add_DblClick(MOLTScaleBar.__sbScaleBar_DblClickEventHandler handler)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+
+                MOLTScaleBar.__sbScaleBar_SinkHelper sinkHelper = new MOLTScaleBar.__sbScaleBar_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_DblClickDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
+            }
+        }
+
+        public void remove_DblClick(MOLTScaleBar.__sbScaleBar_DblClickEventHandler handler)
+        {
+            lock (this)
+            {
+                int count = this.m_aEventSinkHelpers.Count;
+                int index = 0;
+                if (index < count)
+                {
+                    do
+                    {
+                        MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                        if (item.m_DblClickDelegate != null && ((System.Delegate)(item.m_DblClickDelegate)).Equals(((System.Delegate)(handler))))
+                        {
+                            this.m_aEventSinkHelpers.RemoveAt(index);
+                            this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                            if (count == 1)
+                            {
+                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                            }
+
+                            break;
+                        }
+
+                        index = index + 1;
+                    } 
+                    while (index < count);
+                }
+            }
+        }
+
+        public void add_Click(MOLTScaleBar.__sbScaleBar_ClickEventHandler handler)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+
+                MOLTScaleBar.__sbScaleBar_SinkHelper sinkHelper = new MOLTScaleBar.__sbScaleBar_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_ClickDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
+            }
+        }
+
+        public void remove_Click(MOLTScaleBar.__sbScaleBar_ClickEventHandler handler)
+        {
+            lock (this)
+            {
+                int count = this.m_aEventSinkHelpers.Count;
+                int index = 0;
+                if (index < count)
+                {
+                    do
+                    {
+                        MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                        if (item.m_ClickDelegate != null && ((System.Delegate)(item.m_ClickDelegate)).Equals(((System.Delegate)(handler))))
+                        {
+                            this.m_aEventSinkHelpers.RemoveAt(index);
+                            this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                            if (count == 1)
+                            {
+                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                            }
+
+                            break;
+                        }
+
+                        index = index + 1;
+                    } 
+                    while (index < count);
+                }
+            }
+        }
+
+        public void add_Changed(MOLTScaleBar.__sbScaleBar_ChangedEventHandler handler)
+        {
+            lock (this)
+            {
+                if (this.m_ConnectionPoint == null)
+                {
+                    this.Init();
+                }
+
+                MOLTScaleBar.__sbScaleBar_SinkHelper sinkHelper = new MOLTScaleBar.__sbScaleBar_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_ChangedDelegate = handler;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
+            }
+        }
+
+        public void remove_Changed(MOLTScaleBar.__sbScaleBar_ChangedEventHandler handler)
+        {
+            lock (this)
+            {
+                int count = this.m_aEventSinkHelpers.Count;
+                int index = 0;
+                if (index < count)
+                {
+                    do
+                    {
+                        MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
+                        if (item.m_ChangedDelegate != null && ((System.Delegate)(item.m_ChangedDelegate)).Equals(((System.Delegate)(handler))))
+                        {
+                            this.m_aEventSinkHelpers.RemoveAt(index);
+                            this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
+                            if (count == 1)
+                            {
+                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                this.m_ConnectionPoint = null;
+                                this.m_aEventSinkHelpers = null;
+                            }
+
+                            break;
+                        }
+
+                        index = index + 1;
+                    } 
+                    while (index < count);
+                }
+            }
+        }
+
+        public __sbScaleBar_EventProvider(object container)
+        {
+            this.m_ConnectionPointContainer = ((PIA.UCOMIConnectionPointContainer)(container));
+        }
+
+        public void Dispose()
+        {
+            this.Finalize();
+            System.GC.SuppressFinalize(this);
+        }
+    }
+
+    [PIA.ComImport]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(4304)))]
+    [PIA.GuidAttribute("865526F8-FB60-11D3-BA92-0080C749096F")]
+    [PIA.InterfaceTypeAttribute(PIA.ComInterfaceType.InterfaceIsDual)]
+    public interface _sbScaleBar
+    {
+        void _VtblGap7_482();
+
+        [PIA.DispId(0x6003001C)]
+        void Refresh();
+
+        [PIA.DispId(0x60030025)]
+        void PaintPicture([PIA.MarshalAs(PIA.UnmanagedType.Interface), PIA.In, PIA.Out] ref stdole.StdPicture Picture, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X1, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object X2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Y2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Opcode);
+    }
+
+    [PIA.ComImport]
+    [PIA.ClassInterfaceAttribute(PIA.ClassInterfaceType.None)]
+    [PIA.TypeLibTypeAttribute(((System.Int16)(32)))]
+    [PIA.ComSourceInterfacesAttribute("MOLTScaleBar.__sbScaleBar\0\0")]
+    [PIA.GuidAttribute("865526F9-FB60-11D3-BA92-0080C749096F")]
+    public class sbScaleBarClass : MOLTScaleBar._sbScaleBar, MOLTScaleBar.sbScaleBar, MOLTScaleBar.__sbScaleBar_Event
+    {
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        extern void MOLTScaleBar._sbScaleBar._VtblGap7_482();
+
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [PIA.DispId(0x6003001C)]
+        public virtual extern void Refresh();
+
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        [PIA.DispId(0x60030025)]
+        public virtual extern void PaintPicture([PIA.MarshalAs(PIA.UnmanagedType.Interface), PIA.In, PIA.Out] ref stdole.StdPicture Picture, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X1, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object X2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Y2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Opcode);
+    }
+
+    [PIA.GuidAttribute("865526FE-FB60-11D3-BA92-0080C749096F")]
+    public enum sbAppearance
+    {
+
+        sbFlat = 0,
+
+        sb3D = 1,
+    }
+
+    [PIA.GuidAttribute("865526FA-FB60-11D3-BA92-0080C749096F")]
+    public enum sbScaleText
+    {
+
+        NoText = 0,
+
+        UnitsOnly = 1,
+
+        Verbal = 2,
+
+        RepresentativeFraction = 3,
+    }
+
+    [PIA.GuidAttribute("865526FD-FB60-11D3-BA92-0080C749096F")]
+    public enum sbScaleBarUnits
+    {
+
+        suMiles = 0,
+
+        suFeet = 1,
+
+        suMeters = 2,
+
+        suKM = 3,
+    }
+
+    [PIA.GuidAttribute("865526FC-FB60-11D3-BA92-0080C749096F")]
+    public enum sbScreenUnits
+    {
+
+        suInches = 0,
+
+        suCentimeters = 1,
+    }
+}

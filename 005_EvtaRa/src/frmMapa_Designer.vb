@@ -1,0 +1,4 @@
+Partial Public Class frmMapa
+    Inherits System.Windows.Forms.Form
+
+End Class

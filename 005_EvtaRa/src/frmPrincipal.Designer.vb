@@ -1,0 +1,67 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnbUndoView As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbInfo As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbPointer As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbZoomIn As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbZoomOut As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbMoveMap As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbFull As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbZoombyclick As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbLegend As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbScale As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbToolbars As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbInsert As TD.SandBar.MenuBarItem
+    Friend WithEvents mnbMeasure As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbRadius As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbResetMeasure As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbResetRadius As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbText As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbCircle As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbRect As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbLine As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbPoint As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClearText As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClearCircle As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClearRect As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClearLine As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClearPoint As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClearAll As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbWindows As TD.SandBar.MenuBarItem
+    Friend WithEvents mnbCascade As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbTileHorizon As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbTileVertical As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbClose As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbWindowname As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbHelp As TD.SandBar.MenuBarItem
+    Friend WithEvents mnbAbout As TD.SandBar.MenuButtonItem
+    Friend WithEvents mnbHelpTopics As TD.SandBar.MenuButtonItem
+    Friend WithEvents dlgSalvarImagem As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents PrintSetup As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PreviewPrint As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents MenuBarItem1 As TD.SandBar.MenuBarItem
+    Friend WithEvents MenuBarItem2 As TD.SandBar.MenuBarItem
+    Friend WithEvents ContextMenuBarItem1 As TD.SandBar.ContextMenuBarItem
+    Friend WithEvents MenuButtonItem1 As TD.SandBar.MenuButtonItem
+    Friend WithEvents toolbarstandart As TD.SandBar.ToolBar
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btOpenMap As TD.SandBar.ButtonItem
+    Friend WithEvents btCopy As TD.SandBar.ButtonItem
+    Friend WithEvents btExport As TD.SandBar.ButtonItem
+    Friend WithEvents toolbarconection As TD.SandBar.ToolBar
+    Friend WithEvents btNewConection As TD.SandBar.ButtonItem
+    Friend WithEvents btAddLayer As TD.SandBar.ButtonItem
+    Friend WithEvents btAddImage As TD.SandBar.ButtonItem
+    Friend WithEvents btAddLabel As TD.SandBar.ButtonItem
+    Friend WithEvents toolbarview As TD.SandBar.ToolBar
+    Friend WithEvents btUndo As TD.SandBar.ButtonItem
+    Friend WithEvents btInfo As TD.SandBar.ButtonItem
+    Friend WithEvents btPointer As TD.SandBar.ButtonItem
+    Friend WithEvents btZoomIn As TD.SandBar.ButtonItem
+    Friend WithEvents btZoomOut As TD.SandBar.ButtonItem
+    Friend WithEvents btMoveMap As TD.SandBar.ButtonItem
+    Friend WithEvents btFull As TD.SandBar.ButtonItem
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmStilo
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents Panel3 As System.Windows.Forms.Panel
+	Friend WithEvents nudWeight As System.Windows.Forms.NumericUpDown
+	Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+	Friend WithEvents GroupBoxP As System.Windows.Forms.GroupBox
+	Friend WithEvents nudSizePoint As System.Windows.Forms.NumericUpDown
+	Friend WithEvents cbFontes As System.Windows.Forms.ComboBox
+	Friend WithEvents cbCaracter As System.Windows.Forms.ComboBox
+	Friend WithEvents tbRotation As System.Windows.Forms.TrackBar
+	Friend WithEvents Label20 As System.Windows.Forms.Label
+	Friend WithEvents Label21 As System.Windows.Forms.Label
+	Friend WithEvents Label22 As System.Windows.Forms.Label
+	Friend WithEvents txtboxRotation As System.Windows.Forms.TextBox
+	Friend WithEvents nudWeightArea As System.Windows.Forms.NumericUpDown
+	Friend WithEvents cbOutline As System.Windows.Forms.CheckBox
+	Friend WithEvents cbOutlinePoint As System.Windows.Forms.CheckBox
+	Friend WithEvents Panelsp5 As System.Windows.Forms.Panel
+	Friend WithEvents PictureBoxsp5 As System.Windows.Forms.PictureBox
+	Friend WithEvents PanelSampleFill As System.Windows.Forms.Panel
+	Friend WithEvents pbSampleFill As System.Windows.Forms.PictureBox
+	Friend WithEvents PanelSamplePoint As System.Windows.Forms.Panel
+	Friend WithEvents pbSamplePoint As System.Windows.Forms.PictureBox
+	Friend WithEvents PanelSampleLine As System.Windows.Forms.Panel
+	Friend WithEvents pbSampleLine As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxLabelPlacer As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxPlaceOn As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxPlaceBelow As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxPlaceAbove As System.Windows.Forms.CheckBox
+    Friend WithEvents PictureBoxfeature As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxScaleDependent As System.Windows.Forms.CheckBox
+    Friend WithEvents nudSize As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxDraw As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAllow As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxMask As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents ButtonMask As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxField As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxDisplay As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents txtString As System.Windows.Forms.TextBox
+    Friend WithEvents btEditQuery As System.Windows.Forms.Button
+End Class

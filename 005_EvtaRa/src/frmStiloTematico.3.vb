@@ -1,0 +1,4 @@
+Partial Public Class frmStiloTematico
+    Inherits System.Windows.Forms.Form
+
+End Class
