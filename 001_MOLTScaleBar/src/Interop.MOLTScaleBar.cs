@@ -37,27 +37,21 @@ namespace MOLTScaleBar
     }
 
     [PIA.ComVisible(false)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
     public delegate void __sbScaleBar_ChangedEventHandler();
 
     [PIA.ComVisible(false)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
     public delegate void __sbScaleBar_ClickEventHandler();
 
     [PIA.ComVisible(false)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
     public delegate void __sbScaleBar_DblClickEventHandler();
 
     [PIA.ComVisible(false)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
     public delegate void __sbScaleBar_MouseDownEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
 
     [PIA.ComVisible(false)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
     public delegate void __sbScaleBar_MouseMoveEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
 
     [PIA.ComVisible(false)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(16)))]
     public delegate void __sbScaleBar_MouseUpEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
 
     [PIA.GuidAttribute("865526FB-FB60-11D3-BA92-0080C749096F")]
@@ -472,7 +466,7 @@ namespace MOLTScaleBar
 
         public void Dispose()
         {
-            this.Finalize();
+            this.Release();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -483,7 +477,29 @@ namespace MOLTScaleBar
     [PIA.InterfaceTypeAttribute(PIA.ComInterfaceType.InterfaceIsDual)]
     public interface _sbScaleBar
     {
-        void _VtblGap7_482();
+        stdole.StdFont Font { get; set; }
+        stdole.StdPicture Picture { get; set; }
+        sbScaleBarUnits ScaleBarUnits { get; set; }
+        sbScreenUnits ScreenUnits { get; set; }
+        uint BarColor1 { get; set; }
+        uint BarColor2 { get; set; }
+        short BarWidth { get; set; }
+        sbMapUnits MapUnits { get; set; }
+        sbScaleText ScaleText { get; set; }
+        uint TextColor { get; set; }
+        uint BackColor { get; set; }
+        sbExtent MapExtent { get; set; }
+        sbExtent PageExtent { get; set; }
+        double RFScale { get; }
+        int hWnd { get; }
+        int hDC { get; }
+        short Appearance { get; }
+        VBRUN.BorderStyleConstants BorderStyle { get; set; }
+        stdole.StdPicture MouseIcon { get; set; }
+        VBRUN.MousePointerConstants MousePointer { get; set; }
+        string ToolTipText { get; set; }
+        float MinTicSpace { get; set; }
+        bool AdjustForLatitude { get; set; }
 
         [PIA.DispId(0x6003001C)]
         void Refresh();
@@ -492,23 +508,35 @@ namespace MOLTScaleBar
         void PaintPicture([PIA.MarshalAs(PIA.UnmanagedType.Interface), PIA.In, PIA.Out] ref stdole.StdPicture Picture, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X1, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object X2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Y2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Opcode);
     }
 
-    [PIA.ComImport]
     [PIA.ClassInterfaceAttribute(PIA.ClassInterfaceType.None)]
     [PIA.TypeLibTypeAttribute(((System.Int16)(32)))]
     [PIA.ComSourceInterfacesAttribute("MOLTScaleBar.__sbScaleBar\0\0")]
     [PIA.GuidAttribute("865526F9-FB60-11D3-BA92-0080C749096F")]
-    public class sbScaleBarClass : MOLTScaleBar._sbScaleBar, MOLTScaleBar.sbScaleBar, MOLTScaleBar.__sbScaleBar_Event
+    public partial class sbScaleBarClass : MOLTScaleBar._sbScaleBar, MOLTScaleBar.sbScaleBar, MOLTScaleBar.__sbScaleBar_Event
     {
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        extern void MOLTScaleBar._sbScaleBar._VtblGap7_482();
+    }
 
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [PIA.DispId(0x6003001C)]
-        public virtual extern void Refresh();
+    public interface sbScaleBar : _sbScaleBar, __sbScaleBar_Event
+    {
+    }
 
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [PIA.DispId(0x60030025)]
-        public virtual extern void PaintPicture([PIA.MarshalAs(PIA.UnmanagedType.Interface), PIA.In, PIA.Out] ref stdole.StdPicture Picture, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X1, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object X2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Y2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Opcode);
+    [PIA.ComVisible(false)]
+    public interface __sbScaleBar_Event
+    {
+        event __sbScaleBar_ChangedEventHandler Changed;
+        event __sbScaleBar_ClickEventHandler Click;
+        event __sbScaleBar_DblClickEventHandler DblClick;
+        event __sbScaleBar_MouseDownEventHandler MouseDown;
+        event __sbScaleBar_MouseMoveEventHandler MouseMove;
+        event __sbScaleBar_MouseUpEventHandler MouseUp;
+    }
+
+    public interface sbExtent
+    {
+        double MinX { get; set; }
+        double MinY { get; set; }
+        double MaxX { get; set; }
+        double MaxY { get; set; }
     }
 
     [PIA.GuidAttribute("865526FE-FB60-11D3-BA92-0080C749096F")]
@@ -553,5 +581,34 @@ namespace MOLTScaleBar
         suInches = 0,
 
         suCentimeters = 1,
+    }
+}
+
+namespace VBRUN
+{
+    public enum BorderStyleConstants
+    {
+        vbBSNone = 0,
+        vbFixedSingle = 1,
+    }
+
+    public enum MousePointerConstants
+    {
+        vbDefault = 0,
+        vbArrow = 1,
+        vbCrosshair = 2,
+        vbIbeam = 3,
+        vbSizePointer = 5,
+        vbSizeNESW = 6,
+        vbSizeNS = 7,
+        vbSizeNWSE = 8,
+        vbSizeWE = 9,
+        vbUpArrow = 10,
+        vbHourglass = 11,
+        vbNoDrop = 12,
+        vbArrowHourglass = 13,
+        vbArrowQuestion = 14,
+        vbSizeAll = 15,
+        vbCustom = 99,
     }
 }

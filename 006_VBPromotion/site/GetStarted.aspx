@@ -1,0 +1,30 @@
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="VBPromotion.GetStarted" %>
+<%@ Register TagPrefix="vbp" TagName="RolloverImage" Src="RolloverImage.ascx" %>
+<html>
+<head><title>Visual Basic .NET 2003 Resource Kit - Get Started</title></head>
+<body>
+<form id="frmGetStarted" runat="server">
+  <p><asp:Label id="lblDeveloperCrumb" runat="server" /> : <asp:Label id="lblBreadCrumb" runat="server" /></p>
+  <div id="tasks">
+    <vbp:RolloverImage id="ucWinApp" runat="server" Action="WinApp" NormalImageSrc="images/winapp.gif" RolloverImageSrc="images/winapp_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucWebApp" runat="server" Action="WebApp" NormalImageSrc="images/webapp.gif" RolloverImageSrc="images/webapp_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucMobApp" runat="server" Action="MobApp" NormalImageSrc="images/mobapp.gif" RolloverImageSrc="images/mobapp_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucPPCApp" runat="server" Action="PPCApp" NormalImageSrc="images/ppcapp.gif" RolloverImageSrc="images/ppcapp_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucWebSvc" runat="server" Action="WebSvc" NormalImageSrc="images/websvc.gif" RolloverImageSrc="images/websvc_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucDatAcc" runat="server" Action="DatAcc" NormalImageSrc="images/datacc.gif" RolloverImageSrc="images/datacc_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucAddRes" runat="server" Action="AddRes" NormalImageSrc="images/addres.gif" RolloverImageSrc="images/addres_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucVBUpgr" runat="server" Action="VBUpgr" NormalImageSrc="images/vbupgr.gif" RolloverImageSrc="images/vbupgr_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucThirdParty" runat="server" Action="ThirdParty" NormalImageSrc="images/thirdparty.gif" RolloverImageSrc="images/thirdparty_on.gif" ImageWidth="140" ImageHeight="24" />
+    <vbp:RolloverImage id="ucRapidEval" runat="server" Action="Eval" NormalImageSrc="images/eval.gif" RolloverImageSrc="images/eval_on.gif" ImageWidth="140" ImageHeight="24" />
+  </div>
+  <p><asp:Label id="lblErr" runat="server" ForeColor="Red" /></p>
+  <asp:DataList id="dlContent" runat="server" OnItemCommand="Content_Click">
+    <ItemTemplate>
+      <asp:ImageButton id="imgCategory" runat="server" CommandArgument='<%# Eval("CategoryID") %>' ImageUrl='<%# Eval("ImageURL") %>' AlternateText='<%# Eval("RowID") %>' onmouseover='<%# Eval("RolloverImageURL", "this.src=\"{0}\"") %>' onmouseout='<%# Eval("ImageURL", "this.src=\"{0}\"") %>' />
+      <asp:LinkButton id="lnkCategory" runat="server" CommandArgument='<%# Eval("CategoryID") %>' Text='<%# Eval("Name") %>' />
+      <div class="description"><%# Eval("Description") %></div>
+    </ItemTemplate>
+  </asp:DataList>
+</form>
+</body>
+</html>
