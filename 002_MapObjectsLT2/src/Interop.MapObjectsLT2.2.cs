@@ -47,6 +47,13 @@ namespace MapObjectsLT2 {
         [PreserveSig()]
         [return: MarshalAs(UnmanagedType.Interface)]
         Points GetCrossings([MarshalAs(UnmanagedType.IDispatch)] object shape);
+        double Left { get; set; }
+        double Right { get; set; }
+        double Top { get; set; }
+        double Bottom { get; set; }
+        double Width { get; }
+        double Height { get; }
+        Point Center { get; }
     }
     
     [ComImportAttribute()]
@@ -83,6 +90,7 @@ namespace MapObjectsLT2 {
         [PreserveSig()]
         [return: MarshalAs(UnmanagedType.BStr)]
         string _Item([MarshalAs(UnmanagedType.Struct)] object Item);
+        int Count { get; }
     }
 
     [ComImportAttribute()]
@@ -114,6 +122,9 @@ namespace MapObjectsLT2 {
         [SpecialName()]
         [PreserveSig()]
         short get_FieldScale(short index);
+        short FieldCount { get; }
+        Indexed<string> FieldName { get; }
+        Indexed<FieldTypeConstants> FieldType { get; }
     }
     
     [ComImportAttribute()]
@@ -128,26 +139,19 @@ namespace MapObjectsLT2 {
         [PreserveSig()]
         [return: MarshalAs(UnmanagedType.Interface)]
         Symbol get_Symbol(short index);
+        Indexed<Symbol> Symbol { get; }
+        Symbol DefaultSymbol { get; }
+        short ValueCount { get; set; }
+        string Field { get; set; }
+        SymbolTypeConstants SymbolType { get; set; }
+        Indexed<string> Value { get; }
+        bool UseDefault { get; set; }
     }
     
     [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
     [GuidAttribute("755CF0C1-7CD4-11D3-9F75-00C04F796AAD")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
-    [ComImportAttribute()]
-    public class LabelPlacerClass : IMoLabelPlacer, LabelPlacer {
-        
-        [DispIdAttribute(17)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [SpecialName()]
-        [PreserveSig()]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        public virtual extern string get_Value(short index);
-        
-        [DispIdAttribute(17)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [SpecialName()]
-        [PreserveSig()]
-        public virtual extern void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string p1);
+    public partial class LabelPlacerClass : IMoLabelPlacer, LabelPlacer {
     }
     
     [GuidAttribute("412DAF14-6244-11D3-9F69-00C04F796AAD")]
@@ -162,75 +166,14 @@ namespace MapObjectsLT2 {
     [GuidAttribute("412DAF13-6244-11D3-9F69-00C04F796AAD")]
     [DefaultMemberAttribute("_Item")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
-    [ComImportAttribute()]
-    public class LayersClass : IMoLayers, Layers {
-        
-        [DispIdAttribute(2)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        [return: MarshalAs(UnmanagedType.IDispatch)]
-        public virtual extern object Item([MarshalAs(UnmanagedType.Struct)] object index);
-        
-        [DispIdAttribute(3)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern bool Add([MarshalAs(UnmanagedType.IDispatch)] object layer);
-        
-        [DispIdAttribute(4)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern void Remove(short index);
-        
-        [DispIdAttribute(5)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern void Clear();
-        
-        [DispIdAttribute(6)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern void MoveTo(short fromIndex, short toIndex);
-        
-        [DispIdAttribute(7)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern void MoveToTop(short index);
-        
-        [DispIdAttribute(8)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern void MoveToBottom(short index);
-        
-        [DispIdAttribute(0)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFuncAttribute(64)]
-        [PreserveSig()]
-        [return: MarshalAs(UnmanagedType.IDispatch)]
-        public virtual extern object _Item([MarshalAs(UnmanagedType.Struct)] object Item);
+    public partial class LayersClass : IMoLayers, Layers {
     }
     
     [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
     [GuidAttribute("755CF09C-7CD4-11D3-9F75-00C04F796AAD")]
     [DefaultMemberAttribute("_Parts")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
-    [ComImportAttribute()]
-    public class LineClass : IMoLine, Line {
-        
-        [DispIdAttribute(5)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern void Offset(double deltaX, double deltaY);
-        
-        [DispIdAttribute(6)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        public virtual extern double DistanceTo([MarshalAs(UnmanagedType.IDispatch)] object shape);
-
-        [DispIdAttribute(7)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [PreserveSig()]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        public virtual extern Points GetCrossings([MarshalAs(UnmanagedType.IDispatch)] object shape);
+    public partial class LineClass : IMoLine, Line {
     }
     
     [GuidAttribute("755CF0A1-7CD4-11D3-9F75-00C04F796AAD")]

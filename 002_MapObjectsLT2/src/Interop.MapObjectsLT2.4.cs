@@ -240,6 +240,22 @@ namespace MapObjectsLT2 {
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void AboutBox();
+        Layers Layers { get; set; }
+        Rectangle Extent { get; set; }
+        Rectangle FullExtent { get; set; }
+        [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_COLOR")] uint BackColor { get; set; }
+        short BorderStyle { get; set; }
+        bool ScrollBars { get; set; }
+        int SecretIdentity { get; set; }
+        CancelActionConstants CancelAction { get; set; }
+        Layers _Layers { get; set; }
+        int RefreshCount { get; set; }
+        bool Enabled { get; set; }
+        int hWnd { get; set; }
+        AppearanceConstants Appearance { get; set; }
+        double MinWidth { get; set; }
+        MousePointerConstants MousePointer { get; set; }
+        bool FullRedrawOnPan { get; set; }
     }
 
     [System.Runtime.InteropServices.ComImport()]
@@ -302,46 +318,35 @@ namespace MapObjectsLT2 {
     }
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_MouseDownEventHandler(short Button, short Shift, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int X, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int Y);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_KeyDownEventHandler(short KeyCode, short Shift);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_KeyPressEventHandler(short KeyAscii);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DrawingCanceledEventHandler();
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_BeforeLayerDrawEventHandler(short index, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_HANDLE")] int hDC);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_AfterLayerDrawEventHandler(short index, bool canceled, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_HANDLE")] int hDC);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_ClickEventHandler();
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DblClickEventHandler();
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DropFilesEventHandler([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object fileNames, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int X, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int Y);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DragFilesEventHandler([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object fileNames, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int X, [System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int Y, short state, ref bool dropValid);
 
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void _DMapEvents_DrawErrorEventHandler(short index);
 }

@@ -12,15 +12,9 @@ namespace MapObjectsLT2
         moClipToExtent = 2
     }
 
-    [TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport, Guid("755CF0B4-7CD4-11D3-9F75-00C04F796AAD"), ClassInterface(ClassInterfaceType.None)]
-    public class EllipseClass : IMoEllipse, Ellipse
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("755CF0B4-7CD4-11D3-9F75-00C04F796AAD"), ClassInterface(ClassInterfaceType.None)]
+    public partial class EllipseClass : IMoEllipse, Ellipse
     {
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(10), PreserveSig]
-        public virtual extern bool IsPointIn([MarshalAs(UnmanagedType.Interface)] Point Point);
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig, DispId(11)]
-        public virtual extern void Offset(double deltaX, double deltaY);
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(12), PreserveSig]
-        public virtual extern void Inset(double deltaX, double deltaY);
     }
 
     [Guid("ABC866D5-7C46-11D3-9F75-00C04F796AAD")]
@@ -29,7 +23,8 @@ namespace MapObjectsLT2
         moExportEMF,
         moExportBMP,
         moExportClipboardEMF,
-        moExportClipboardBMP
+        moExportClipboardBMP,
+        miExportMapClipboard = moExportClipboardBMP
     }
 
     [Guid("ABC866D7-7C46-11D3-9F75-00C04F796AAD")]
@@ -47,13 +42,9 @@ namespace MapObjectsLT2
         moPoints = 0x18
     }
 
-    [Guid("755CF096-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), DefaultMember("_Item"), ComImport]
-    public class FieldsClass : IMoFields, Fields
+    [Guid("755CF096-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
+    public partial class FieldsClass : IMoFields, Fields
     {
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig, DispId(2)] [return: MarshalAs(UnmanagedType.Interface)]
-        public virtual extern Field Item([MarshalAs(UnmanagedType.Struct)] object Item);
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0), TypeLibFunc((short) 0x40), PreserveSig] [return: MarshalAs(UnmanagedType.Interface)]
-        public virtual extern Field _Item([MarshalAs(UnmanagedType.Struct)] object Item);
     }
 
     [Guid("755CF09F-7CD4-11D3-9F75-00C04F796AAD")]
@@ -72,13 +63,9 @@ namespace MapObjectsLT2
         moDarkGrayFill
     }
 
-    [Guid("755CF0BF-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComImport]
-    public class GroupRendererClass : IMoGroupRenderer, GroupRenderer
+    [Guid("755CF0BF-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
+    public partial class GroupRendererClass : IMoGroupRenderer, GroupRenderer
     {
-        [PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(3)]
-        public virtual extern short Add([MarshalAs(UnmanagedType.IDispatch)] object Renderer);
-        [DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig]
-        public virtual extern void Remove(short index);
     }
 
     [Guid("755CF0AC-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), ComImport]
@@ -92,6 +79,12 @@ namespace MapObjectsLT2
         void RampColors([ComAliasName("stdole.OLE_COLOR")] uint startColor, [ComAliasName("stdole.OLE_COLOR")] uint endColor);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(6), PreserveSig]
         void SizeSymbols(short startSize, short endSize);
+        Indexed<Symbol> Symbol { get; }
+        short BreakCount { get; set; }
+        Indexed<double> Break { get; }
+        double get_Break(short index);
+        string Field { get; set; }
+        SymbolTypeConstants SymbolType { get; set; }
     }
 
     [Guid("755CF0B3-7CD4-11D3-9F75-00C04F796AAD"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1000), ComImport]
@@ -103,13 +96,19 @@ namespace MapObjectsLT2
         void Offset(double deltaX, double deltaY);
         [PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(12)]
         void Inset(double deltaX, double deltaY);
+        double Left { get; set; }
+        double Right { get; set; }
+        double Top { get; set; }
+        double Bottom { get; set; }
+        double Height { get; }
+        Rectangle Extent { get; }
     }
 
-    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("755CF095-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), DefaultMember("_Item"), ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("755CF095-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), ComImport]
     public interface IMoFields
     {
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2), PreserveSig] [return: MarshalAs(UnmanagedType.Interface)]
-        Field Item([MarshalAs(UnmanagedType.Struct)] object Item);
+        [DispId(2)]
+        Field this[[MarshalAs(UnmanagedType.Struct)] object Item] { get; }
         [DispId(0), TypeLibFunc((short) 0x40), PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)]
         Field _Item([MarshalAs(UnmanagedType.Struct)] object Item);
     }
@@ -121,6 +120,8 @@ namespace MapObjectsLT2
         short Add([MarshalAs(UnmanagedType.IDispatch)] object Renderer);
         [PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(4)]
         void Remove(short index);
+        Indexed<object> Renderer { get; }
+        short Count { get; }
     }
 
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1000), Guid("755CF0C0-7CD4-11D3-9F75-00C04F796AAD"), ComImport]
@@ -130,6 +131,20 @@ namespace MapObjectsLT2
         string get_Value(short index);
         [SpecialName, DispId(0x11), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig]
         void set_Value(short index, [MarshalAs(UnmanagedType.BStr)] string p1);
+        TextSymbol DefaultSymbol { get; }
+        string Field { get; set; }
+        bool AllowDuplicates { get; set; }
+        bool MaskLabels { get; set; }
+        bool PlaceAbove { get; set; }
+        bool PlaceBelow { get; set; }
+        bool PlaceOn { get; set; }
+        [ComAliasName("stdole.OLE_COLOR")] uint MaskColor { get; set; }
+        Indexed<TextSymbol> Symbol { get; }
+        bool UseDefault { get; set; }
+        bool DrawBackground { get; set; }
+        short ValueCount { get; set; }
+        Indexed<string> Value { get; }
+        string ValueField { get; set; }
     }
 
     [DefaultMember("_Item"), TypeLibType((short) 0x1000), Guid("412DAF12-6244-11D3-9F69-00C04F796AAD"), ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
@@ -151,6 +166,7 @@ namespace MapObjectsLT2
         void MoveToBottom(short index);
         [TypeLibFunc((short) 0x40), DispId(0), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig] [return: MarshalAs(UnmanagedType.IDispatch)]
         object _Item([MarshalAs(UnmanagedType.Struct)] object Item);
+        short Count { get; }
     }
 
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), DefaultMember("_Parts"), TypeLibType((short) 0x1000), Guid("755CF09B-7CD4-11D3-9F75-00C04F796AAD"), ComImport]
@@ -162,6 +178,10 @@ namespace MapObjectsLT2
         double DistanceTo([MarshalAs(UnmanagedType.IDispatch)] object shape);
         [DispId(7), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig] [return: MarshalAs(UnmanagedType.Interface)]
         Points GetCrossings([MarshalAs(UnmanagedType.IDispatch)] object shape);
+        Parts Parts { get; set; }
+        double Length { get; }
+        Rectangle Extent { get; }
+        ShapeTypeConstants ShapeType { get; }
     }
 
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("ABC866D8-7C46-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), ComImport]
@@ -170,9 +190,18 @@ namespace MapObjectsLT2
         [DispId(12), PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)]
         Recordset SearchExpression([MarshalAs(UnmanagedType.BStr)] string expression);
         [return: MarshalAs(UnmanagedType.Interface)] [DispId(13), PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        Recordset SearchByDistance([MarshalAs(UnmanagedType.IDispatch)] object shape, double distance, [MarshalAs(UnmanagedType.BStr)] string expression);
+        Recordset SearchByDistance([MarshalAs(UnmanagedType.IDispatch)] object shape, double distance, [MarshalAs(UnmanagedType.BStr)] string expression = "");
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(14), PreserveSig] [return: MarshalAs(UnmanagedType.Interface)]
         Recordset SearchShape([MarshalAs(UnmanagedType.IDispatch)] object shape, SearchMethodConstants searchMethod, [MarshalAs(UnmanagedType.BStr)] string expression);
+        Symbol Symbol { get; }
+        object Renderer { get; set; }
+        string File { get; set; }
+        Recordset Records { get; }
+        bool Valid { get; }
+        bool Visible { get; set; }
+        Rectangle Extent { get; }
+        ShapeTypeConstants ShapeType { get; }
+        string Name { get; }
     }
 
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("755CF0BB-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), DefaultMember("_Item"), ComImport]
@@ -182,6 +211,7 @@ namespace MapObjectsLT2
         object Item([MarshalAs(UnmanagedType.Struct)] object Item);
         [return: MarshalAs(UnmanagedType.IDispatch)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig, TypeLibFunc((short) 0x40), DispId(0)]
         object _Item([MarshalAs(UnmanagedType.Struct)] object Item);
+        int Count { get; }
     }
 
     [Guid("ABC866DE-7C46-11D3-9F75-00C04F796AAD"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1000), ComImport]
@@ -191,6 +221,12 @@ namespace MapObjectsLT2
         double DistanceTo([MarshalAs(UnmanagedType.IDispatch)] object shape);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig, DispId(8)] [return: MarshalAs(UnmanagedType.Interface)]
         Points GetCrossings([MarshalAs(UnmanagedType.IDispatch)] object shape);
+        double X { get; set; }
+        double Y { get; set; }
+        double Z { get; }
+        double Measure { get; }
+        Rectangle Extent { get; }
+        ShapeTypeConstants ShapeType { get; }
     }
 
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), DefaultMember("_Item"), TypeLibType((short) 0x1000), Guid("755CF09D-7CD4-11D3-9F75-00C04F796AAD"), ComImport]
@@ -208,6 +244,7 @@ namespace MapObjectsLT2
         Points GetCrossings([MarshalAs(UnmanagedType.IDispatch)] object shape);
         [return: MarshalAs(UnmanagedType.Interface)] [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), PreserveSig, DispId(0)]
         Point _Item([MarshalAs(UnmanagedType.Struct)] object Item);
+        int Count { get; }
     }
 
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("755CF099-7CD4-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), DefaultMember("_Parts"), ComImport]
@@ -221,6 +258,9 @@ namespace MapObjectsLT2
         double DistanceTo([MarshalAs(UnmanagedType.IDispatch)] object shape);
         [return: MarshalAs(UnmanagedType.Interface)] [PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(10)]
         Points GetCrossings([MarshalAs(UnmanagedType.IDispatch)] object shape);
+        Parts Parts { get; }
+        Rectangle Extent { get; }
+        ShapeTypeConstants ShapeType { get; }
     }
 
     [DefaultMember("IMoFields"), Guid("ABC866DC-7C46-11D3-9F75-00C04F796AAD"), TypeLibType((short) 0x1000), ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
@@ -234,5 +274,9 @@ namespace MapObjectsLT2
         void MovePrevious();
         [PreserveSig, MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(8)] [return: MarshalAs(UnmanagedType.Interface)]
         Statistics CalculateStatistics([MarshalAs(UnmanagedType.BStr)] string FieldName);
+        Fields Fields { get; }
+        int Count { get; }
+        bool EOF { get; }
+        TableDesc TableDesc { get; }
     }
 }

@@ -4,6 +4,7 @@ using System.Runtime.CompilerServices;
 using System.ComponentModel;
 using System.Drawing.Design;
 using System.Windows.Forms;
+using AxHost = ActiveXHost.AxHost;
 
 namespace AxMapObjectsLT2
 {

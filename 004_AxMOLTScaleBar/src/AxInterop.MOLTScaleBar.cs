@@ -8,14 +8,15 @@ namespace AxMOLTScaleBar {
 	using VBRUN;
 	using stdole;
 	using System.Runtime.CompilerServices;
+	using AxHost = ActiveXHost.AxHost;
 
-    [System.Windows.Forms.AxHost.ClsidAttribute("{865526f9-fb60-11d3-ba92-0080c749096f}")]
+    [AxHost.ClsidAttribute("{865526f9-fb60-11d3-ba92-0080c749096f}")]
     [DesignTimeVisibleAttribute(true)]
     [DefaultEventAttribute("Changed")]
-    public class AxsbScaleBar : System.Windows.Forms.AxHost {
+    public class AxsbScaleBar : AxHost {
         private MOLTScaleBar._sbScaleBar ocx;
         private AxsbScaleBarEventMulticaster eventMulticaster;
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         private __sbScaleBar_MouseUpEventHandler mouseUpEventHandler;
         private __sbScaleBar_MouseMoveEventHandler mouseMoveEventHandler;
         private __sbScaleBar_MouseDownEventHandler mouseDownEventHandler;
@@ -33,13 +34,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Font CtlFont {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlFont", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("CtlFont", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ((System.Drawing.Font)(GetFontFromIFont(ocx.Font)));
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlFont", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("CtlFont", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.Font = ((stdole.StdFont)(GetIFontFromFont(((System.Drawing.Font)(value)))));
             }
@@ -51,13 +52,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Image Picture {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Picture", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("Picture", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ((System.Drawing.Image)(GetPictureFromIPicture(ocx.Picture)));
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Picture", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("Picture", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.Picture = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
@@ -68,13 +69,13 @@ namespace AxMOLTScaleBar {
         public virtual MOLTScaleBar.sbScaleBarUnits ScaleBarUnits {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ScaleBarUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ScaleBarUnits", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.ScaleBarUnits;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ScaleBarUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ScaleBarUnits", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.ScaleBarUnits = value;
             }
@@ -85,13 +86,13 @@ namespace AxMOLTScaleBar {
         public virtual MOLTScaleBar.sbScreenUnits ScreenUnits {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ScreenUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ScreenUnits", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.ScreenUnits;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ScreenUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ScreenUnits", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.ScreenUnits = value;
             }
@@ -103,13 +104,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Color BarColor1 {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BarColor1", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BarColor1", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return GetColorFromOleColor(ocx.BarColor1);
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BarColor1", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BarColor1", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.BarColor1 = GetOleColorFromColor(value);
             }
@@ -121,13 +122,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Color BarColor2 {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BarColor2", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BarColor2", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return GetColorFromOleColor(ocx.BarColor2);
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BarColor2", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BarColor2", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.BarColor2 = GetOleColorFromColor(value);
             }
@@ -138,13 +139,13 @@ namespace AxMOLTScaleBar {
         public virtual short BarWidth {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BarWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BarWidth", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.BarWidth;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BarWidth", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BarWidth", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.BarWidth = value;
             }
@@ -155,13 +156,13 @@ namespace AxMOLTScaleBar {
         public virtual MOLTScaleBar.sbMapUnits MapUnits {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MapUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MapUnits", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.MapUnits;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MapUnits", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MapUnits", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.MapUnits = value;
             }
@@ -172,13 +173,13 @@ namespace AxMOLTScaleBar {
         public virtual MOLTScaleBar.sbScaleText ScaleText {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ScaleText", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ScaleText", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.ScaleText;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ScaleText", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ScaleText", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.ScaleText = value;
             }
@@ -190,13 +191,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Color TextColor {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TextColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("TextColor", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return GetColorFromOleColor(ocx.TextColor);
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TextColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("TextColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.TextColor = GetOleColorFromColor(value);
             }
@@ -208,13 +209,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Color CtlBackColor {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return GetColorFromOleColor(ocx.BackColor);
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.BackColor = GetOleColorFromColor(value);
             }
@@ -226,13 +227,13 @@ namespace AxMOLTScaleBar {
         public virtual MOLTScaleBar.sbExtent MapExtent {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MapExtent", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MapExtent", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.MapExtent;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MapExtent", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MapExtent", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.MapExtent = value;
             }
@@ -244,13 +245,13 @@ namespace AxMOLTScaleBar {
         public virtual MOLTScaleBar.sbExtent PageExtent {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PageExtent", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("PageExtent", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.PageExtent;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PageExtent", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("PageExtent", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.PageExtent = value;
             }
@@ -261,7 +262,7 @@ namespace AxMOLTScaleBar {
         public virtual double RFScale {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RFScale", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("RFScale", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.RFScale;
             }
@@ -274,7 +275,7 @@ namespace AxMOLTScaleBar {
         public virtual int hWnd {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("hWnd", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("hWnd", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.hWnd;
             }
@@ -285,7 +286,7 @@ namespace AxMOLTScaleBar {
         public virtual int hDC {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("hDC", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("hDC", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.hDC;
             }
@@ -296,7 +297,7 @@ namespace AxMOLTScaleBar {
         public virtual short Appearance {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Appearance", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("Appearance", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.Appearance;
             }
@@ -307,13 +308,13 @@ namespace AxMOLTScaleBar {
         public virtual VBRUN.BorderStyleConstants BorderStyle {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BorderStyle", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BorderStyle", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.BorderStyle;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("BorderStyle", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("BorderStyle", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.BorderStyle = value;
             }
@@ -325,13 +326,13 @@ namespace AxMOLTScaleBar {
         public virtual System.Drawing.Image MouseIcon {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MouseIcon", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MouseIcon", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ((System.Drawing.Image)(GetPictureFromIPicture(ocx.MouseIcon)));
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MouseIcon", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MouseIcon", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.MouseIcon = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
@@ -342,13 +343,13 @@ namespace AxMOLTScaleBar {
         public virtual VBRUN.MousePointerConstants MousePointer {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MousePointer", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MousePointer", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.MousePointer;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MousePointer", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MousePointer", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.MousePointer = value;
             }
@@ -359,13 +360,13 @@ namespace AxMOLTScaleBar {
         public virtual string ToolTipText {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ToolTipText", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ToolTipText", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.ToolTipText;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ToolTipText", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("ToolTipText", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.ToolTipText = value;
             }
@@ -376,13 +377,13 @@ namespace AxMOLTScaleBar {
         public virtual float MinTicSpace {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MinTicSpace", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MinTicSpace", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.MinTicSpace;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MinTicSpace", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("MinTicSpace", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.MinTicSpace = value;
             }
@@ -393,13 +394,13 @@ namespace AxMOLTScaleBar {
         public virtual bool AdjustForLatitude {
             get {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AdjustForLatitude", System.Windows.Forms.AxHost.ActiveXInvokeKind.GetProperty);
+                    throw new AxHost.InvalidActiveXStateException("AdjustForLatitude", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 return ocx.AdjustForLatitude;
             }
             set {
                 if ((ocx == null)) {
-                    throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AdjustForLatitude", System.Windows.Forms.AxHost.ActiveXInvokeKind.SetProperty);
+                    throw new AxHost.InvalidActiveXStateException("AdjustForLatitude", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 ocx.AdjustForLatitude = value;
             }
@@ -473,7 +474,7 @@ namespace AxMOLTScaleBar {
         
         public virtual void PaintPicture(ref stdole.StdPicture picture, ref float x1, ref float y1) {
             if ((ocx == null)) {
-                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PaintPicture", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+                throw new AxHost.InvalidActiveXStateException("PaintPicture", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             object[] paramsArray = new object[] {
                     picture,
@@ -496,14 +497,14 @@ namespace AxMOLTScaleBar {
         
         public virtual void PaintPicture(ref stdole.StdPicture picture, ref float x1, ref float y1, ref object width1, ref object height1, ref object x2, ref object y2, ref object width2, ref object height2, ref object opcode) {
             if ((ocx == null)) {
-                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PaintPicture", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+                throw new AxHost.InvalidActiveXStateException("PaintPicture", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             ocx.PaintPicture(ref picture, ref x1, ref y1, ref width1, ref height1, ref x2, ref y2, ref width2, ref height2, ref opcode);
         }
         
         public virtual void CtlRefresh() {
             if ((ocx == null)) {
-                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlRefresh", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+                throw new AxHost.InvalidActiveXStateException("CtlRefresh", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             ocx.Refresh();
         }
@@ -511,7 +512,7 @@ namespace AxMOLTScaleBar {
         protected override void CreateSink() {
             try {
                 this.eventMulticaster = new AxsbScaleBarEventMulticaster(this);
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MOLTScaleBar.__sbScaleBar));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MOLTScaleBar.__sbScaleBar));
             }
             catch (System.Exception ) {
             }

@@ -143,16 +143,16 @@ Partial Public Class Arquivo
                 ' same number as Indice_Mapa, which ties their rows to this one.
                 Query2 = New OleDbCommand(sqlMp, Conn)
                 Query2.Parameters.Add("@Indice", Dr_contador)
-                Query2.Parameters.Add("@Text", frmMapa(Dr_contador).Text)
-                Query2.Parameters.Add("@Largura", frmMapa(Dr_contador).Width)
-                Query2.Parameters.Add("@Altura", frmMapa(Dr_contador).Height)
-                Query2.Parameters.Add("@X", frmMapa(Dr_contador).Left)
-                Query2.Parameters.Add("@Y", frmMapa(Dr_contador).Top)
+                Query2.Parameters.Add("@Text", mdlGlobal.frmMapa(Dr_contador).Text)
+                Query2.Parameters.Add("@Largura", mdlGlobal.frmMapa(Dr_contador).Width)
+                Query2.Parameters.Add("@Altura", mdlGlobal.frmMapa(Dr_contador).Height)
+                Query2.Parameters.Add("@X", mdlGlobal.frmMapa(Dr_contador).Left)
+                Query2.Parameters.Add("@Y", mdlGlobal.frmMapa(Dr_contador).Top)
                 ' ToArgb keeps the alpha byte, so an opaque color is stored as a negative number.
                 ' Example: opaque white is stored as -1.
-                Query2.Parameters.Add("@CorFundo", frmMapa(Dr_contador).Map1.BackColor.ToArgb)
-                Query2.Parameters.Add("@CorEscala", frmMapa(Dr_contador).Escala.CtlBackColor.ToArgb)
-                Query2.Parameters.Add("@Estado", frmMapa(Dr_contador).WindowState)
+                Query2.Parameters.Add("@CorFundo", mdlGlobal.frmMapa(Dr_contador).Map1.BackColor.ToArgb)
+                Query2.Parameters.Add("@CorEscala", mdlGlobal.frmMapa(Dr_contador).Escala.CtlBackColor.ToArgb)
+                Query2.Parameters.Add("@Estado", mdlGlobal.frmMapa(Dr_contador).WindowState)
                 Query2.ExecuteNonQuery()
 
                 Dr_contador += 1
@@ -187,9 +187,9 @@ Partial Public Class Arquivo
                 ' along with its position.
                 Query3 = New OleDbCommand(sqlLg, Conn)
                 Query3.Parameters.Add("@Indice_Mapa", Dr_contador)
-                Query3.Parameters.Add("@X", frmMapa(Dr_contador).Legenda1.Left)
-                Query3.Parameters.Add("@Y", frmMapa(Dr_contador).Legenda1.Top)
-                Query3.Parameters.Add("@Visibilidade", frmMapa(Dr_contador).Legenda1.Visible)
+                Query3.Parameters.Add("@X", mdlGlobal.frmMapa(Dr_contador).Legenda1.Left)
+                Query3.Parameters.Add("@Y", mdlGlobal.frmMapa(Dr_contador).Legenda1.Top)
+                Query3.Parameters.Add("@Visibilidade", mdlGlobal.frmMapa(Dr_contador).Legenda1.Visible)
                 Query3.ExecuteNonQuery()
 
                 Dr_contador += 1
@@ -223,9 +223,9 @@ Partial Public Class Arquivo
                 ' One Escala row per map, holding the scale panel's position and visibility.
                 Query4 = New OleDbCommand(sqlSc, Conn)
                 Query4.Parameters.Add("@Indice_Mapa", Dr_contador)
-                Query4.Parameters.Add("@X", frmMapa(Dr_contador).PanelEscala.Left)
-                Query4.Parameters.Add("@Y", frmMapa(Dr_contador).PanelEscala.Top)
-                Query4.Parameters.Add("@Visibilidade", frmMapa(Dr_contador).PanelEscala.Visible)
+                Query4.Parameters.Add("@X", mdlGlobal.frmMapa(Dr_contador).PanelEscala.Left)
+                Query4.Parameters.Add("@Y", mdlGlobal.frmMapa(Dr_contador).PanelEscala.Top)
+                Query4.Parameters.Add("@Visibilidade", mdlGlobal.frmMapa(Dr_contador).PanelEscala.Visible)
                 Query4.ExecuteNonQuery()
 
                 Dr_contador += 1
@@ -259,7 +259,7 @@ Partial Public Class Arquivo
                 ' One Zoom row per map, holding the visible extent at save time, with its columns
                 ' in Top, Left, Right, Bottom order.
                 Query10 = New OleDbCommand(sqlZm, Conn)
-                zoom = frmMapa(Dr_contador).Map1.Extent
+                zoom = mdlGlobal.frmMapa(Dr_contador).Map1.Extent
 
                 Query10.Parameters.Add("@Indice_Mapa", Dr_contador)
                 Query10.Parameters.Add("@Top", zoom.Top)
@@ -299,7 +299,7 @@ Partial Public Class Arquivo
                 Query11.Parameters.Add("@Indice_Mapa", Dr_contador)
 
                 'verifica se existe raio no mapa
-                If frmMapa(Dr_contador).Raio Is Nothing Then
+                If mdlGlobal.frmMapa(Dr_contador).Raio Is Nothing Then
 
                     ' A map without a radius still gets a row: all four extents are 0 and Existe
                     ' is False. Existe, not the extents, tells whether a radius was drawn.
@@ -316,10 +316,10 @@ Partial Public Class Arquivo
                     Dim existe As Boolean
                     existe = True
 
-                    Query11.Parameters.Add("@Top", frmMapa(Dr_contador).Raio.Top)
-                    Query11.Parameters.Add("@Left", frmMapa(Dr_contador).Raio.Left)
-                    Query11.Parameters.Add("@Right", frmMapa(Dr_contador).Raio.Right)
-                    Query11.Parameters.Add("@Bottom", frmMapa(Dr_contador).Raio.Bottom)
+                    Query11.Parameters.Add("@Top", mdlGlobal.frmMapa(Dr_contador).Raio.Top)
+                    Query11.Parameters.Add("@Left", mdlGlobal.frmMapa(Dr_contador).Raio.Left)
+                    Query11.Parameters.Add("@Right", mdlGlobal.frmMapa(Dr_contador).Raio.Right)
+                    Query11.Parameters.Add("@Bottom", mdlGlobal.frmMapa(Dr_contador).Raio.Bottom)
                     Query11.Parameters.Add("@Existe", existe)
 
                 End If
@@ -358,7 +358,7 @@ Partial Public Class Arquivo
                 Query9.Parameters.Add("@Indice_Mapa", Dr_contador)
 
                 'verifica se existe regua no mapa
-                If frmMapa(Dr_contador).linham Is Nothing Then
+                If mdlGlobal.frmMapa(Dr_contador).linham Is Nothing Then
 
                     ' A map without a ruler still gets a Measure row, with every number 0 and
                     ' Existe False.
@@ -377,12 +377,12 @@ Partial Public Class Arquivo
                 Else
                     Dim existe As Boolean
                     existe = True
-                    zoom = frmMapa(Dr_contador).linham.Extent
+                    zoom = mdlGlobal.frmMapa(Dr_contador).linham.Extent
                     Query9.Parameters.Add("@Top", zoom.Top)
                     Query9.Parameters.Add("@Left", zoom.Left)
                     Query9.Parameters.Add("@Right", zoom.Right)
                     Query9.Parameters.Add("@Bottom", zoom.Bottom)
-                    Query9.Parameters.Add("@Lenght", frmMapa(Dr_contador).linham.Length)
+                    Query9.Parameters.Add("@Lenght", mdlGlobal.frmMapa(Dr_contador).linham.Length)
                     Query9.Parameters.Add("@CenterX", zoom.Center.X)
                     Query9.Parameters.Add("@CenterY", zoom.Center.Y)
                     Query9.Parameters.Add("@Existe", existe)
@@ -397,7 +397,7 @@ Partial Public Class Arquivo
                     ' Only the first part of the ruler is saved. Its PontoMeasure rows go in
                     ' before the Measure row, which is written after the loop. A map without a
                     ' ruler gets no point rows.
-                    ppi = frmMapa(Dr_contador).linham.Parts.Item(0)
+                    ppi = mdlGlobal.frmMapa(Dr_contador).linham.Parts.Item(0)
                     pix = ppi.Count
 
                     Do While piy < pix
@@ -449,14 +449,14 @@ Partial Public Class Arquivo
                 vlrX = 0
                 ' controler is the number of rectangles in use. Only rect(0) to rect(controler -
                 ' 1) are saved, and a count of 0 writes nothing for that map.
-                vlr = frmMapa(Dr_contador).controler
+                vlr = mdlGlobal.frmMapa(Dr_contador).controler
 
                 Do While vlrX < vlr
 
                     Query6 = New OleDbCommand(sqlRc, Conn)
 
                     Query6.Parameters.Add("@Indice", vlrX)
-                    zoom = frmMapa(Dr_contador).rect(vlrX)
+                    zoom = mdlGlobal.frmMapa(Dr_contador).rect(vlrX)
                     Query6.Parameters.Add("@Top", zoom.Top)
                     Query6.Parameters.Add("@Left", zoom.Left)
                     Query6.Parameters.Add("@Right", zoom.Right)
@@ -503,7 +503,7 @@ Partial Public Class Arquivo
                 vlrX = 0
                 ' controleEnvolvente is the number of arrayRect entries in use. Only entries 0 to
                 ' controleEnvolvente - 1 are saved, each with its name and rectangle.
-                vlr = frmMapa(Dr_contador).controleEnvolvente
+                vlr = mdlGlobal.frmMapa(Dr_contador).controleEnvolvente
 
                 Do While vlrX < vlr
 
@@ -511,8 +511,8 @@ Partial Public Class Arquivo
 
                     Query7.Parameters.Add("@Indice", vlrX)
                     Query7.Parameters.Add("@Indice_Mapa", Dr_contador)
-                    Query7.Parameters.Add("@Nome", frmMapa(Dr_contador).arrayRect(vlrX).nome)
-                    zoom = frmMapa(Dr_contador).arrayRect(vlrX).rect
+                    Query7.Parameters.Add("@Nome", mdlGlobal.frmMapa(Dr_contador).arrayRect(vlrX).nome)
+                    zoom = mdlGlobal.frmMapa(Dr_contador).arrayRect(vlrX).rect
                     Query7.Parameters.Add("@Top", zoom.Top)
                     Query7.Parameters.Add("@Bottom", zoom.Bottom)
                     Query7.Parameters.Add("@Left", zoom.Left)
@@ -555,7 +555,7 @@ Partial Public Class Arquivo
                 vlrX = 0
                 ' controlee is the number of Elipse entries in use. Each row stores only the
                 ' ellipse's extent.
-                vlr = frmMapa(Dr_contador).controlee
+                vlr = mdlGlobal.frmMapa(Dr_contador).controlee
 
                 Do While vlrX < vlr
 
@@ -563,7 +563,7 @@ Partial Public Class Arquivo
 
                     Query8.Parameters.Add("@Indice", vlrX)
 
-                    zoom = frmMapa(Dr_contador).Elipse(vlrX).Extent
+                    zoom = mdlGlobal.frmMapa(Dr_contador).Elipse(vlrX).Extent
                     Query8.Parameters.Add("@Top", zoom.Top)
                     Query8.Parameters.Add("@Left", zoom.Left)
                     Query8.Parameters.Add("@Right", zoom.Right)
@@ -606,19 +606,19 @@ Partial Public Class Arquivo
 
                 vlrX = 0
                 ' controlel is the number of linha entries in use for this map.
-                vlr = frmMapa(Dr_contador).controlel
+                vlr = mdlGlobal.frmMapa(Dr_contador).controlel
 
                 Do While vlrX < vlr
 
                     Query12 = New OleDbCommand(sqlLn, Conn)
 
                     Query12.Parameters.Add("@Indice", vlrX)
-                    zoom = frmMapa(Dr_contador).linha(vlrX).Extent
+                    zoom = mdlGlobal.frmMapa(Dr_contador).linha(vlrX).Extent
                     Query12.Parameters.Add("@Top", zoom.Top)
                     Query12.Parameters.Add("@Left", zoom.Left)
                     Query12.Parameters.Add("@Right", zoom.Right)
                     Query12.Parameters.Add("@Bottom", zoom.Bottom)
-                    Query12.Parameters.Add("@Lenght", frmMapa(Dr_contador).linha(vlrX).Length)
+                    Query12.Parameters.Add("@Lenght", mdlGlobal.frmMapa(Dr_contador).linha(vlrX).Length)
                     Query12.Parameters.Add("@CenterX", zoom.Center.X)
                     Query12.Parameters.Add("@CenterY", zoom.Center.Y)
                     Query12.Parameters.Add("@Indice_Mapa", Dr_contador)
@@ -633,7 +633,7 @@ Partial Public Class Arquivo
                     ' Only the first part of the line is saved. Its points are inserted before the
                     ' Line row itself, so if the Line insert fails, the PontoLine rows remain.
                     ' Each point row carries both the map index and the line index.
-                    ppi = frmMapa(Dr_contador).linha(vlrX).Parts.Item(0)
+                    ppi = mdlGlobal.frmMapa(Dr_contador).linha(vlrX).Parts.Item(0)
                     pix = ppi.Count
 
                     Do While piy < pix
@@ -687,32 +687,32 @@ Partial Public Class Arquivo
             Do While Dr_contador < vMapa
 
                 vlrX = 0
-                vlr = frmMapa(Dr_contador).controlet
+                vlr = mdlGlobal.frmMapa(Dr_contador).controlet
 
                 Do While vlrX < vlr
 
                     ' Texto, Ponto and teto are parallel arrays read at the same index: font and
                     ' color, position, and string. controlet counts the entries in use in all
                     ' three.
-                    Dim i As Integer = Convert.ToInt32(frmMapa(Dr_contador).Texto(vlrX).Color)
+                    Dim i As Integer = Convert.ToInt32(mdlGlobal.frmMapa(Dr_contador).Texto(vlrX).Color)
                     cr = ColorTranslator.FromOle(i)
                     Query14 = New OleDbCommand(sqlTx, Conn)
 
                     Query14.Parameters.Add("@Indice", vlrX)
-                    Query14.Parameters.Add("@X", frmMapa(Dr_contador).Ponto(vlrX).X)
-                    Query14.Parameters.Add("@Y", frmMapa(Dr_contador).Ponto(vlrX).Y)
-                    Query14.Parameters.Add("@Nome_Fonte", frmMapa(Dr_contador).Texto(vlrX).Font.Name)
+                    Query14.Parameters.Add("@X", mdlGlobal.frmMapa(Dr_contador).Ponto(vlrX).X)
+                    Query14.Parameters.Add("@Y", mdlGlobal.frmMapa(Dr_contador).Ponto(vlrX).Y)
+                    Query14.Parameters.Add("@Nome_Fonte", mdlGlobal.frmMapa(Dr_contador).Texto(vlrX).Font.Name)
 
 
                     Dim size As Double
                     ' The font size is converted to Double before binding, so the parameter
                     ' carries a Double whatever numeric type the font reports.
-                    size = Convert.ToDouble(frmMapa(Dr_contador).Texto(vlrX).Font.Size)
+                    size = Convert.ToDouble(mdlGlobal.frmMapa(Dr_contador).Texto(vlrX).Font.Size)
                     Query14.Parameters.Add("@Size_Fonte", size)
                     Query14.Parameters.Add("@ColorTextR", cr.R)
                     Query14.Parameters.Add("@ColorTextG", cr.G)
                     Query14.Parameters.Add("@ColorTextB", cr.B)
-                    Query14.Parameters.Add("@Texto", frmMapa(Dr_contador).teto(vlrX))
+                    Query14.Parameters.Add("@Texto", mdlGlobal.frmMapa(Dr_contador).teto(vlrX))
                     Query14.Parameters.Add("@Indice_Mapa", Dr_contador)
                     Query14.ExecuteNonQuery()
 
@@ -749,29 +749,29 @@ Partial Public Class Arquivo
             Do While Dr_contador < vMapa
 
                 vlrX = 0
-                vlr = frmMapa(Dr_contador).controlep
+                vlr = mdlGlobal.frmMapa(Dr_contador).controlep
 
                 Do While vlrX < vlr
 
                     ' textoponto, pontotexto and textopontostring are parallel arrays read at the
                     ' same index, counted by controlep. The row layout matches Texto.
-                    Dim i As Integer = Convert.ToInt32(frmMapa(Dr_contador).textoponto(vlrX).Color)
+                    Dim i As Integer = Convert.ToInt32(mdlGlobal.frmMapa(Dr_contador).textoponto(vlrX).Color)
                     cr = ColorTranslator.FromOle(i)
                     Query19 = New OleDbCommand(sqlTp, Conn)
 
                     Query19.Parameters.Add("@Indice", vlrX)
-                    Query19.Parameters.Add("@X", frmMapa(Dr_contador).pontotexto(vlrX).X)
-                    Query19.Parameters.Add("@Y", frmMapa(Dr_contador).pontotexto(vlrX).Y)
-                    Query19.Parameters.Add("@Nome_Fonte", frmMapa(Dr_contador).textoponto(vlrX).Font.Name)
+                    Query19.Parameters.Add("@X", mdlGlobal.frmMapa(Dr_contador).pontotexto(vlrX).X)
+                    Query19.Parameters.Add("@Y", mdlGlobal.frmMapa(Dr_contador).pontotexto(vlrX).Y)
+                    Query19.Parameters.Add("@Nome_Fonte", mdlGlobal.frmMapa(Dr_contador).textoponto(vlrX).Font.Name)
 
                     Dim size As Double
 
-                    size = Convert.ToDouble(frmMapa(Dr_contador).textoponto(vlrX).Font.Size)
+                    size = Convert.ToDouble(mdlGlobal.frmMapa(Dr_contador).textoponto(vlrX).Font.Size)
                     Query19.Parameters.Add("@Size_Fonte", size)
                     Query19.Parameters.Add("@ColorTextR", cr.R)
                     Query19.Parameters.Add("@ColorTextG", cr.G)
                     Query19.Parameters.Add("@ColorTextB", cr.B)
-                    Query19.Parameters.Add("@Texto", frmMapa(Dr_contador).textopontostring(vlrX))
+                    Query19.Parameters.Add("@Texto", mdlGlobal.frmMapa(Dr_contador).textopontostring(vlrX))
                     Query19.Parameters.Add("@Indice_Mapa", Dr_contador)
                     Query19.ExecuteNonQuery()
 
@@ -917,79 +917,79 @@ Partial Public Class Arquivo
                 vlrX = 0
                 ' Map1's layer count bounds the loop, but values are read from ptema. So ptema
                 ' must hold an entry for every layer, and entry i must describe layer i.
-                vlrCor = frmMapa(Dr_contador).Map1.Layers.Count
+                vlrCor = mdlGlobal.frmMapa(Dr_contador).Map1.Layers.Count
 
                 Do While vlrX < vlrCor
 
                     Query5 = New OleDbCommand(sqlTm, Conn)
 
                     Query5.Parameters.Add("@Indice", vlrX)
-                    Query5.Parameters.Add("@Tipo", frmMapa(Dr_contador).ptema(vlrX).Tipo)
+                    Query5.Parameters.Add("@Tipo", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipo)
                     ' Both branches add @File_Path, @Transparent, @TransColor and @Update, in that
                     ' order, so the positional parameters after them still line up. Vector layers
                     ' store the fixed values True, 1 and True in place of image settings.
-                    If frmMapa(Dr_contador).ptema(vlrX).Tipo = "IMAGEM" Then
-                        Query5.Parameters.Add("@File_Path", frmMapa(Dr_contador).ptema(vlrX).pImagem.File)
-                        Query5.Parameters.Add("@Transparent", frmMapa(Dr_contador).ptema(vlrX).pImagem.Transparent)
-                        Query5.Parameters.Add("@TransColor", frmMapa(Dr_contador).ptema(vlrX).pImagem.TransparentColor)
-                        Query5.Parameters.Add("@Update", frmMapa(Dr_contador).ptema(vlrX).pImagem.UpdateWhileDrawing)
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipo = "IMAGEM" Then
+                        Query5.Parameters.Add("@File_Path", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pImagem.File)
+                        Query5.Parameters.Add("@Transparent", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pImagem.Transparent)
+                        Query5.Parameters.Add("@TransColor", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pImagem.TransparentColor)
+                        Query5.Parameters.Add("@Update", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pImagem.UpdateWhileDrawing)
                     Else
-                        Query5.Parameters.Add("@File_Path", frmMapa(Dr_contador).ptema(vlrX).pTema.File)
+                        Query5.Parameters.Add("@File_Path", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema.File)
                         Query5.Parameters.Add("@Transparent", True)
                         Query5.Parameters.Add("@TransColor", 1)
                         Query5.Parameters.Add("@Update", True)
                     End If
-                    Query5.Parameters.Add("@EscalaMin", frmMapa(Dr_contador).ptema(vlrX).EscalaMin)
-                    Query5.Parameters.Add("@EscalaMax", frmMapa(Dr_contador).ptema(vlrX).EscalaMax)
-                    Query5.Parameters.Add("@blnTema", frmMapa(Dr_contador).ptema(vlrX).blnTema)
-                    Query5.Parameters.Add("@blnTemaE", frmMapa(Dr_contador).ptema(vlrX).blnTemaE)
-                    Query5.Parameters.Add("@blnTemaV", frmMapa(Dr_contador).ptema(vlrX).blnTemaV)
-                    Query5.Parameters.Add("@blnLabel", frmMapa(Dr_contador).ptema(vlrX).blnLabel)
-                    Query5.Parameters.Add("@Nome_Legenda", frmMapa(Dr_contador).ptema(vlrX).NomeLegenda)
+                    Query5.Parameters.Add("@EscalaMin", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).EscalaMin)
+                    Query5.Parameters.Add("@EscalaMax", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).EscalaMax)
+                    Query5.Parameters.Add("@blnTema", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).blnTema)
+                    Query5.Parameters.Add("@blnTemaE", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).blnTemaE)
+                    Query5.Parameters.Add("@blnTemaV", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).blnTemaV)
+                    Query5.Parameters.Add("@blnLabel", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).blnLabel)
+                    Query5.Parameters.Add("@Nome_Legenda", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).NomeLegenda)
                     Query5.Parameters.Add("@Mapa_Indice", Dr_contador)
-                    Query5.Parameters.Add("@Tipo_Privilia", frmMapa(Dr_contador).ptema(vlrX).Tipoprivilia)
+                    Query5.Parameters.Add("@Tipo_Privilia", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipoprivilia)
 
                     ' For a String, the VB test "= Nothing" is also true for an empty string, so
                     ' empty values are stored as "NOTHING" too. These assignments change the theme
                     ' object in memory, not just the saved row. After a save, these fields hold
                     ' "NOTHING" instead of Nothing.
-                    If frmMapa(Dr_contador).ptema(vlrX).TipoTematico = Nothing Then
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoTematico = Nothing Then
 
-                        frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "NOTHING"
-
-                    End If
-
-                    If frmMapa(Dr_contador).ptema(vlrX).TipoRange = Nothing Then
-
-                        frmMapa(Dr_contador).ptema(vlrX).TipoRange = "NOTHING"
+                        mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "NOTHING"
 
                     End If
 
-                    If frmMapa(Dr_contador).ptema(vlrX).StringQuery = Nothing Then
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoRange = Nothing Then
 
-                        frmMapa(Dr_contador).ptema(vlrX).StringQuery = "NOTHING"
-
-                    End If
-
-                    If frmMapa(Dr_contador).ptema(vlrX).CampoTematico = Nothing Then
-
-                        frmMapa(Dr_contador).ptema(vlrX).CampoTematico = "NOTHING"
+                        mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoRange = "NOTHING"
 
                     End If
 
-                    If frmMapa(Dr_contador).ptema(vlrX).Ativo = Nothing Then
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).StringQuery = Nothing Then
 
-                        frmMapa(Dr_contador).ptema(vlrX).Ativo = False
+                        mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).StringQuery = "NOTHING"
 
                     End If
 
-                    Query5.Parameters.Add("@Tipo_Tematico", frmMapa(Dr_contador).ptema(vlrX).TipoTematico)
-                    Query5.Parameters.Add("@Tipo_Range", frmMapa(Dr_contador).ptema(vlrX).TipoRange)
-                    Query5.Parameters.Add("@Ativo", frmMapa(Dr_contador).ptema(vlrX).Ativo)
-                    Query5.Parameters.Add("@String_Query", frmMapa(Dr_contador).ptema(vlrX).StringQuery)
-                    Query5.Parameters.Add("@Campo_Tematico", frmMapa(Dr_contador).ptema(vlrX).CampoTematico)
-                    Query5.Parameters.Add("@Conexao", frmMapa(Dr_contador).ptema(vlrX).Conexao)
-                    Query5.Parameters.Add("@indiceGeral", frmMapa(Dr_contador).ptema(vlrX).indiceGeral)
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).CampoTematico = Nothing Then
+
+                        mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).CampoTematico = "NOTHING"
+
+                    End If
+
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Ativo = Nothing Then
+
+                        mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Ativo = False
+
+                    End If
+
+                    Query5.Parameters.Add("@Tipo_Tematico", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoTematico)
+                    Query5.Parameters.Add("@Tipo_Range", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoRange)
+                    Query5.Parameters.Add("@Ativo", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Ativo)
+                    Query5.Parameters.Add("@String_Query", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).StringQuery)
+                    Query5.Parameters.Add("@Campo_Tematico", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).CampoTematico)
+                    Query5.Parameters.Add("@Conexao", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Conexao)
+                    Query5.Parameters.Add("@indiceGeral", mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).indiceGeral)
                     ' The connection opens per theme row. A failure leaves earlier Tema rows in
                     ' place and skips all later layers and maps.
                     Conn.Open()
@@ -1027,14 +1027,14 @@ Partial Public Class Arquivo
                 vlrX = 0
                 vlr = 0
 
-                vlrCor = frmMapa(Dr_contador).Map1.Layers.Count
+                vlrCor = mdlGlobal.frmMapa(Dr_contador).Map1.Layers.Count
 
                 Do While vlrX < vlrCor
 
                     ' Image layers get no PTema row. Indice_Tema keeps the layer's own index, so
                     ' image positions leave gaps. Example: if layer 0 is an image and layer 1 is a
                     ' vector, only one row is written, with Indice_Tema 1.
-                    If frmMapa(Dr_contador).ptema(vlrX).Tipo = "IMAGEM" Then
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipo = "IMAGEM" Then
                     Else
 
                         Query15 = New OleDbCommand(sqlQr, Conn)
@@ -1044,7 +1044,7 @@ Partial Public Class Arquivo
 
                         ' The symbol color is an OLE color value, converted to Int32 before
                         ' translation.
-                        Dim i As Integer = Convert.ToInt32(CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Color)
+                        Dim i As Integer = Convert.ToInt32(CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Color)
                         ' FromOle reads an RGB value as 0x00BBGGRR, so red is the low byte.
                         ' Example: 255 gives R=255, G=0, B=0, and 16711680 (&HFF0000) gives R=0,
                         ' G=0, B=255.
@@ -1056,21 +1056,21 @@ Partial Public Class Arquivo
                         Query15.Parameters.Add("@ColorB", cr.B)
 
 
-                        i = Convert.ToInt32(CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.OutlineColor)
+                        i = Convert.ToInt32(CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.OutlineColor)
                         cr = ColorTranslator.FromOle(i)
 
                         Query15.Parameters.Add("@OutlineColorR", cr.R)
                         Query15.Parameters.Add("@OutlineColorG", cr.G)
                         Query15.Parameters.Add("@OutlineColorB", cr.B)
 
-                        Query15.Parameters.Add("@Size", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Size)
-                        Query15.Parameters.Add("@Style", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Style)
-                        Query15.Parameters.Add("@SymbolType", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.SymbolType)
-                        Query15.Parameters.Add("@Outline", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Outline)
-                        Query15.Parameters.Add("@Rotation", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Rotation)
-                        Query15.Parameters.Add("@Nome_Fonte", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Font.Name)
+                        Query15.Parameters.Add("@Size", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Size)
+                        Query15.Parameters.Add("@Style", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Style)
+                        Query15.Parameters.Add("@SymbolType", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.SymbolType)
+                        Query15.Parameters.Add("@Outline", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Outline)
+                        Query15.Parameters.Add("@Rotation", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Rotation)
+                        Query15.Parameters.Add("@Nome_Fonte", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.Font.Name)
 
-                        Query15.Parameters.Add("@Character", CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.CharacterIndex)
+                        Query15.Parameters.Add("@Character", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Symbol.CharacterIndex)
                         ' The connection opens per row, so a failed row leaves earlier PTema rows
                         ' in place. The handler then skips every remaining layer and map.
                         Conn.Open()
@@ -1107,12 +1107,12 @@ Partial Public Class Arquivo
 
                 vlrX = 0
                 vlr = 0
-                vlrCor = frmMapa(Dr_contador).Map1.Layers.Count
+                vlrCor = mdlGlobal.frmMapa(Dr_contador).Map1.Layers.Count
 
                 Do While vlrX < vlrCor
 
                     ' Image layers get no PLabel row, which leaves the same index gaps as PTema.
-                    If frmMapa(Dr_contador).ptema(vlrX).Tipo = "IMAGEM" Then
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipo = "IMAGEM" Then
                     Else
 
                         Query17 = New OleDbCommand(sqlLb, Conn)
@@ -1120,7 +1120,7 @@ Partial Public Class Arquivo
                         Query17.Parameters.Add("@Indice_Mapa", Dr_contador)
 
                         'nome da fonte default da label
-                        Query17.Parameters.Add("@Nome_Fonte", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Name)
+                        Query17.Parameters.Add("@Nome_Fonte", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Name)
 
 
                         'valor do size da fonte a label
@@ -1128,26 +1128,26 @@ Partial Public Class Arquivo
                         Dim size As Double
                         ' Only the label placer's DefaultSymbol is saved. Its size is converted to
                         ' Double before binding, as in Texto.
-                        size = Convert.ToDouble(CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Size)
+                        size = Convert.ToDouble(CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Size)
                         Query17.Parameters.Add("@Size_Fonte", size)
 
                         'campo da layer usado na label
-                        Query17.Parameters.Add("@Campo_Ativo", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).Field)
+                        Query17.Parameters.Add("@Campo_Ativo", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).Field)
                         'se a label é renderizada com background ou sem
-                        Query17.Parameters.Add("@DrawBackground", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DrawBackground)
+                        Query17.Parameters.Add("@DrawBackground", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DrawBackground)
                         'se a label permite duplicação
-                        Query17.Parameters.Add("@AllowDuplicate", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).AllowDuplicates)
+                        Query17.Parameters.Add("@AllowDuplicate", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).AllowDuplicates)
                         'se a label está mascarada
-                        Query17.Parameters.Add("@MaskLabel", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).MaskLabels)
+                        Query17.Parameters.Add("@MaskLabel", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).MaskLabels)
                         'se a label permite ser posicionada acima
-                        Query17.Parameters.Add("@PlaceAbove", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).PlaceAbove)
+                        Query17.Parameters.Add("@PlaceAbove", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).PlaceAbove)
                         'se a label permite ser posicionada abaixo
-                        Query17.Parameters.Add("@PlaceBelow", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).PlaceBelow)
+                        Query17.Parameters.Add("@PlaceBelow", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).PlaceBelow)
                         'se a label permite ser posicionada sobre
-                        Query17.Parameters.Add("@PlaceOn", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).PlaceOn)
+                        Query17.Parameters.Add("@PlaceOn", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).PlaceOn)
 
                         'cor da mascara a label
-                        Dim i As Integer = Convert.ToInt32(CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).MaskColor)
+                        Dim i As Integer = Convert.ToInt32(CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).MaskColor)
                         ' The mask color goes through the same OLE-to-RGB split as the symbol
                         ' colors: 0x00BBGGRR, with red in the low byte.
                         cr = ColorTranslator.FromOle(i)
@@ -1157,12 +1157,12 @@ Partial Public Class Arquivo
                         Query17.Parameters.Add("@ColorMaskB", cr.B)
 
                         'Alinhamento vertical do texto do símbolo
-                        Query17.Parameters.Add("@AligmentV", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.VerticalAlignment)
+                        Query17.Parameters.Add("@AligmentV", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.VerticalAlignment)
                         'Alinhamento horizontal do texto do símbolo
-                        Query17.Parameters.Add("@AligmentH", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.HorizontalAlignment)
+                        Query17.Parameters.Add("@AligmentH", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.HorizontalAlignment)
 
                         'Cor a usar no texto do símbolo
-                        i = Convert.ToInt32(CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Color)
+                        i = Convert.ToInt32(CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Color)
                         cr = ColorTranslator.FromOle(i)
                         'aqui extrai a cor em RGB e salva no banco
                         Query17.Parameters.Add("@FontColorR", cr.R)
@@ -1170,19 +1170,19 @@ Partial Public Class Arquivo
                         Query17.Parameters.Add("@FontColorB", cr.B)
 
                         'tamanho do simbolo (útil para symbolType = TextMarker)
-                        Query17.Parameters.Add("@Height", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Height)
+                        Query17.Parameters.Add("@Height", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Height)
 
                         'bold da label
-                        Query17.Parameters.Add("@Bold", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Bold)
+                        Query17.Parameters.Add("@Bold", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Bold)
 
                         'italic da label
-                        Query17.Parameters.Add("@Italic", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Italic)
+                        Query17.Parameters.Add("@Italic", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Italic)
 
                         'tachado na label
-                        Query17.Parameters.Add("@Strike", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Strikethrough)
+                        Query17.Parameters.Add("@Strike", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Strikethrough)
 
                         'underline na label
-                        Query17.Parameters.Add("@Underline", CType(frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Underline)
+                        Query17.Parameters.Add("@Underline", CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pLabel, MapObjectsLT2.LabelPlacer).DefaultSymbol.Font.Underline)
 
                         Conn.Open()
                         Query17.ExecuteNonQuery()
@@ -1235,20 +1235,20 @@ Partial Public Class Arquivo
                 vlrX = 0
                 vlr = 0
                 vMapa = 0
-                vlrCor = frmMapa(Dr_contador).Map1.Layers.Count
+                vlrCor = mdlGlobal.frmMapa(Dr_contador).Map1.Layers.Count
 
                 Do While vlrX < vlrCor
 
                     ' Only layers whose Tipoprivilia is "TEMATICO" or "TEXTO" get rows here. Any
                     ' other value writes nothing in this section.
-                    If frmMapa(Dr_contador).ptema(vlrX).Tipoprivilia = "TEMATICO" Then
+                    If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipoprivilia = "TEMATICO" Then
 
                         'aqui salva temáticos
-                        If frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "UNIQUE" Then
+                        If mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "UNIQUE" Then
 
                             frTematico = New ValueMapRenderer
                             pGroupRenderer = New GroupRenderer
-                            pGroupRenderer = CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
+                            pGroupRenderer = CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
                             ' Only the first renderer inside the layer's GroupRenderer is saved,
                             ' and it must be a ValueMapRenderer for this cast to succeed.
                             frTematico = CType(pGroupRenderer.Renderer(0), MapObjectsLT2.ValueMapRenderer)
@@ -1288,11 +1288,11 @@ Partial Public Class Arquivo
 
                             Loop
 
-                        ElseIf frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "RANGE" Then
+                        ElseIf mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "RANGE" Then
 
                             objClassBreaksRenderer = New ClassBreaksRenderer
                             pGroupRenderer = New GroupRenderer
-                            pGroupRenderer = CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
+                            pGroupRenderer = CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
                             objClassBreaksRenderer = CType(pGroupRenderer.Renderer(0), MapObjectsLT2.ClassBreaksRenderer)
 
                             ' Only RANGE themes get a Tematico row holding the break count. For
@@ -1356,11 +1356,11 @@ Partial Public Class Arquivo
 
                             Loop
 
-                        ElseIf frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "DOT" Then
+                        ElseIf mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).TipoTematico = "DOT" Then
 
                             objDotDensityRenderer = New DotDensityRenderer
                             pGroupRenderer2 = New GroupRenderer
-                            pGroupRenderer2 = CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
+                            pGroupRenderer2 = CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
                             objDotDensityRenderer = CType(pGroupRenderer2.Renderer(0), MapObjectsLT2.DotDensityRenderer)
 
                             ' A dot-density theme stores a single Dot row, and its DotColor is the
@@ -1379,13 +1379,13 @@ Partial Public Class Arquivo
 
                         End If
 
-                    ElseIf frmMapa(Dr_contador).ptema(vlrX).Tipoprivilia = "TEXTO" Then
+                    ElseIf mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).Tipoprivilia = "TEXTO" Then
 
                         Dim pLabel1 As LabelRenderer
                         pLabel1 = New LabelRenderer
                         ' Text layers take their LabelRenderer straight from the layer, not from a
                         ' GroupRenderer. Only the settings of Symbol(0) are saved.
-                        pLabel1 = CType(frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
+                        pLabel1 = CType(mdlGlobal.frmMapa(Dr_contador).ptema(vlrX).pTema, MapObjectsLT2.MapLayer).Renderer
 
                         Query18 = New OleDbCommand(sqlLr, Conn)
                         Query18.Parameters.Add("@Indice_Tema", vlrX)

@@ -297,16 +297,16 @@ Partial Public Class Arquivo
             Dim i As Integer
             For conta = 0 To nlinha - 1
                 'Instância um novo FORM de MAPA 
-                frmMapa(conta) = New frmMapa(Me.frmPrincipal)
-                frmMapa(conta).indice = conta
+                mdlGlobal.frmMapa(conta) = New frmMapa(Me.frmPrincipal)
+                mdlGlobal.frmMapa(conta).indice = conta
 
                 'Escolhe o FORM Principal como PAI
-                frmMapa(conta).MdiParent = Me.frmPrincipal
+                mdlGlobal.frmMapa(conta).MdiParent = Me.frmPrincipal
 
                 'Atribui informações no FORM de MAPA
-                frmMapa(conta).Text = linhaProp(conta)(ColProp(1))
-                frmMapa(conta).Width = linhaProp(conta)(ColProp(2))
-                frmMapa(conta).Height = linhaProp(conta)(ColProp(3))
+                mdlGlobal.frmMapa(conta).Text = linhaProp(conta)(ColProp(1))
+                mdlGlobal.frmMapa(conta).Width = linhaProp(conta)(ColProp(2))
+                mdlGlobal.frmMapa(conta).Height = linhaProp(conta)(ColProp(3))
 
                 'Atribui informações referente ao Componente MAP ao Form Map1
                 Dim co As System.Drawing.Color
@@ -317,7 +317,7 @@ Partial Public Class Arquivo
                 ' Colours are stored as packed ARGB integers; -16777216 (&HFF000000) gives opaque
                 ' black, while 0 gives fully transparent black.
                 co = System.Drawing.Color.FromArgb(i)
-                frmMapa(conta).Map1.BackColor = co
+                mdlGlobal.frmMapa(conta).Map1.BackColor = co
 
                 'Atribui informações referente ao Componente ESCALA
                 co = New System.Drawing.Color
@@ -325,23 +325,23 @@ Partial Public Class Arquivo
                 i = linhaProp(conta)(ColProp(7)) 'retorna a cor em Integer
                 co = System.Drawing.Color.FromArgb(i)
                 ' One saved colour drives both scale bars and both panels.
-                frmMapa(conta).Escala.CtlBackColor = co
-                frmMapa(conta).Escala2.CtlBackColor = co
-                frmMapa(conta).PanelEscala.BackColor = co
-                frmMapa(conta).PanelMove.BackColor = co
+                mdlGlobal.frmMapa(conta).Escala.CtlBackColor = co
+                mdlGlobal.frmMapa(conta).Escala2.CtlBackColor = co
+                mdlGlobal.frmMapa(conta).PanelEscala.BackColor = co
+                mdlGlobal.frmMapa(conta).PanelMove.BackColor = co
 
 
                 contamapa += 1
 
                 Dim state As String = linhaProp(conta)(ColProp(8))
-                frmMapa(conta).WindowState = linhaProp(conta)(ColProp(8))
+                mdlGlobal.frmMapa(conta).WindowState = linhaProp(conta)(ColProp(8))
 
                 'Atribui informações referente ao Componente FORM MAPA
-                frmMapa(conta).StartPosition = FormStartPosition.Manual
+                mdlGlobal.frmMapa(conta).StartPosition = FormStartPosition.Manual
                 ' StartPosition Manual above is what lets these saved coordinates take effect when
                 ' the form is shown.
-                frmMapa(conta).Left = linhaProp(conta)(ColProp(4))
-                frmMapa(conta).Top = linhaProp(conta)(ColProp(5))
+                mdlGlobal.frmMapa(conta).Left = linhaProp(conta)(ColProp(4))
+                mdlGlobal.frmMapa(conta).Top = linhaProp(conta)(ColProp(5))
             Next
 
         Catch ex As Exception
@@ -455,10 +455,10 @@ Partial Public Class Arquivo
                         ' The new layer is taken to be the last one in Map1.Layers of its map, and
                         ' ptema is read with the same index, so ptema must stay parallel to
                         ' Layers.
-                        ds.indiceTema = frmMapa(TemaCorrente.Mapa_Indice).Map1.Layers.Count - 1
+                        ds.indiceTema = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).Map1.Layers.Count - 1
                         ds.indiceTemaGeral = TemaCorrente.indiceGeral
-                        ds.nome = frmMapa(TemaCorrente.Mapa_Indice).ptema(ds.indiceTema).NomeLegenda
-                        ds.file = frmMapa(TemaCorrente.Mapa_Indice).ptema(ds.indiceTema).Path
+                        ds.nome = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).ptema(ds.indiceTema).NomeLegenda
+                        ds.file = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).ptema(ds.indiceTema).Path
                         Me.arrayStatusTemas.Add(ds)
                     End If
                 Else

@@ -279,7 +279,7 @@ Partial Public Class Arquivo
                 Me.zoom.Right = CDbl(Row(i).Item(Columns.Item(3)))
                 Me.zoom.Bottom = CDbl(Row(i).Item(Columns.Item(4)))
 
-                frmMapa(i).Map1.Extent = Me.zoom
+                mdlGlobal.frmMapa(i).Map1.Extent = Me.zoom
             Next
         Catch ex As System.Exception
 
@@ -362,11 +362,11 @@ Partial Public Class Arquivo
 
                     Dim frmDados As frmDados
                     frmDados = New frmDados(frmPrincipal)
-                    frmDados.file = frmMapa(aux.indiceMapa).ptema(aux.indiceTema).pTema.File
+                    frmDados.file = mdlGlobal.frmMapa(aux.indiceMapa).ptema(aux.indiceTema).pTema.File
                     frmDados.nome = CStr(Rows(i).Item(Columns.Item(12)))
-                    frmDados.tipoPrivilia = frmMapa(aux.indiceMapa).ptema(aux.indiceTema).Tipoprivilia
+                    frmDados.tipoPrivilia = mdlGlobal.frmMapa(aux.indiceMapa).ptema(aux.indiceTema).Tipoprivilia
                     If frmDados.tipoPrivilia = "QUERY" Then
-                        frmDados.query = frmMapa(aux.indiceMapa).ptema(aux.indiceTema).StringQuery
+                        frmDados.query = mdlGlobal.frmMapa(aux.indiceMapa).ptema(aux.indiceTema).StringQuery
                     End If
                     frmDados.MdiParent = frmPrincipal
                     frmDados.Width = CInt(Rows(i).Item(Columns.Item(7)))
@@ -377,8 +377,8 @@ Partial Public Class Arquivo
                     frmDados.Left = CInt(Rows(i).Item(Columns.Item(9)))
                     frmDados.Top = CInt(Rows(i).Item(Columns.Item(10)))
                     frmDados.Text = frmDados.nome
-                    frmDados.temaRelacionado = frmMapa(aux.indiceMapa).ptema(aux.indiceTema).NomeLegenda
-                    frmDados.pathRelacionado = frmMapa(aux.indiceMapa).ptema(aux.indiceTema).Path
+                    frmDados.temaRelacionado = mdlGlobal.frmMapa(aux.indiceMapa).ptema(aux.indiceTema).NomeLegenda
+                    frmDados.pathRelacionado = mdlGlobal.frmMapa(aux.indiceMapa).ptema(aux.indiceTema).Path
                     frmDados.indiceMapa = aux.indiceMapa
                     frmDados.indiceTema = aux.indiceTema
 
@@ -388,7 +388,7 @@ Partial Public Class Arquivo
                     ' no gaps in indice.
                     frmDados.indice = contadados
                     contadados = contadados + 1
-                    frmDados.indiceTemaGeral = frmMapa(aux.indiceMapa).ptema(aux.indiceTema).indiceGeral
+                    frmDados.indiceTemaGeral = mdlGlobal.frmMapa(aux.indiceMapa).ptema(aux.indiceTema).indiceGeral
                     pDados.Add(frmDados)
                     frmDados.Show()
                     frmDados.stiloGrid = stiloGrid
@@ -506,11 +506,11 @@ Partial Public Class Arquivo
             ' map's Raio is left as it was.
             For i = 0 To Count - 1
                 If CBool(Row(i).Item(Columns.Item(5))) Then
-                    frmMapa(i).Raio = New EllipseClass
-                    frmMapa(i).Raio.Top = CDbl(Row(i).Item(Columns.Item(1)))
-                    frmMapa(i).Raio.Left = CDbl(Row(i).Item(Columns.Item(2)))
-                    frmMapa(i).Raio.Right = CDbl(Row(i).Item(Columns.Item(3)))
-                    frmMapa(i).Raio.Bottom = CDbl(Row(i).Item(Columns.Item(4)))
+                    mdlGlobal.frmMapa(i).Raio = New EllipseClass
+                    mdlGlobal.frmMapa(i).Raio.Top = CDbl(Row(i).Item(Columns.Item(1)))
+                    mdlGlobal.frmMapa(i).Raio.Left = CDbl(Row(i).Item(Columns.Item(2)))
+                    mdlGlobal.frmMapa(i).Raio.Right = CDbl(Row(i).Item(Columns.Item(3)))
+                    mdlGlobal.frmMapa(i).Raio.Bottom = CDbl(Row(i).Item(Columns.Item(4)))
                 End If
             Next
         Catch ex As System.Exception
@@ -568,12 +568,12 @@ Partial Public Class Arquivo
 
                 ' Legend and its label share one position so they stay aligned. Column 3 drives
                 ' both visibilities and both menu checks so the menus match what is shown.
-                frmMapa(i).Legenda1.Location = L
-                frmMapa(i).LabelLegenda.Location = L
-                frmMapa(i).Legenda1.Visible = CBool(Rows(i).Item(Columns.Item(3)))
-                frmMapa(i).LabelLegenda.Visible = CBool(Rows(i).Item(Columns.Item(3)))
-                frmMapa(i).mnLegend.Checked = CBool(Rows(i).Item(Columns.Item(3)))
-                frmMapa(i).mnLegendCC.Checked = CBool(Rows(i).Item(Columns.Item(3)))
+                mdlGlobal.frmMapa(i).Legenda1.Location = L
+                mdlGlobal.frmMapa(i).LabelLegenda.Location = L
+                mdlGlobal.frmMapa(i).Legenda1.Visible = CBool(Rows(i).Item(Columns.Item(3)))
+                mdlGlobal.frmMapa(i).LabelLegenda.Visible = CBool(Rows(i).Item(Columns.Item(3)))
+                mdlGlobal.frmMapa(i).mnLegend.Checked = CBool(Rows(i).Item(Columns.Item(3)))
+                mdlGlobal.frmMapa(i).mnLegendCC.Checked = CBool(Rows(i).Item(Columns.Item(3)))
             Next
 
         Catch ex As System.Exception
@@ -620,11 +620,11 @@ Partial Public Class Arquivo
             For i = 0 To Count - 1
                 ' Row i maps to map window i. Column 3 sets the panel's visibility and both menu
                 ' checks together so they never disagree.
-                frmMapa(i).PanelEscala.Left = CInt((Row(i).Item(Columns.Item(1))))
-                frmMapa(i).PanelEscala.Top = CInt((Row(i).Item(Columns.Item(2))))
-                frmMapa(i).PanelEscala.Visible = CBool((Row(i).Item(Columns.Item(3))))
-                frmMapa(i).mnScale.Checked = CBool((Row(i).Item(Columns.Item(3))))
-                frmMapa(i).mnScaleCC.Checked = CBool((Row(i).Item(Columns.Item(3))))
+                mdlGlobal.frmMapa(i).PanelEscala.Left = CInt((Row(i).Item(Columns.Item(1))))
+                mdlGlobal.frmMapa(i).PanelEscala.Top = CInt((Row(i).Item(Columns.Item(2))))
+                mdlGlobal.frmMapa(i).PanelEscala.Visible = CBool((Row(i).Item(Columns.Item(3))))
+                mdlGlobal.frmMapa(i).mnScale.Checked = CBool((Row(i).Item(Columns.Item(3))))
+                mdlGlobal.frmMapa(i).mnScaleCC.Checked = CBool((Row(i).Item(Columns.Item(3))))
             Next
         Catch ex As System.Exception
 

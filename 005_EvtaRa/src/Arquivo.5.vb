@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports MapObjectsLT2.Map
 
 #If (Not IgnorarFuncoesComercias) Then
 Imports SandBar
@@ -10,7 +9,6 @@ Imports SandBar
 Partial Public Class Arquivo
 #Region "Variaveis Publicas"
 
-	Public msg() As String
 
 	Public TemaCorrente As Tema 'Classe do Tema que está sendo adicionado no mapa corrente
 

@@ -5,12 +5,12 @@ Imports System.Data.OleDb
 
 Partial Public Class Arquivo
 
-    Private Function addVetorial() As Boolean
+    Friend Function addVetorial() As Boolean
         Dim retorno As Boolean = False
         ' All settings come from the class-level current objects (TemaCorrente, PTemaCorrente,
         ' PLabelCorrente, TematicoCorrente, DotCorrente, LabelRenderCorrente). They must be filled
         ' before this call.
-        With frmMapa(TemaCorrente.Mapa_Indice)
+        With mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice)
             ' The slot index is the layer count taken before the new layer is added, one past the
             ' existing layers.
             Dim temas As Integer = .Map1.Layers.Count
@@ -728,12 +728,12 @@ Partial Public Class Arquivo
                         ' Both legend icons are built from the layer's base Symbol, not from the
                         ' renderers set above. They differ only in the last argument, and the
                         ' results are stored as Figura and FiguraEscala.
-                        .Figura = frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(.pTema.Symbol, TemaCorrente.TipoPrivilia, TemaCorrente.TipoTematico, False)
-                        .FiguraEscala = frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(.pTema.Symbol, TemaCorrente.TipoPrivilia, TemaCorrente.TipoTematico, True)
+                        .Figura = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(.pTema.Symbol, TemaCorrente.TipoPrivilia, TemaCorrente.TipoTematico, False)
+                        .FiguraEscala = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(.pTema.Symbol, TemaCorrente.TipoPrivilia, TemaCorrente.TipoTematico, True)
                         ' For QUERY the rectangle is computed from the query records, so it covers
                         ' only the selected features. Other layers use the full layer extent.
                         If TemaCorrente.TipoPrivilia = "QUERY" Then
-                            .Rectangle = frmMapa(TemaCorrente.Mapa_Indice).Legenda1.calculaExtent(.RecordsQuery)
+                            .Rectangle = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).Legenda1.calculaExtent(.RecordsQuery)
                         Else
                             .Rectangle = .pTema.Extent
                         End If

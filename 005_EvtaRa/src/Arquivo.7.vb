@@ -2,10 +2,10 @@ Imports MapObjectsLT2
 Imports System.Data.OleDb
 Partial Public Class Arquivo
 
-    Private Function addRaster() As Boolean
+    Friend Function addRaster() As Boolean
         addRaster = False
         Dim ilayer As Integer = 0
-        With frmMapa(TemaCorrente.Mapa_Indice)
+        With mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice)
             ' The layer count is taken before Add, so it picks the next free ptema slot for the
             ' new layer.
             ilayer = .Map1.Layers.Count
@@ -41,8 +41,8 @@ Partial Public Class Arquivo
                         Dim pSymbol As New SymbolClass
                         ' The same symbol is inserted twice, once with the last flag False and
                         ' once with it True, giving separate Figura and FiguraEscala icons.
-                        .Figura = frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(pSymbol, "IMAGEM", TipoTematico, False)
-                        .FiguraEscala = frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(pSymbol, "IMAGEM", TipoTematico, True)
+                        .Figura = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(pSymbol, "IMAGEM", TipoTematico, False)
+                        .FiguraEscala = mdlGlobal.frmMapa(TemaCorrente.Mapa_Indice).Legenda1.InsertIcone(pSymbol, "IMAGEM", TipoTematico, True)
 
                         .Rectangle = CType(.pImagem, IMoImageLayer).Extent
                         .indiceGeral = indiceTemaGeral

@@ -18,7 +18,6 @@ Partial Public Class Arquivo
 
     Public msg(12) As String
 
-    Public TemaCorrente As Arquivo.Tema
     Public PTemaCorrente As Arquivo.PTema
     Public PLabelCorrente As Arquivo.PLabel
     Public LabelRenderCorrente As Arquivo.LabelRender
@@ -29,15 +28,9 @@ Partial Public Class Arquivo
     Public Estado As Integer
     Public Largura As Integer
     Public Altura As Integer
-    Public X As Integer
-    Public Y As Integer
     Public Mapa_Corrente As Integer
     Public Versao As String
-    Public zoom As MapObjectsLT2.Rectangle
-    Public linhinha As MapObjectsLT2.Line
-    Public pontos As MapObjectsLT2.Points
     Public layoutToolbar As String
-    Public frmPrincipal As frmPrincipal
     Public status As Integer
     Public salvarsimnao As Boolean
     Public BreakMoment As Double

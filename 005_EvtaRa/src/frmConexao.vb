@@ -62,7 +62,7 @@ Partial Public Class frmConexao
                             MsgBox(msg(4), MsgBoxStyle.Exclamation, msg(0))
                         End If
                     End If
-                    Arquivo.salvarsimnao = True
+                    mdlGlobal.Arquivo.salvarsimnao = True
                     Me.Close()
 
 
@@ -140,7 +140,7 @@ Partial Public Class frmConexao
                     If Not Me.nova Then 'quando e edicao
                         pconexao(Me.qualquee).Path = Me.TextBoxFolder.Text
                         pconexao(Me.qualquee).Name = Me.TextBoxName.Text
-                        frmGerConexoes.iniciar()
+                        mdlGlobal.frmGerConexoes.iniciar()
                     Else 'quando e nova
                         If contaconexao < 99 Then
                             pconexao(contaconexao).Path = Me.TextBoxFolder.Text
@@ -156,7 +156,7 @@ Partial Public Class frmConexao
                             MsgBox(msg(14), MsgBoxStyle.Exclamation, msg(0))
                         End If
                     End If
-                    Arquivo.salvarsimnao = True
+                    mdlGlobal.Arquivo.salvarsimnao = True
                 ElseIf va = 1 Then
                     MsgBox(Me.msg(15), MsgBoxStyle.Exclamation, Me.msg(0))
                     Exit Sub

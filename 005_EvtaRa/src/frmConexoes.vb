@@ -117,10 +117,10 @@ Public Class frmConexoes
             path = listinha(indice)
             ' Me.indice is the public field naming the target map; the local indice only counts
             ' the selected files.
-            frmMapa(Me.indice).Legenda1.addlayer()
+            mdlGlobal.frmMapa(Me.indice).Legenda1.addlayer()
         Next indice
-        frmMapa(Me.indice).Legenda1.iniciar2()
-        frmMapa(Me.indice).ativacao()
+        mdlGlobal.frmMapa(Me.indice).Legenda1.iniciar2()
+        mdlGlobal.frmMapa(Me.indice).ativacao()
     End Sub
 
     Private Sub listar()

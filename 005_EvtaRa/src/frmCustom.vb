@@ -71,7 +71,7 @@ Public Class frmCustom
 
             ' Images are added in loop order after the Clear above, so index i matches class i.
             but(i).Image = il.Images(i)
-            but(i).Location = New Point(3, espaco)
+            but(i).Location = New System.Drawing.Point(3, espaco)
             but(i).Name = "but" & i
             but(i).Size = New Size(25, 20)
             but(i).FlatStyle = Windows.Forms.FlatStyle.Popup
@@ -83,7 +83,7 @@ Public Class frmCustom
 
             caixaMin(i) = New TextBox
             caixaMin(i).BorderStyle = BorderStyle.FixedSingle
-            caixaMin(i).Location = New Point(86, espaco)
+            caixaMin(i).Location = New System.Drawing.Point(86, espaco)
             caixaMin(i).Name = "textoMin" & i
             caixaMin(i).Size = New Size(88, 20)
 
@@ -102,7 +102,7 @@ Public Class frmCustom
 
             caixaMax(i) = New TextBox
             caixaMax(i).BorderStyle = BorderStyle.FixedSingle
-            caixaMax(i).Location = New Point(180, espaco)
+            caixaMax(i).Location = New System.Drawing.Point(180, espaco)
             caixaMax(i).Name = "textoMax" & i
             caixaMax(i).Size = New Size(88, 20)
             caixaMax(i).TabIndex = i
@@ -117,7 +117,7 @@ Public Class frmCustom
 
             lab(i) = New Label
             lab(i).ForeColor = Color.Blue
-            lab(i).Location = New Point(32, espaco)
+            lab(i).Location = New System.Drawing.Point(32, espaco)
             lab(i).Name = "lab" & i
             lab(i).Size = New Size(44, 20)
             lab(i).Text = i

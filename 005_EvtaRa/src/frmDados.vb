@@ -198,7 +198,7 @@ Public Class frmDados
         frmPrincipal.mnbSaveWorkspace.Enabled = True
         frmPrincipal.mnbSaveWorkspaceAs.Enabled = True
 
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         refreshStatus()
 
     End Sub

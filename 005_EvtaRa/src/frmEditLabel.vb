@@ -35,8 +35,8 @@ Public Class frmEditLabel
         ' A separate MapLayer is opened on the same file only to list its field names, so the
         ' displayed layer is not touched.
         Dim temap As New MapLayer
-        temap.File = frmMapa(indice).ptema(indicedomomento).pTema.File
-        MapDefLabel = frmMapa(indice).ptema(indicedomomento).pTema.Renderer
+        temap.File = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.File
+        MapDefLabel = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Renderer
         Dim tded As TableDesc
         record = temap.Records
         tded = record.TableDesc
@@ -54,11 +54,11 @@ Public Class frmEditLabel
         ' If the current label field is not in the list, nothing is selected.
         ListBoxFields.SelectedItem = MapDefLabel.Field
 
-        LabelNome.Text = frmMapa(indice).ptema(indicedomomento).NomeLegenda
+        LabelNome.Text = mdlGlobal.frmMapa(indice).ptema(indicedomomento).NomeLegenda
         fonte = New stdole.StdFont
         fonte = MapDefLabel.Symbol(0).Font
         rtbFont.Text = fonte.Name
-        rtbFont.Font = frmMapa(indice).ptema(indicedomomento).pfoonte
+        rtbFont.Font = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pfoonte
 
         Dim Ink As Integer
         Dim Colorrr As Color
@@ -90,7 +90,7 @@ Public Class frmEditLabel
 
         ' Flip and splined text only matter for line layers. On other layers the boxes stay
         ' unchecked, so aplicar writes False for both.
-        If frmMapa(indice).ptema(indicedomomento).pTema.Symbol.SymbolType = SymbolTypeConstants.moLineSymbol Then
+        If mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Symbol.SymbolType = SymbolTypeConstants.moLineSymbol Then
             Me.CheckBoxFlip.Visible = True
             Me.CheckBoxSplined.Visible = True
 
@@ -343,11 +343,11 @@ Public Class frmEditLabel
 
         labels.Field = Me.CampoSelecionado
 
-        frmMapa(indice).ptema(indicedomomento).pTema.Renderer = labels
-        frmMapa(indice).ptema(indicedomomento).pfoonte = rtbFont.Font
+        mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Renderer = labels
+        mdlGlobal.frmMapa(indice).ptema(indicedomomento).pfoonte = rtbFont.Font
 
-        Arquivo.salvarsimnao = True
-        frmMapa(indice).habilitaSalvar()
+        mdlGlobal.Arquivo.salvarsimnao = True
+        mdlGlobal.frmMapa(indice).habilitaSalvar()
 
     End Sub
 
@@ -355,7 +355,7 @@ Public Class frmEditLabel
         aplicar()
 
         ' Only Apply redraws the map here; OK just closes the form.
-        frmMapa(indice).Map1.CtlRefresh()
+        mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
 
     End Sub
 

@@ -62,7 +62,7 @@ Public Class frmEscala
 		' contaload stays 0 while the check box is set from the layer, so CheckedChanged does not
 		' enable Apply during load.
 		contaload = 0
-		If frmMapa(indice).ptema(indicedomomento).blnTemaE = True Then
+		If mdlGlobal.frmMapa(indice).ptema(indicedomomento).blnTemaE = True Then
 			CheckBoxDisplay.Checked = True
 		Else
 			CheckBoxDisplay.Checked = False
@@ -107,18 +107,18 @@ Public Class frmEscala
 		EscalaMax = CStr(ComboBox2.Text)
 
 		'seta as escalas
-		frmMapa(indice).ptema(indicedomomento).EscalaMin = EscalaMin
-		frmMapa(indice).ptema(indicedomomento).EscalaMax = EscalaMax
+		mdlGlobal.frmMapa(indice).ptema(indicedomomento).EscalaMin = EscalaMin
+		mdlGlobal.frmMapa(indice).ptema(indicedomomento).EscalaMax = EscalaMax
 		'seta se esta ativado ou nao
-		frmMapa(indice).ptema(indicedomomento).blnTemaE = CheckBoxDisplay.Checked
+		mdlGlobal.frmMapa(indice).ptema(indicedomomento).blnTemaE = CheckBoxDisplay.Checked
 
 
-		frmMapa(indice).Map1.CtlRefresh()
-		frmMapa(indice).Legenda1.iniciar2()
+		mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
+		mdlGlobal.frmMapa(indice).Legenda1.iniciar2()
 
-		frmMapa(indice).checarActive()
-		Arquivo.salvarsimnao = True
-		frmMapa(indice).habilitaSalvar()
+		mdlGlobal.frmMapa(indice).checarActive()
+		mdlGlobal.Arquivo.salvarsimnao = True
+		mdlGlobal.frmMapa(indice).habilitaSalvar()
         Return True
 
 	End Function

@@ -23,8 +23,8 @@ Public Class frmExtents
         listExtents.Items.Clear()
         ' List position x is the arrayRect index; the selection and View handlers rely on this
         ' match. Only the first controleEnvolvente entries are listed.
-        For x As Integer = 0 To frmMapa(indice).controleEnvolvente - 1
-            listExtents.Items.Add(frmMapa(indice).arrayRect(x).nome)
+        For x As Integer = 0 To mdlGlobal.frmMapa(indice).controleEnvolvente - 1
+            listExtents.Items.Add(mdlGlobal.frmMapa(indice).arrayRect(x).nome)
         Next
         If listExtents.Items.Count > 0 Then
             ' Setting the selection raises SelectedIndexChanged, which fills the coordinate boxes.
@@ -45,7 +45,7 @@ Public Class frmExtents
 
 
     Private Sub btRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRemove.Click
-        frmMapa(indice).rearranjarExtents(listExtents.SelectedIndex)
+        mdlGlobal.frmMapa(indice).rearranjarExtents(listExtents.SelectedIndex)
         ' Rebuilding restores the position-to-index match after removal and reselects the first
         ' entry.
         atualizaListExtents()
@@ -60,15 +60,15 @@ Public Class frmExtents
         ' Items.Clear raises this event with index -1, which would otherwise read arrayRect(-1).
         If listExtents.SelectedIndex < 0 Then Exit Sub
         ' Two decimals, e.g. 45.678 shows as "45.68".
-        txtTop.Text = Format(frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Top, "##0.00")
-        txtBottom.Text = Format(frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Bottom, "##0.00")
-        txtLeft.Text = Format(frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Left, "##0.00")
-        txtRight.Text = Format(frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Right, "##0.00")
+        txtTop.Text = Format(mdlGlobal.frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Top, "##0.00")
+        txtBottom.Text = Format(mdlGlobal.frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Bottom, "##0.00")
+        txtLeft.Text = Format(mdlGlobal.frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Left, "##0.00")
+        txtRight.Text = Format(mdlGlobal.frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect.Right, "##0.00")
     End Sub
 
     Private Sub btVisualizare_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btVisualizare.Click
-        frmMapa(indice).Redoview()
-        frmMapa(indice).Map1.Extent = frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect
+        mdlGlobal.frmMapa(indice).Redoview()
+        mdlGlobal.frmMapa(indice).Map1.Extent = mdlGlobal.frmMapa(indice).arrayRect(listExtents.SelectedIndex).rect
     End Sub
     Public Sub traduz()
         Dim t As Traducao = New Traducao(37)

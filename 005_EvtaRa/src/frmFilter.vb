@@ -155,6 +155,40 @@ Public Class frmFilter
 
     End Sub
 
+    ''' <summary>
+    ''' Show Values: lists the distinct values of the selected field in ListBoxValues and keeps the
+    ''' field's type code for quoting. A layer of 10000 records or more asks first (msg(5)), and
+    ''' at most 32767 values are listed (msg(6)).
+    ''' </summary>
+    Private Sub ButtonValues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Me.ListBoxFields.SelectedIndex < 0 Then Exit Sub
+        If Me.record.Count >= 10000 Then
+            If MsgBox(Me.msg(5), MsgBoxStyle.YesNo + MsgBoxStyle.Question, Me.msg(0)) = MsgBoxResult.No Then Exit Sub
+        End If
+        Dim valores As New MapObjectsLT2.Strings
+        Try
+            Me.tipodocampo = Me.record.TableDesc.FieldType(Me.ListBoxFields.SelectedIndex)
+            Me.record.MoveFirst()
+            Do While Not Me.record.EOF
+                valores.Add(Me.record.Fields(CStr(Me.ListBoxFields.SelectedItem)).ValueAsString)
+                Me.record.MoveNext()
+            Loop
+        Catch erro As Exception
+            MsgBox(Me.msg(18), MsgBoxStyle.Critical, Me.msg(0))
+            Exit Sub
+        End Try
+        Dim n As Integer = valores.Count
+        If n > 32767 Then
+            MsgBox(Me.msg(6), MsgBoxStyle.Exclamation, Me.msg(0))
+            n = 32767
+        End If
+        Me.ListBoxValues.Items.Clear()
+        Dim i As Integer
+        For i = 0 To n - 1
+            Me.ListBoxValues.Items.Add(valores.Item(i))
+        Next
+    End Sub
+
     Private Sub ButtonCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
         Me.ok = False
         Me.Close()

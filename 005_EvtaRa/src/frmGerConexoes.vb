@@ -54,11 +54,11 @@ Public Class frmGerConexoes
 
         For y = 0 To contamapa - 1
 
-            For z = 0 To frmMapa(y).Map1.Layers.Count - 1
+            For z = 0 To mdlGlobal.frmMapa(y).Map1.Layers.Count - 1
 
 
                 ' Any layer of any open map with the same Path blocks the edit.
-                If pconexao(x).Path = frmMapa(y).ptema(z).Path Then
+                If pconexao(x).Path = mdlGlobal.frmMapa(y).ptema(z).Path Then
                     MsgBox(msg(1), 48, msg(0))
                     Exit Sub
                 End If
@@ -98,7 +98,7 @@ Public Class frmGerConexoes
             End If
         Next
         pconexao(e.Item).Name = e.Label
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         iniciar()
         ButtonRemove.Enabled = False
         ButtonRename.Enabled = False
@@ -115,10 +115,10 @@ Public Class frmGerConexoes
 
         For y = 0 To contamapa - 1
 
-            For z = 0 To frmMapa(y).Map1.Layers.Count - 1
+            For z = 0 To mdlGlobal.frmMapa(y).Map1.Layers.Count - 1
 
 
-                If pconexao(x).Path = frmMapa(y).ptema(z).Path Then
+                If pconexao(x).Path = mdlGlobal.frmMapa(y).ptema(z).Path Then
                     MsgBox(msg(3), 48, msg(0))
                     Exit Sub
                 End If

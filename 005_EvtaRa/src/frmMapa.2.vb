@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports Interop.MapObjectsLT2
 Imports System.Runtime.InteropServices
 Imports System.Drawing.Imaging
 Imports System.Drawing.Printing

@@ -55,7 +55,7 @@ Partial Public Class frmMapa
                         Map1.Extent = ExtRect
                         ' Any change to the view or drawings marks the workspace as unsaved and
                         ' enables Save Workspace.
-                        Arquivo.salvarsimnao = True
+                        mdlGlobal.Arquivo.salvarsimnao = True
                         frmPrincipal.mnbSaveWorkspace.Enabled = True
                     End If
                     'ZOOM OUT
@@ -78,7 +78,7 @@ Partial Public Class frmMapa
                         ExtAtual.Top = (ExtRect.Top()) + altura
                         ExtAtual.Bottom = (ExtRect.Top() + ExtRect.Height()) - altura
                         Map1.Extent = ExtAtual
-                        Arquivo.salvarsimnao = True
+                        mdlGlobal.Arquivo.salvarsimnao = True
                         frmPrincipal.mnbSaveWorkspace.Enabled = True
                     End If
                     ExtAtual = Nothing
@@ -157,7 +157,7 @@ Partial Public Class frmMapa
                                         Map1.Extent = shpzoom.Extent
                                     End If
                                     naopiscar = False
-                                    Arquivo.salvarsimnao = True
+                                    mdlGlobal.Arquivo.salvarsimnao = True
                                     frmPrincipal.mnbSaveWorkspace.Enabled = True
 
                                 End If
@@ -198,7 +198,7 @@ Partial Public Class frmMapa
                     frmPrincipal.StatusBarPanel3.ToolTipText = frmPrincipal.StatusBarPanel3.Text
                     Call habilitarClears()
                     Map1.CtlRefresh()
-                    Arquivo.salvarsimnao = True
+                    mdlGlobal.Arquivo.salvarsimnao = True
                     frmPrincipal.mnbSaveWorkspace.Enabled = True
 
                     'DESENHAR RETANGULO
@@ -211,7 +211,7 @@ Partial Public Class frmMapa
                         controler = controler + 1
                         Map1.RefreshLayer(0)
                         Call habilitarClears()
-                        Arquivo.salvarsimnao = True
+                        mdlGlobal.Arquivo.salvarsimnao = True
                         frmPrincipal.mnbSaveWorkspace.Enabled = True
                     Else
                         MsgBox(msg(10))
@@ -224,7 +224,7 @@ Partial Public Class frmMapa
                         controlee = controlee + 1
                         Map1.RefreshLayer(0)
                         Call habilitarClears()
-                        Arquivo.salvarsimnao = True
+                        mdlGlobal.Arquivo.salvarsimnao = True
                         frmPrincipal.mnbSaveWorkspace.Enabled = True
                     Else
                         MsgBox(msg(11))
@@ -237,7 +237,7 @@ Partial Public Class frmMapa
                         controlel = controlel + 1
                         Map1.RefreshLayer(0)
                         Call habilitarClears()
-                        Arquivo.salvarsimnao = True
+                        mdlGlobal.Arquivo.salvarsimnao = True
                         frmPrincipal.mnbSaveWorkspace.Enabled = True
                     Else
                         MsgBox(msg(12))
@@ -264,7 +264,7 @@ Partial Public Class frmMapa
                             controlet = controlet + 1
                             Map1.RefreshLayer(0)
                             Call habilitarClears()
-                            Arquivo.salvarsimnao = True
+                            mdlGlobal.Arquivo.salvarsimnao = True
                             frmPrincipal.mnbSaveWorkspace.Enabled = True
                         End If
                     Else
@@ -283,7 +283,7 @@ Partial Public Class frmMapa
                     frmPrincipal.StatusBarPanel5.ToolTipText = frmPrincipal.StatusBarPanel5.Text
                     Call habilitarClears()
                     Map1.CtlRefresh()
-                    Arquivo.salvarsimnao = True
+                    mdlGlobal.Arquivo.salvarsimnao = True
                     frmPrincipal.mnbSaveWorkspace.Enabled = True
 
                     'Colocar Marca
@@ -310,7 +310,7 @@ Partial Public Class frmMapa
                             controlep = controlep + 1
                             Map1.RefreshLayer(0)
                             Call habilitarClears()
-                            Arquivo.salvarsimnao = True
+                            mdlGlobal.Arquivo.salvarsimnao = True
                             frmPrincipal.mnbSaveWorkspace.Enabled = True
                         End If
                     Else
@@ -407,7 +407,7 @@ Partial Public Class frmMapa
                                     ' in it.
                                     addAnn = True
                                     Map1.RefreshLayer(0)
-                                    Arquivo.salvarsimnao = True
+                                    mdlGlobal.Arquivo.salvarsimnao = True
                                     frmPrincipal.mnbSaveWorkspace.Enabled = True
 
                                 End If

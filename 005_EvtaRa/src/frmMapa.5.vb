@@ -55,7 +55,7 @@ Partial Public Class frmMapa
 
             Map1.Extent = Rect
             ' Any extent change marks the workspace as unsaved and enables saving.
-            Arquivo.salvarsimnao = True
+            mdlGlobal.Arquivo.salvarsimnao = True
             frmPrincipal.mnbSaveWorkspace.Enabled = True
         End If
         'FIM DAS ACOES DO MOUSE
@@ -370,13 +370,14 @@ Partial Public Class frmMapa
 
         'get device context for the bitmap
         dest = gr.GetHdc()
-        ' src is the bitmap's DC and is the BitBlt target; dest is the form's DC and is the
-        ' source.
+        ' While src is out, dc can't draw, so the form's client area is copied from the screen
+        ' through a second Graphics on the bitmap.
         src = dc.GetHdc()
 
         'draw the form's image to the bitmap
-        BitBlt(src, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, dest, 0, 0, _
-            &HCC0020)
+        Using shot As Graphics = Graphics.FromImage(printimage)
+            shot.CopyFromScreen(Me.PointToScreen(New System.Drawing.Point(0, 0)), New System.Drawing.Point(0, 0), Me.ClientRectangle.Size)
+        End Using
 
         ' Print_Form keeps a clone, so printimage can be disposed here.
         Print_Form = printimage.Clone
@@ -412,8 +413,9 @@ Partial Public Class frmMapa
         src = dc.GetHdc()
 
         'draw the form's image to the bitmap
-        BitBlt(src, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, dest, 0, 0, _
-            &HCC0020)
+        Using shot As Graphics = Graphics.FromImage(printimage)
+            shot.CopyFromScreen(Me.PointToScreen(New System.Drawing.Point(0, 0)), New System.Drawing.Point(0, 0), Me.ClientRectangle.Size)
+        End Using
 
         ' Captured before PrintDialog1 opens, so the dialog never appears in the image.
         Print_Form = printimage.Clone
@@ -505,7 +507,7 @@ Partial Public Class frmMapa
             mdlGlobal.frmMapa(indice).PanelMove.BackColor = frmProp.PictureBox2.BackColor
             mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
 
-            Arquivo.salvarsimnao = True
+            mdlGlobal.Arquivo.salvarsimnao = True
             frmPrincipal.mnbSaveWorkspace.Enabled = True
 
         End If
@@ -533,7 +535,7 @@ Partial Public Class frmMapa
             Legenda1.iniciar2()
         End If
 
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         frmPrincipal.mnbSaveWorkspace.Enabled = True
     End Sub
 
@@ -552,7 +554,7 @@ Partial Public Class frmMapa
             mnScale.Checked = True
             mnScaleCC.Checked = True
         End If
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         frmPrincipal.mnbSaveWorkspace.Enabled = True
 
     End Sub
@@ -653,7 +655,7 @@ Partial Public Class frmMapa
 
         If ext IsNot Nothing Then
             Map1.Extent = ext
-            Arquivo.salvarsimnao = True
+            mdlGlobal.Arquivo.salvarsimnao = True
             frmPrincipal.mnbSaveWorkspace.Enabled = True
         End If
 
@@ -701,7 +703,7 @@ Partial Public Class frmMapa
             Map1.Extent = ZoomRedo(contador)
 
             atualizaRedoUndo()
-            Arquivo.salvarsimnao = True
+            mdlGlobal.Arquivo.salvarsimnao = True
             frmPrincipal.mnbSaveWorkspace.Enabled = True
         End If
     End Sub
@@ -727,7 +729,7 @@ Partial Public Class frmMapa
         End If
         Map1.CtlRefresh()
         habilitarClears()
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         frmPrincipal.mnbSaveWorkspace.Enabled = True
     End Sub
 	
@@ -739,7 +741,7 @@ Partial Public Class frmMapa
         End If
         Map1.CtlRefresh()
         habilitarClears()
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         frmPrincipal.mnbSaveWorkspace.Enabled = True
     End Sub
 

@@ -165,7 +165,7 @@ Partial Public Class frmMapa
                 contazoomredo = contazoomredo + 1
             End If
             atualizaRedoUndo()
-            Arquivo.salvarsimnao = True
+            mdlGlobal.Arquivo.salvarsimnao = True
             frmPrincipal.mnbSaveWorkspace.Enabled = True
         End If
     End Sub
@@ -294,7 +294,7 @@ Partial Public Class frmMapa
             ' This line needs the active layer to have at least one field, and the first field
             ' becomes the default.
             frmPrincipal.cbCampoItem.ControlText = frmPrincipal.cbCampoItem.Items(0)
-            Map1.MousePointer = MapObjectsLT2.MousePointerConstants.moHelpPointer
+            Map1.MousePointer = MapObjectsLT2.MousePointerConstants.moArrowQuestion
             ' The map action is tracked by this exact string.
             strMapaAcao = "CLICK ANN"
         End If

@@ -171,7 +171,7 @@ Partial Public Class frmMapa
 
                         Map1.RefreshLayer(0)
                         ' Marks the workspace as changed and enables saving.
-                        Arquivo.salvarsimnao = True
+                        mdlGlobal.Arquivo.salvarsimnao = True
                         Me.frmPrincipal.mnbSaveWorkspace.Enabled = True
                     End If
                 End If

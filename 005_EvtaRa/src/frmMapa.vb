@@ -105,14 +105,14 @@ Partial Public Class frmMapa
     Public maximizado As Boolean = False
     Public contashape As Integer = 0
     Public indice As Integer
-    Private pontodown As Point
-    Private pontoup As Point
-    Private pontorelativodown As Point
-    Private pontorelativoup As Point
-    Private topleftdown As Point
-    Private topleftup As Point
-    Private diferenca As Point
-    Private relacao As Point
+    Private pontodown As System.Drawing.Point
+    Private pontoup As System.Drawing.Point
+    Private pontorelativodown As System.Drawing.Point
+    Private pontorelativoup As System.Drawing.Point
+    Private topleftdown As System.Drawing.Point
+    Private topleftup As System.Drawing.Point
+    Private diferenca As System.Drawing.Point
+    Private relacao As System.Drawing.Point
     Private medida As Double
     Private medidaraio As Double
     ''' <summary>
@@ -179,9 +179,9 @@ Partial Public Class frmMapa
 
     Private XX As Integer
     Private YY As Integer
-    Private XY As Point
+    Private XY As System.Drawing.Point
     Private posInicialPan As MapObjectsLT2.Point
-    Private posInicialScala As Point
+    Private posInicialScala As System.Drawing.Point
     Private DISTANCIA_MAXIMA As Double = 0.4  'Legenda
     Public MenuLegenda As Boolean = False      'Legenda
     ''' <summary>

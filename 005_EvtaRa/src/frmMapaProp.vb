@@ -30,7 +30,7 @@ Public Class frmMapaProp
         ' state recorded at load. Updating checado afterwards keeps a later OK from toggling it
         ' back.
         If checado <> cbDisplayScale.Checked Then
-            frmMapa(indice).mnScale_Click(sender, e)
+            mdlGlobal.frmMapa(indice).mnScale_Click(sender, e)
             checado = cbDisplayScale.Checked
         End If
         ok = True
@@ -67,16 +67,16 @@ Public Class frmMapaProp
         b2 = Me.PictureBox2.BackColor.B
         ok = True
         ' Apply writes the colours to the map window at once and leaves the dialog open.
-        frmMapa(indice).Map1.BackColor = Me.PictureBox1.BackColor
-        frmMapa(indice).Escala.CtlBackColor = Me.PictureBox2.BackColor
-        frmMapa(indice).Escala2.CtlBackColor = Me.PictureBox2.BackColor
-        frmMapa(indice).PanelEscala.BackColor = Me.PictureBox2.BackColor
-        frmMapa(indice).PanelMove.BackColor = Me.PictureBox2.BackColor
+        mdlGlobal.frmMapa(indice).Map1.BackColor = Me.PictureBox1.BackColor
+        mdlGlobal.frmMapa(indice).Escala.CtlBackColor = Me.PictureBox2.BackColor
+        mdlGlobal.frmMapa(indice).Escala2.CtlBackColor = Me.PictureBox2.BackColor
+        mdlGlobal.frmMapa(indice).PanelEscala.BackColor = Me.PictureBox2.BackColor
+        mdlGlobal.frmMapa(indice).PanelMove.BackColor = Me.PictureBox2.BackColor
         If checado <> cbDisplayScale.Checked Then
-            frmMapa(indice).mnScale_Click(sender, e)
+            mdlGlobal.frmMapa(indice).mnScale_Click(sender, e)
             checado = cbDisplayScale.Checked
         End If
-        frmMapa(indice).Map1.CtlRefresh()
+        mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
     End Sub
 
     Private Sub btMapToScale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btMapToScale.Click
@@ -97,7 +97,7 @@ Public Class frmMapaProp
 
     Private Sub frmMapaProp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' indice must be set before the form is shown, since Load reads frmMapa(indice).
-        cbDisplayScale.Checked = frmMapa(indice).mnScale.Checked
+        cbDisplayScale.Checked = mdlGlobal.frmMapa(indice).mnScale.Checked
         checado = cbDisplayScale.Checked
         ' Load runs after the constructor's traduz, so the tab takes the translated title.
         tpMapArea.Text = Me.Text

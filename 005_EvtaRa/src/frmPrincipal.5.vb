@@ -179,7 +179,7 @@ Partial Public Class frmPrincipal
         Current = ActiveMdiChild
         ' The empty file name goes with the clipboard target. 1.0 is passed as the export scale
         ' factor.
-        Current.Map1.ExportMap(MapObjectsLT2.ExportMapConstants.miExportMapClipboard, "", 1.0#)
+        Current.Map1.ExportMap(MapObjectsLT2.ExportMapConstants.moExportClipboardEMF, "", 1.0#)
     End Sub
 
     Private Sub mnbExport_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnbExport.Activate
@@ -253,7 +253,7 @@ Partial Public Class frmPrincipal
             ' Saves the map's own pointer so it can be put back after the hourglass. Otherwise the
             ' active tool's cursor would be lost.
             Dim manter As Integer = Current.Map1.MousePointer
-            Current.Map1.MousePointer = MapObjectsLT2.MousePointerConstants.miHourglass
+            Current.Map1.MousePointer = MapObjectsLT2.MousePointerConstants.moHourglass
             Current.Cursor = Cursors.WaitCursor
             Dim cont As Integer
             If sel.duplo Then

@@ -23,12 +23,12 @@ Partial Public Class frmPrincipal
 		For i = 0 To contamapa - 1
 			' ptema must hold an entry for every layer, since it is indexed up to Layers.Count -
 			' 1.
-			For j As Integer = 0 To frmMapa(i).Map1.Layers.Count - 1
+			For j As Integer = 0 To mdlGlobal.frmMapa(i).Map1.Layers.Count - 1
 				' FiguraEscala is disposed together with Figura and only when Figura is set, so
 				' both are expected to be set together.
-				If Not frmMapa(i).ptema(j).Figura Is Nothing Then
-					frmMapa(i).ptema(j).Figura.Dispose()
-					frmMapa(i).ptema(j).FiguraEscala.Dispose()
+				If Not mdlGlobal.frmMapa(i).ptema(j).Figura Is Nothing Then
+					mdlGlobal.frmMapa(i).ptema(j).Figura.Dispose()
+					mdlGlobal.frmMapa(i).ptema(j).FiguraEscala.Dispose()
 				End If
 			Next j
 		Next i
@@ -75,7 +75,7 @@ Partial Public Class frmPrincipal
 
         If versao = 2 Then MsgBox(msg(10))
         '####################################################################################################################
-        If Arquivo.status = 0 Then 'Mapa não salvo anteriormente
+        If mdlGlobal.Arquivo.status = 0 Then 'Mapa não salvo anteriormente
             dlgSaveGeoWorkspace.FileName = msg(11)
             If dlgSaveGeoWorkspace.ShowDialog = DialogResult.OK Then
                 Dim extension As Object
@@ -100,35 +100,35 @@ Partial Public Class frmPrincipal
 
                 Me.Cursor = Cursors.WaitCursor
 
-                Arquivo.nomeArquivo = nomeArq
-                Arquivo.path = diretorio
+                mdlGlobal.Arquivo.nomeArquivo = nomeArq
+                mdlGlobal.Arquivo.path = diretorio
 
                 'guardar o zoom do mapa corrente
                 If ActiveMdiChild.Name = "frmMapa" Then
                     Current = CType(ActiveMdiChild, frmMapa)
-                    Arquivo.zoom = Current.Map1.Extent
-                    Arquivo.Mapa_Corrente = Current.indice
+                    mdlGlobal.Arquivo.zoom = Current.Map1.Extent
+                    mdlGlobal.Arquivo.Mapa_Corrente = Current.indice
                 Else
                     CurrentDados = CType(ActiveMdiChild, frmDados)
                     ' Data windows are stored as their theme index plus 100, so data theme 3 is
                     ' saved as 103. On open, a value below 100 is read as a map index and anything
                     ' else as a data window.
-                    Arquivo.Mapa_Corrente = CurrentDados.indiceTemaGeral + 100
+                    mdlGlobal.Arquivo.Mapa_Corrente = CurrentDados.indiceTemaGeral + 100
                 End If
 
-                Arquivo.Estado = WindowState
-                Arquivo.Largura = Width
-                Arquivo.Altura = Height
-                Arquivo.X = Left
-                Arquivo.Y = Top
+                mdlGlobal.Arquivo.Estado = WindowState
+                mdlGlobal.Arquivo.Largura = Width
+                mdlGlobal.Arquivo.Altura = Height
+                mdlGlobal.Arquivo.X = Left
+                mdlGlobal.Arquivo.Y = Top
                 ' This is the toolbar layout that atualizaraparencia restores with SetLayout when
                 ' the workspace is opened.
-                Arquivo.layoutToolbar = SandBarManager1.GetLayout(True) 'gravar a posicao da toobar menuScrll
+                mdlGlobal.Arquivo.layoutToolbar = SandBarManager1.GetLayout(True) 'gravar a posicao da toobar menuScrll
 
-                Arquivo.gravarArquivo(diretorio, True, nomeArq)
+                mdlGlobal.Arquivo.gravarArquivo(diretorio, True, nomeArq)
                 ' From now on a plain Save writes to this path and name directly.
-                Arquivo.status = 1
-                Arquivo.salvarsimnao = False
+                mdlGlobal.Arquivo.status = 1
+                mdlGlobal.Arquivo.salvarsimnao = False
 
                 ' The save button stays disabled until an edit sets salvarsimnao again and
                 ' re-enables it.
@@ -146,30 +146,30 @@ Partial Public Class frmPrincipal
             Dim arquivo1 As String
             Dim diretorio1 As String
 
-            diretorio1 = Arquivo.path
-            arquivo1 = Arquivo.nomeArquivo
+            diretorio1 = mdlGlobal.Arquivo.path
+            arquivo1 = mdlGlobal.Arquivo.nomeArquivo
 
             Me.Cursor = Cursors.WaitCursor
 
             'guardar o zoom do mapa corrente
             If ActiveMdiChild.Name = "frmMapa" Then
                 Current = CType(ActiveMdiChild, frmMapa)
-                Arquivo.zoom = Current.Map1.Extent
-                Arquivo.Mapa_Corrente = Current.indice
+                mdlGlobal.Arquivo.zoom = Current.Map1.Extent
+                mdlGlobal.Arquivo.Mapa_Corrente = Current.indice
             Else
                 CurrentDados = CType(ActiveMdiChild, frmDados)
-                Arquivo.Mapa_Corrente = CurrentDados.indiceTemaGeral + 100
+                mdlGlobal.Arquivo.Mapa_Corrente = CurrentDados.indiceTemaGeral + 100
             End If
 
-            Arquivo.Estado = WindowState
-            Arquivo.Largura = Width
-            Arquivo.Altura = Height
-            Arquivo.X = Left
-            Arquivo.Y = Top
-            Arquivo.layoutToolbar = SandBarManager1.GetLayout(True) 'gravar a posicao da toobar menuScroll
+            mdlGlobal.Arquivo.Estado = WindowState
+            mdlGlobal.Arquivo.Largura = Width
+            mdlGlobal.Arquivo.Altura = Height
+            mdlGlobal.Arquivo.X = Left
+            mdlGlobal.Arquivo.Y = Top
+            mdlGlobal.Arquivo.layoutToolbar = SandBarManager1.GetLayout(True) 'gravar a posicao da toobar menuScroll
 
-            Arquivo.gravarArquivo(diretorio1, True, arquivo1)
-            Arquivo.salvarsimnao = False
+            mdlGlobal.Arquivo.gravarArquivo(diretorio1, True, arquivo1)
+            mdlGlobal.Arquivo.salvarsimnao = False
 
 
             mnbSaveWorkspace.Enabled = False
@@ -212,7 +212,7 @@ Partial Public Class frmPrincipal
 
             ' Unsaved changes are offered for saving first. Cancel aborts the open, and Yes aborts
             ' it too if the save dialog is dismissed.
-            If Arquivo.salvarsimnao Then 'perguntar sobre salvar mapa corrente
+            If mdlGlobal.Arquivo.salvarsimnao Then 'perguntar sobre salvar mapa corrente
                 Select Case MsgBox(msg(15), vbYesNoCancel)
                     Case MsgBoxResult.Cancel
                         Exit Sub
@@ -229,30 +229,30 @@ Partial Public Class frmPrincipal
             ' loaded into the globals.
             zerar()
             Me.Refresh()
-            Arquivo = New Arquivo(Me, diretorio, nomeArq)
-            If Arquivo.ok Then
+            mdlGlobal.Arquivo = New Arquivo(Me, diretorio, nomeArq)
+            If mdlGlobal.Arquivo.ok Then
                 atualizaraparencia()
                 Me.SuspendLayout()
                 ' Each map window's WindowState is recorded before Show, and only the current
                 ' map's state is applied again afterwards.
                 ReDim tamanho(contamapa - 1)
                 For i = 0 To contamapa - 1
-                    tamanho(i) = frmMapa(i).WindowState
-                    frmMapa(i).Show()
-                    frmMapa(i).Legenda1.iniciar2()
+                    tamanho(i) = mdlGlobal.frmMapa(i).WindowState
+                    mdlGlobal.frmMapa(i).Show()
+                    mdlGlobal.frmMapa(i).Legenda1.iniciar2()
                 Next i
                 Me.ResumeLayout()
                 Me.Refresh()
                 ' Below 100 this is a map index. Otherwise 100 is subtracted and the data window
                 ' with that theme index is activated; if none matches, none is activated.
-                If Arquivo.Mapa_Corrente < 100 Then
-                    frmMapa(Arquivo.Mapa_Corrente).WindowState = tamanho(Arquivo.Mapa_Corrente)
-                    frmMapa(Arquivo.Mapa_Corrente).Activate()
-                    frmMapa(Arquivo.Mapa_Corrente).ativacao()
+                If mdlGlobal.Arquivo.Mapa_Corrente < 100 Then
+                    mdlGlobal.frmMapa(mdlGlobal.Arquivo.Mapa_Corrente).WindowState = tamanho(mdlGlobal.Arquivo.Mapa_Corrente)
+                    mdlGlobal.frmMapa(mdlGlobal.Arquivo.Mapa_Corrente).Activate()
+                    mdlGlobal.frmMapa(mdlGlobal.Arquivo.Mapa_Corrente).ativacao()
                 Else
                     For i = 0 To pDados.Count - 1
                         CurrentDados = pDados.Item(i)
-                        If CurrentDados.indiceTemaGeral = Arquivo.Mapa_Corrente - 100 Then
+                        If CurrentDados.indiceTemaGeral = mdlGlobal.Arquivo.Mapa_Corrente - 100 Then
                             CurrentDados.Activate()
                             CurrentDados.refreshStatus()
                         End If
@@ -272,21 +272,21 @@ Partial Public Class frmPrincipal
                     End If
                 End If
 
-                Arquivo.salvarsimnao = False
+                mdlGlobal.Arquivo.salvarsimnao = False
                 Me.Cursor = Cursors.Default
             Else
 
                 ' Loading failed, so the viewer falls back to a fresh Arquivo with one new map
                 ' window at full extent.
                 primeiro = True
-                Arquivo = New Arquivo
+                mdlGlobal.Arquivo = New Arquivo
                 Me.ResumeLayout()
                 IniciarMapa()
-                frmMapa(contamapa - 1).Map1.Extent = frmMapa(contamapa - 1).Map1.FullExtent
-                frmMapa(contamapa - 1).Show()
+                mdlGlobal.frmMapa(contamapa - 1).Map1.Extent = mdlGlobal.frmMapa(contamapa - 1).Map1.FullExtent
+                mdlGlobal.frmMapa(contamapa - 1).Show()
 
                 Me.Text = msg(7)
-                Arquivo.salvarsimnao = False
+                mdlGlobal.Arquivo.salvarsimnao = False
                 Me.Cursor = Cursors.Default
             End If
 
@@ -301,14 +301,14 @@ Partial Public Class frmPrincipal
 		' Map windows are closed from the last slot down, and each slot is set to Nothing before
 		' the count drops to 0.
 		For i = contamapa - 1 To 0 Step - 1
-			For jhy = 0 To frmMapa(i).Map1.Layers.Count - 1
-				If Not frmMapa(i).ptema(jhy).Figura Is Nothing Then
-					frmMapa(i).ptema(jhy).Figura.Dispose()
-					frmMapa(i).ptema(jhy).FiguraEscala.Dispose()
+			For jhy = 0 To mdlGlobal.frmMapa(i).Map1.Layers.Count - 1
+				If Not mdlGlobal.frmMapa(i).ptema(jhy).Figura Is Nothing Then
+					mdlGlobal.frmMapa(i).ptema(jhy).Figura.Dispose()
+					mdlGlobal.frmMapa(i).ptema(jhy).FiguraEscala.Dispose()
 				End If
 			Next 
-			frmMapa(i).Close()
-			frmMapa(i) = Nothing
+			mdlGlobal.frmMapa(i).Close()
+			mdlGlobal.frmMapa(i) = Nothing
 		Next i
 		contamapa = 0
 		
@@ -340,12 +340,12 @@ Partial Public Class frmPrincipal
 	Private Sub atualizaraparencia()
 		'atualizar o privilia de acordo com o arquivo aberto
 		
-		Height = Arquivo.Altura
-		Width = Arquivo.Largura
-		Left = Arquivo.X
-		Top = Arquivo.Y
-		WindowState = Arquivo.Estado
-		SandBarManager1.SetLayout(Arquivo.layoutToolbar) 'reposicionar o menuScroll
+		Height = mdlGlobal.Arquivo.Altura
+		Width = mdlGlobal.Arquivo.Largura
+		Left = mdlGlobal.Arquivo.X
+		Top = mdlGlobal.Arquivo.Y
+		WindowState = mdlGlobal.Arquivo.Estado
+		SandBarManager1.SetLayout(mdlGlobal.Arquivo.layoutToolbar) 'reposicionar o menuScroll
 	End Sub
 	
 #End Region
@@ -359,7 +359,7 @@ Partial Public Class frmPrincipal
         'Definição de variáveis locais
 
         dlgSaveGeoWorkspace.FileName = nomeatual
-        dlgSaveGeoWorkspace.InitialDirectory = Arquivo.path
+        dlgSaveGeoWorkspace.InitialDirectory = mdlGlobal.Arquivo.path
 
         If versao = 2 Then MsgBox(msg(16))
 
@@ -377,32 +377,32 @@ Partial Public Class frmPrincipal
 
             Me.Cursor = Cursors.WaitCursor
 
-            Arquivo.nomeArquivo = nomeArq
-            Arquivo.path = diretorio
+            mdlGlobal.Arquivo.nomeArquivo = nomeArq
+            mdlGlobal.Arquivo.path = diretorio
 
 
             'guardar o zoom do mapa corrente
             If ActiveMdiChild.Name = "frmMapa" Then
                 Current = CType(ActiveMdiChild, frmMapa)
-                Arquivo.zoom = Current.Map1.Extent
-                Arquivo.Mapa_Corrente = Current.indice
+                mdlGlobal.Arquivo.zoom = Current.Map1.Extent
+                mdlGlobal.Arquivo.Mapa_Corrente = Current.indice
             Else
                 CurrentDados = CType(ActiveMdiChild, frmDados)
-                Arquivo.Mapa_Corrente = CurrentDados.indiceTemaGeral + 100
+                mdlGlobal.Arquivo.Mapa_Corrente = CurrentDados.indiceTemaGeral + 100
             End If
 
-            Arquivo.Estado = WindowState
-            Arquivo.Largura = Width
-            Arquivo.Altura = Height
-            Arquivo.X = Left
-            Arquivo.Y = Top
-            Arquivo.layoutToolbar = SandBarManager1.GetLayout(True) 'gravar a posicao da toobar menuScrll
+            mdlGlobal.Arquivo.Estado = WindowState
+            mdlGlobal.Arquivo.Largura = Width
+            mdlGlobal.Arquivo.Altura = Height
+            mdlGlobal.Arquivo.X = Left
+            mdlGlobal.Arquivo.Y = Top
+            mdlGlobal.Arquivo.layoutToolbar = SandBarManager1.GetLayout(True) 'gravar a posicao da toobar menuScrll
 
-            Arquivo.gravarArquivo(diretorio, True, nomeArq)
+            mdlGlobal.Arquivo.gravarArquivo(diretorio, True, nomeArq)
             Text = "EvtaRa - " & nomeArq
-            Arquivo.salvarsimnao = False
+            mdlGlobal.Arquivo.salvarsimnao = False
             ' Save As also moves later plain saves to the newly chosen location.
-            Arquivo.status = 1
+            mdlGlobal.Arquivo.status = 1
             Me.Cursor = Cursors.Default
         End If
 
@@ -419,9 +419,9 @@ Partial Public Class frmPrincipal
         If contamapa < 10 Then
             IniciarMapa()
             ' The window just created by IniciarMapa is taken to be in slot contamapa - 1.
-            frmMapa(contamapa - 1).Map1.Extent = frmMapa(contamapa - 1).Map1.FullExtent
-            frmMapa(contamapa - 1).Show()
-            Arquivo.salvarsimnao = True
+            mdlGlobal.frmMapa(contamapa - 1).Map1.Extent = mdlGlobal.frmMapa(contamapa - 1).Map1.FullExtent
+            mdlGlobal.frmMapa(contamapa - 1).Show()
+            mdlGlobal.Arquivo.salvarsimnao = True
             mnbSaveWorkspace.Enabled = True
         Else
             MsgBox(msg(18), vbExclamation, "EvtaRa")
@@ -466,7 +466,7 @@ Partial Public Class frmPrincipal
         mnbClose.Enabled = False 'close map
         mnbProperties.Enabled = False 'properties
         ' With no maps open there is nothing to save, so the dirty flag is cleared.
-        Arquivo.salvarsimnao = False
+        mdlGlobal.Arquivo.salvarsimnao = False
     End Sub
 	
 #End Region
@@ -503,18 +503,18 @@ Partial Public Class frmPrincipal
 
         ' The dialog depends on the theme kind: image properties for IMAGEM, the label editor for
         ' TEXTO, the thematic style for TEMATICO, and otherwise the symbol style.
-        If frmMapa(indice).ptema(indice1).Tipo <> "IMAGEM" Then
-            If frmMapa(indice).ptema(indice1).Tipoprivilia <> "TEXTO" Then
-                If frmMapa(indice).ptema(indice1).Tipoprivilia = "TEMATICO" Then
-                    With New frmStiloTematico(indice, frmMapa(indice).ptema(indice1).TipoTematico, indice1, frmMapa(indice).ptema(indice1).pTema.Renderer)
+        If mdlGlobal.frmMapa(indice).ptema(indice1).Tipo <> "IMAGEM" Then
+            If mdlGlobal.frmMapa(indice).ptema(indice1).Tipoprivilia <> "TEXTO" Then
+                If mdlGlobal.frmMapa(indice).ptema(indice1).Tipoprivilia = "TEMATICO" Then
+                    With New frmStiloTematico(indice, mdlGlobal.frmMapa(indice).ptema(indice1).TipoTematico, indice1, mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer)
                         .indice = indice
-                        .LabelCaption.Text = frmMapa(indice).ptema(indice1).NomeLegenda
+                        .LabelCaption.Text = mdlGlobal.frmMapa(indice).ptema(indice1).NomeLegenda
                         .ShowDialog()
                     End With
                 Else
-                    With New frmStilo(indice, "MAPA", frmMapa(indice).ptema(indice1).Tipoprivilia, indice1, frmMapa(indice).ptema(indice1).pTema.Symbol)
+                    With New frmStilo(indice, "MAPA", mdlGlobal.frmMapa(indice).ptema(indice1).Tipoprivilia, indice1, mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Symbol)
                         .indice = indice
-                        .LabelCaption.Text = frmMapa(indice).ptema(indice1).NomeLegenda
+                        .LabelCaption.Text = mdlGlobal.frmMapa(indice).ptema(indice1).NomeLegenda
                         .indicedomomento = indice1
                         .ShowDialog()
                     End With
@@ -528,39 +528,39 @@ Partial Public Class frmPrincipal
 
                 ' The map is redrawn only when the dialog reports ok.
                 If map_label.ok Then
-                    frmMapa(indice).Map1.CtlRefresh()
+                    mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
                 End If
             End If
         Else
             Dim imageprop As New frmImageProp
-            imageprop.Label1.Text = frmMapa(indice).ptema(indice1).pImagem.File
-            If frmMapa(indice).ptema(indice1).pImagem.Transparent Then
+            imageprop.Label1.Text = mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.File
+            If mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.Transparent Then
                 imageprop.CheckBox2.Checked = True
                 imageprop.Button4.Enabled = True
             Else
                 imageprop.CheckBox2.Checked = False
                 imageprop.Button4.Enabled = False
             End If
-            If frmMapa(indice).ptema(indice1).pImagem.UpdateWhileDrawing Then
+            If mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.UpdateWhileDrawing Then
                 imageprop.CheckBox1.Checked = True
             Else
                 imageprop.CheckBox1.Checked = False
             End If
             ' TransparentColor is an OLE color laid out as 0x00BBGGRR, so &HFF becomes red through
             ' FromOle.
-            Dim lCol As Integer = System.Convert.ToInt32(frmMapa(indice).ptema(indice1).pImagem.TransparentColor)
+            Dim lCol As Integer = System.Convert.ToInt32(mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.TransparentColor)
             imageprop.Button4.BackColor = ColorTranslator.FromOle(lCol)
             imageprop.indice = indice
             imageprop.indicedomomento = indice1
-            imageprop.lbTop.Text = (frmMapa(indice).ptema(indice1).pImagem.Extent.Top)
-            imageprop.lbRight.Text = (frmMapa(indice).ptema(indice1).pImagem.Extent.Right)
-            imageprop.lbLeft.Text = (frmMapa(indice).ptema(indice1).pImagem.Extent.Left)
-            imageprop.lbBottom.Text = (frmMapa(indice).ptema(indice1).pImagem.Extent.Bottom)
+            imageprop.lbTop.Text = (mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.Extent.Top)
+            imageprop.lbRight.Text = (mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.Extent.Right)
+            imageprop.lbLeft.Text = (mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.Extent.Left)
+            imageprop.lbBottom.Text = (mdlGlobal.frmMapa(indice).ptema(indice1).pImagem.Extent.Bottom)
 
             imageprop.ShowDialog()
 
             If imageprop.ok Then
-                frmMapa(indice).Map1.CtlRefresh()
+                mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
             End If
         End If
     End Sub
@@ -580,8 +580,8 @@ Partial Public Class frmPrincipal
             .indice = indice
             ' CLng rounds to the nearest integer, with halves going to even, so a scale of 2.5 is
             ' shown as 2.
-            .atualmin = CLng(frmMapa(indice).ptema(indice1).EscalaMin)
-            .atualmax = CLng(frmMapa(indice).ptema(indice1).EscalaMax)
+            .atualmin = CLng(mdlGlobal.frmMapa(indice).ptema(indice1).EscalaMin)
+            .atualmax = CLng(mdlGlobal.frmMapa(indice).ptema(indice1).EscalaMax)
             .Text = msg(19)
             .indicedomomento = indice1
             .ShowDialog()
@@ -600,37 +600,37 @@ Partial Public Class frmPrincipal
 
         indice = Current.indice
         indice1 = Current.TemaAtivo
-        If frmMapa(indice).ptema(indice1).blnLabel Then
-            frmMapa(indice).ptema(indice1).blnLabel = False
-            If frmMapa(indice).ptema(indice1).Tipoprivilia <> "NORMAL" Then
+        If mdlGlobal.frmMapa(indice).ptema(indice1).blnLabel Then
+            mdlGlobal.frmMapa(indice).ptema(indice1).blnLabel = False
+            If mdlGlobal.frmMapa(indice).ptema(indice1).Tipoprivilia <> "NORMAL" Then
                 Dim grupo As New MapObjectsLT2.GroupRenderer
-                grupo = frmMapa(indice).ptema(indice1).pTema.Renderer
+                grupo = mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer
                 ' Index 1 is removed on the assumption that the label renderer is the second entry
                 ' of the group, after the thematic renderer at 0, as appended by the branch below.
                 grupo.Remove(System.Convert.ToInt16(1))
-                frmMapa(indice).ptema(indice1).pTema.Renderer = grupo
+                mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer = grupo
                 grupo = Nothing
             Else
                 ' A plain theme carries the label placer as its whole renderer, so turning labels
                 ' off replaces it with a fresh, empty LabelPlacer.
-                frmMapa(indice).ptema(indice1).pTema.Renderer = New MapObjectsLT2.LabelPlacer
+                mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer = New MapObjectsLT2.LabelPlacer
             End If
         Else
-            frmMapa(indice).ptema(indice1).blnLabel = True
-            If frmMapa(indice).ptema(indice1).Tipoprivilia <> "NORMAL" Then
+            mdlGlobal.frmMapa(indice).ptema(indice1).blnLabel = True
+            If mdlGlobal.frmMapa(indice).ptema(indice1).Tipoprivilia <> "NORMAL" Then
                 Dim grupo As New MapObjectsLT2.GroupRenderer
-                grupo = frmMapa(indice).ptema(indice1).pTema.Renderer
-                grupo.Add(frmMapa(indice).ptema(indice1).pLabel)
-                frmMapa(indice).ptema(indice1).pTema.Renderer = grupo
+                grupo = mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer
+                grupo.Add(mdlGlobal.frmMapa(indice).ptema(indice1).pLabel)
+                mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer = grupo
                 grupo = Nothing
             Else
-                frmMapa(indice).ptema(indice1).pTema.Renderer = frmMapa(indice).ptema(indice1).pLabel
+                mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer = mdlGlobal.frmMapa(indice).ptema(indice1).pLabel
             End If
         End If
 
-        frmMapa(indice).habilitarActive()
-        frmMapa(indice).Map1.CtlRefresh()
-        Arquivo.salvarsimnao = True
+        mdlGlobal.frmMapa(indice).habilitarActive()
+        mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
+        mdlGlobal.Arquivo.salvarsimnao = True
         mnbSaveWorkspace.Enabled = True
     End Sub
 	
@@ -646,11 +646,11 @@ Partial Public Class frmPrincipal
 
         indice1 = Current.TemaAtivo
 
-        frmMapa(indice).Redoview()
+        mdlGlobal.frmMapa(indice).Redoview()
 
         ' The map extent is saved with the workspace, so zooming marks it as changed.
-        frmMapa(indice).Map1.Extent = frmMapa(indice).ptema(indice1).Rectangle
-        Arquivo.salvarsimnao = True
+        mdlGlobal.frmMapa(indice).Map1.Extent = mdlGlobal.frmMapa(indice).ptema(indice1).Rectangle
+        mdlGlobal.Arquivo.salvarsimnao = True
         mnbSaveWorkspace.Enabled = True
     End Sub
 	
@@ -666,19 +666,19 @@ Partial Public Class frmPrincipal
         indice = Current.indice
         indice1 = Current.TemaAtivo
 
-        If frmMapa(indice).ptema(indice1).blnTemaE Then
-            frmMapa(indice).ptema(indice1).blnTemaE = False
+        If mdlGlobal.frmMapa(indice).ptema(indice1).blnTemaE Then
+            mdlGlobal.frmMapa(indice).ptema(indice1).blnTemaE = False
         Else
-            frmMapa(indice).ptema(indice1).blnTemaE = True
+            mdlGlobal.frmMapa(indice).ptema(indice1).blnTemaE = True
         End If
 
         ' The legend is rebuilt so that it reflects the changed scale-dependent display.
-        frmMapa(indice).Legenda1.iniciar2()
+        mdlGlobal.frmMapa(indice).Legenda1.iniciar2()
 
-        frmMapa(indice).habilitarActive()
+        mdlGlobal.frmMapa(indice).habilitarActive()
 
-        frmMapa(indice).Map1.CtlRefresh()
-        Arquivo.salvarsimnao = True
+        mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
+        mdlGlobal.Arquivo.salvarsimnao = True
         mnbSaveWorkspace.Enabled = True
     End Sub
 	
@@ -699,21 +699,21 @@ Partial Public Class frmPrincipal
         indice2 = Current.IndiceLegendaAtivo
         ' vimdoiniciar stays True only while the Checked state is changed from code, and is reset
         ' before the redraw.
-        frmMapa(indice).Legenda1.vimdoiniciar = True
+        mdlGlobal.frmMapa(indice).Legenda1.vimdoiniciar = True
 
-        If frmMapa(indice).ptema(indice1).blnTema Then
-            frmMapa(indice).ptema(indice1).blnTema = False
-            frmMapa(indice).Legenda1.ListView1.Items(indice2).Checked = False
+        If mdlGlobal.frmMapa(indice).ptema(indice1).blnTema Then
+            mdlGlobal.frmMapa(indice).ptema(indice1).blnTema = False
+            mdlGlobal.frmMapa(indice).Legenda1.ListView1.Items(indice2).Checked = False
         Else
-            frmMapa(indice).ptema(indice1).blnTema = True
-            frmMapa(indice).Legenda1.ListView1.Items(indice2).Checked = True
+            mdlGlobal.frmMapa(indice).ptema(indice1).blnTema = True
+            mdlGlobal.frmMapa(indice).Legenda1.ListView1.Items(indice2).Checked = True
         End If
 
-        frmMapa(indice).habilitarActive()
+        mdlGlobal.frmMapa(indice).habilitarActive()
 
-        frmMapa(indice).Legenda1.vimdoiniciar = False
-        frmMapa(indice).Map1.CtlRefresh()
-        Arquivo.salvarsimnao = True
+        mdlGlobal.frmMapa(indice).Legenda1.vimdoiniciar = False
+        mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
+        mdlGlobal.Arquivo.salvarsimnao = True
         mnbSaveWorkspace.Enabled = True
     End Sub
 	
@@ -729,11 +729,11 @@ Partial Public Class frmPrincipal
         indice = Current.indice
         indice1 = Current.TemaAtivo
 
-        With New frmRenders(indice, indice1, frmMapa(indice).ptema(indice1).TipoTematico, frmMapa(indice).ptema(indice1).pTema.Renderer)
+        With New frmRenders(indice, indice1, mdlGlobal.frmMapa(indice).ptema(indice1).TipoTematico, mdlGlobal.frmMapa(indice).ptema(indice1).pTema.Renderer)
             ' This places the dialog 78 pixels below the bottom of the legend and 2 pixels to the
             ' right of its left edge.
-            .Top = frmMapa(indice).Legenda1.Top + frmMapa(indice).Legenda1.Height + 78
-            .Left = frmMapa(indice).Legenda1.Left + 2
+            .Top = mdlGlobal.frmMapa(indice).Legenda1.Top + mdlGlobal.frmMapa(indice).Legenda1.Height + 78
+            .Left = mdlGlobal.frmMapa(indice).Legenda1.Left + 2
             .ShowDialog()
         End With
     End Sub

@@ -80,25 +80,25 @@ Partial Public Class frmPrincipal
             indexTema = Current.TemaAtivo
             If indexTema >= 0 Then
                 ' The layer is cast to IMoMapLayer only for themes that are not IMAGEM.
-                If frmMapa(indexMapa).ptema(indexTema).Tipo <> "IMAGEM" Then
-                    janela.file = CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).File
-                    janela.nome = frmMapa(indexMapa).ptema(indexTema).NomeLegenda
-                    janela.tipoPrivilia = frmMapa(indexMapa).ptema(indexTema).Tipoprivilia
+                If mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipo <> "IMAGEM" Then
+                    janela.file = CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).File
+                    janela.nome = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda
+                    janela.tipoPrivilia = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia
                     ' Query themes also pass their query string. Text themes stop here, before the
                     ' window is added to pDados or the counter changes.
                     If janela.tipoPrivilia = "QUERY" Then
-                        janela.query = frmMapa(indexMapa).ptema(indexTema).StringQuery
+                        janela.query = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).StringQuery
                     ElseIf janela.tipoPrivilia = "TEXTO" Then
                         MsgBox(msg(30))
                         Exit Sub
                     End If
                     janela.MdiParent = Me
-                    janela.Text = frmMapa(indexMapa).ptema(indexTema).NomeLegenda
-                    janela.temaRelacionado = frmMapa(indexMapa).ptema(indexTema).NomeLegenda
-                    janela.pathRelacionado = frmMapa(indexMapa).ptema(indexTema).Path
+                    janela.Text = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda
+                    janela.temaRelacionado = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda
+                    janela.pathRelacionado = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Path
                     janela.indiceMapa = indexMapa
                     janela.indiceTema = indexTema
-                    janela.indiceTemaGeral = frmMapa(indexMapa).ptema(indexTema).indiceGeral
+                    janela.indiceTemaGeral = mdlGlobal.frmMapa(indexMapa).ptema(indexTema).indiceGeral
                     ' The window's indice is the counter value at the moment it is added, and the
                     ' counter rises by one for each window.
                     pDados.Add(janela)
@@ -218,11 +218,11 @@ Partial Public Class frmPrincipal
         Dim novariler As GroupRenderer
         Dim rendererT As ValueMapRenderer
         Dim label1 As LabelPlacer
-        If frmMapa(indexMapa).ptema(indexTema).Tipoprivilia = "QUERY" Then
+        If mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia = "QUERY" Then
             ' Query themes draw through a GroupRenderer whose first entry is a ValueMapRenderer
             ' and whose optional second entry is a LabelPlacer. The colour must go onto those
             ' renderer symbols, because the layer symbol alone would not change what is drawn.
-            renderer = CType(CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Renderer, MapObjectsLT2.GroupRenderer)
+            renderer = CType(CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Renderer, MapObjectsLT2.GroupRenderer)
             rendererT = CType(renderer.Renderer(0), MapObjectsLT2.ValueMapRenderer)
             ' A count of 2 means a label placer is present. It has to be carried into the rebuilt
             ' group, or the labels would be lost.
@@ -234,7 +234,7 @@ Partial Public Class frmPrincipal
             With symbol1
                 ' The changes go to the layer's own Symbol object, and the legend icons below are
                 ' rebuilt from that same symbol.
-                symbol1 = CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol
+                symbol1 = CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol
                 If btFill.Checked = True Then
                     ' RGB packs the colour as red + green*256 + blue*65536. For example,
                     ' RGB(0,128,0) = 32768, which is passed to MapObjects as a UInt32.
@@ -264,7 +264,7 @@ Partial Public Class frmPrincipal
                 If renderer.Count = 2 Then
                     novariler.Add(label1)
                 End If
-                CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Renderer = novariler
+                CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Renderer = novariler
 
                 renderer = Nothing
                 novariler = Nothing
@@ -276,13 +276,13 @@ Partial Public Class frmPrincipal
 
             symbol1 = New SymbolClass
             With symbol1
-                symbol1 = CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol
+                symbol1 = CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol
                 If btFill.Checked = True Then
                     CType(symbol1, IMoSymbol).Color = Convert.ToUInt32(RGB(r, g, b))
                 Else
                     ' Line symbols have no outline, so outline mode leaves a line theme's colour
                     ' unchanged. The legend is still rebuilt afterwards.
-                    If CType(CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol, IMoSymbol).SymbolType <> SymbolTypeConstants.moLineSymbol Then
+                    If CType(CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol, IMoSymbol).SymbolType <> SymbolTypeConstants.moLineSymbol Then
                         CType(symbol1, IMoSymbol).OutlineColor = Convert.ToUInt32(RGB(r, g, b))
                     End If
                 End If
@@ -292,16 +292,16 @@ Partial Public Class frmPrincipal
         ' The old normal and scaled legend images are disposed before both are rebuilt from the
         ' new symbol. TipoTematico here is the unqualified name, not the theme's own TipoTematico
         ' property.
-        frmMapa(indexMapa).ptema(indexTema).Figura.Dispose()
-        frmMapa(indexMapa).ptema(indexTema).FiguraEscala.Dispose()
-        frmMapa(indexMapa).ptema(indexTema).Figura = frmMapa(indexMapa).Legenda1.InsertIcone(symbol1, "NORMAL", TipoTematico, False)
-        frmMapa(indexMapa).ptema(indexTema).FiguraEscala = frmMapa(indexMapa).Legenda1.InsertIcone(symbol1, "NORMAL", TipoTematico, True)
-        frmMapa(indexMapa).Legenda1.iniciar2()
-        frmMapa(indexMapa).habilitarActive()
-        frmMapa(indexMapa).Map1.CtlRefresh()
+        mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Figura.Dispose()
+        mdlGlobal.frmMapa(indexMapa).ptema(indexTema).FiguraEscala.Dispose()
+        mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Figura = mdlGlobal.frmMapa(indexMapa).Legenda1.InsertIcone(symbol1, "NORMAL", TipoTematico, False)
+        mdlGlobal.frmMapa(indexMapa).ptema(indexTema).FiguraEscala = mdlGlobal.frmMapa(indexMapa).Legenda1.InsertIcone(symbol1, "NORMAL", TipoTematico, True)
+        mdlGlobal.frmMapa(indexMapa).Legenda1.iniciar2()
+        mdlGlobal.frmMapa(indexMapa).habilitarActive()
+        mdlGlobal.frmMapa(indexMapa).Map1.CtlRefresh()
 
         ' Marks the workspace as changed and enables Save.
-        Arquivo.salvarsimnao = True
+        mdlGlobal.Arquivo.salvarsimnao = True
         mnbSaveWorkspace.Enabled = True
     End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class frmPrincipal
             Current = ActiveMdiChild
             Dim indexMapa As Integer = Current.indice
             Dim indexTema As Integer = Current.TemaAtivo
-            frmMapa(indexMapa).guardaExtent()
+            mdlGlobal.frmMapa(indexMapa).guardaExtent()
         End If
     End Sub
 
@@ -401,7 +401,7 @@ Partial Public Class frmPrincipal
             Current = ActiveMdiChild
             Dim indexMapa As Integer = Current.indice
             Dim indexTema As Integer = Current.TemaAtivo
-            frmMapa(indexMapa).recuperaExtent(l)
+            mdlGlobal.frmMapa(indexMapa).recuperaExtent(l)
         End If
     End Sub
     Private Sub mnbExtents_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbExtents.Activate
@@ -409,7 +409,7 @@ Partial Public Class frmPrincipal
             Current = ActiveMdiChild
             Dim indexMapa As Integer = Current.indice
             Dim indexTema As Integer = Current.TemaAtivo
-            frmMapa(indexMapa).extents()
+            mdlGlobal.frmMapa(indexMapa).extents()
         End If
     End Sub
 
@@ -452,11 +452,11 @@ Partial Public Class frmPrincipal
         If btFill.Checked = True Then
             ' The stored colour is in OLE order, and FromOle turns it into the dialog's starting
             ' colour.
-            y = Convert.ToInt32(CType(CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol, IMoSymbol).Color)
+            y = Convert.ToInt32(CType(CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol, IMoSymbol).Color)
             teste = ColorTranslator.FromOle(y)
             cd.Color = teste
         Else
-            y = Convert.ToInt32(CType(CType(frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol, IMoSymbol).OutlineColor)
+            y = Convert.ToInt32(CType(CType(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, IMoMapLayer).Symbol, IMoSymbol).OutlineColor)
             teste = ColorTranslator.FromOle(y)
             cd.Color = teste
         End If
@@ -503,17 +503,17 @@ Partial Public Class frmPrincipal
         ' Each theme kind uses the constructor overload carrying the data it needs: query themes
         ' also pass their records, and range thematics pass TipoRange. DOT thematics and any other
         ' kind stop with msg(35) before an exporter exists.
-        Select Case frmMapa(indexMapa).ptema(indexTema).Tipoprivilia
+        Select Case mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia
             Case "NORMAL"
-                exporta = New expGoogle(frmMapa(indexMapa).ptema(indexTema).NomeLegenda, frmMapa(indexMapa).ptema(indexTema).pTema, frmMapa(indexMapa).ptema(indexTema).Tipoprivilia)
+                exporta = New expGoogle(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia)
             Case "QUERY"
-                exporta = New expGoogle(frmMapa(indexMapa).ptema(indexTema).NomeLegenda, frmMapa(indexMapa).ptema(indexTema).pTema, frmMapa(indexMapa).ptema(indexTema).Tipoprivilia, frmMapa(indexMapa).ptema(indexTema).RecordsQuery)
+                exporta = New expGoogle(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).RecordsQuery)
             Case "TEMATICO"
-                Select Case frmMapa(indexMapa).ptema(indexTema).TipoTematico
+                Select Case mdlGlobal.frmMapa(indexMapa).ptema(indexTema).TipoTematico
                     Case "UNIQUE"
-                        exporta = New expGoogle(frmMapa(indexMapa).ptema(indexTema).NomeLegenda, frmMapa(indexMapa).ptema(indexTema).pTema, frmMapa(indexMapa).ptema(indexTema).Tipoprivilia, frmMapa(indexMapa).ptema(indexTema).TipoTematico)
+                        exporta = New expGoogle(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).TipoTematico)
                     Case "RANGE"
-                        exporta = New expGoogle(frmMapa(indexMapa).ptema(indexTema).NomeLegenda, frmMapa(indexMapa).ptema(indexTema).pTema, frmMapa(indexMapa).ptema(indexTema).Tipoprivilia, frmMapa(indexMapa).ptema(indexTema).TipoTematico, frmMapa(indexMapa).ptema(indexTema).TipoRange)
+                        exporta = New expGoogle(mdlGlobal.frmMapa(indexMapa).ptema(indexTema).NomeLegenda, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).pTema, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).Tipoprivilia, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).TipoTematico, mdlGlobal.frmMapa(indexMapa).ptema(indexTema).TipoRange)
                     Case "DOT"
                         MsgBox(msg(35))
                         Exit Sub

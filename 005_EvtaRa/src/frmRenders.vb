@@ -31,9 +31,9 @@ Partial Public Class frmRenders
 
 #Region "rotinas"
     Private Sub frmRenders_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        frmMapa(indice).Cursor = Cursors.WaitCursor
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
         Me.Visible = False
-        Me.Text = frmMapa(indice).ptema(indicedomomento).NomeLegenda
+        Me.Text = mdlGlobal.frmMapa(indice).ptema(indicedomomento).NomeLegenda
         lv.Items.Clear()
         il.Images.Clear()
         If tipos = "UNIQUE" Then
@@ -56,7 +56,7 @@ Partial Public Class frmRenders
             Dim stat As MapObjectsLT2.Statistics
             Dim Bit As Bitmap
             Dim valor As Double
-            stat = frmMapa(indice).ptema(indicedomomento).pTema.Records.CalculateStatistics(range.Field)
+            stat = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Records.CalculateStatistics(range.Field)
             lv.Columns.Item(0).Text = range.Field
             ' N breaks give N+1 classes, so the loop runs through BreakCount inclusive and reads
             ' symbols 0 to BreakCount.
@@ -96,7 +96,7 @@ Partial Public Class frmRenders
         End If
         Me.Height = x
         Me.Visible = True
-        frmMapa(indice).Cursor = Cursors.Default
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btClose.Click

@@ -37,7 +37,7 @@ Partial Public Class frmStilo
         'j'a activo que o valor passado n~ao é o icon index do treecontrol
         'j'a vem tranformado
 
-        frmMapa(indice).Cursor = Cursors.WaitCursor
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
 
 
 
@@ -52,9 +52,9 @@ Partial Public Class frmStilo
                 If TipoPrivilia = "QUERY" Then
                     CheckBoxDraw.Visible = False
                     TabPage3.Visible = True
-                    txtString.Text = frmMapa(indice).ptema(IndiceDoMomento).StringQuery
+                    txtString.Text = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).StringQuery
                     ' fraseAtual keeps the text as loaded, apart from the editable box.
-                    fraseAtual = frmMapa(indice).ptema(IndiceDoMomento).StringQuery
+                    fraseAtual = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).StringQuery
                 Else
                     'raster
 
@@ -83,7 +83,7 @@ Partial Public Class frmStilo
                     simbolo.OutlineColor = Symbol.OutlineColor
                 End If
 
-                With frmMapa(indice).ptema(IndiceDoMomento).pLabel
+                With mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pLabel
                     ' A new placer is filled property by property from the layer's placer,
                     ' including each field of the default text symbol.
                     label = New MapObjectsLT2.LabelPlacerClass
@@ -107,7 +107,7 @@ Partial Public Class frmStilo
                 End With
 
                 tipodeletra = New stdole.StdFont
-                tipodeletra = frmMapa(indice).ptema(IndiceDoMomento).pFont
+                tipodeletra = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pFont
 
                 ' Each case hides the group boxes of the other symbol types. The text group box is
                 ' hidden in all three cases.

@@ -60,7 +60,7 @@ Partial Public Class frmStilo
         ButtonMask.BackColor = colorconvert
 
 
-        If frmMapa(indice).ptema(indicedomomento).blnLabel Then
+        If mdlGlobal.frmMapa(indice).ptema(indicedomomento).blnLabel Then
             CheckBoxDisplay.Checked = True
         Else
             CheckBoxDisplay.Checked = False
@@ -85,7 +85,7 @@ Partial Public Class frmStilo
             nudSize.Enabled = False
         End If
 
-        With frmMapa(indice).ptema(indicedomomento).pTema.Records
+        With mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Records
 
             TempTablDesc = .TableDesc
             FieldsCount = TempTablDesc.FieldCount
@@ -234,7 +234,7 @@ Partial Public Class frmStilo
         pborda.Visible = False
         mapsample.CtlRefresh()
         MapText.CtlRefresh()
-        frmMapa(indice).Cursor = Cursors.Default
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
     End Sub
 
 

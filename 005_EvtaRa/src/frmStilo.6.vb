@@ -10,14 +10,14 @@ Partial Public Class frmStilo
         Dim teste As Boolean = True
         Dim ind As Integer = indice
         Dim ato As Integer = indicedomomento
-        frmMapa(indice).Cursor = Cursors.WaitCursor
-        Dim Tipoprivilia As String = frmMapa(ind).ptema(ato).Tipoprivilia
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
+        Dim Tipoprivilia As String = mdlGlobal.frmMapa(ind).ptema(ato).Tipoprivilia
         If Me.Text = msg(1) Then
             If Tipoprivilia = "NORMAL" Then
                 simbolofinal = New MapObjectsLT2.Symbol
                 ' The New object is discarded at once. All settings below go to the symbol
                 ' obtained from the layer, which also feeds the legend icon.
-                simbolofinal = frmMapa(ind).ptema(ato).pTema.Symbol
+                simbolofinal = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Symbol
                 cor = PictureBoxcolorfill.BackColor
                 r = cor.R
                 g = cor.G
@@ -43,10 +43,10 @@ Partial Public Class frmStilo
                         teste = False
                         Exit Function
                     End If
-                    frmMapa(ind).ptema(ato).StringQuery = txtString.Text
+                    mdlGlobal.frmMapa(ind).ptema(ato).StringQuery = txtString.Text
                     ' " order by FeatureID" is appended so that the records, and with them the
                     ' value list and label values, come back in FeatureID order.
-                    frmMapa(ind).ptema(ato).RecordsQuery = frmMapa(ind).ptema(ato).pTema.SearchExpression(frmMapa(ind).ptema(ato).StringQuery & " order by FeatureID")
+                    mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery = mdlGlobal.frmMapa(ind).ptema(ato).pTema.SearchExpression(mdlGlobal.frmMapa(ind).ptema(ato).StringQuery & " order by FeatureID")
                     refreshJanelaDados()
                 End If
 
@@ -56,7 +56,7 @@ Partial Public Class frmStilo
                 ' A query layer must already have a GroupRenderer whose item 0 is a
                 ' ValueMapRenderer, or this assignment fails. Item 1, when present, is the label
                 ' placer added further down.
-                grp = frmMapa(ind).ptema(ato).pTema.Renderer
+                grp = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer
                 vmr = grp.Renderer(0)
                 If grp.Count = 2 Then
                     lp = grp.Renderer(1)
@@ -70,7 +70,7 @@ Partial Public Class frmStilo
                 ' and rebuilds the value list.
                 If fraseAtual <> txtString.Text Then
                     str_unique = New MapObjectsLT2.Strings
-                    rs = frmMapa(ind).ptema(ato).RecordsQuery
+                    rs = mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery
                     Do While Not rs.EOF
                         ' One entry is added per record, read from the renderer's own Field.
                         str_unique.Add(rs.Fields(vmr.Field).ValueAsString)
@@ -91,7 +91,7 @@ Partial Public Class frmStilo
                 End If
                 fraseAtual = txtString.Text
                 simbolofinal = New MapObjectsLT2.Symbol
-                simbolofinal = frmMapa(ind).ptema(ato).pTema.Symbol
+                simbolofinal = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Symbol
                 cor = PictureBoxcolorfill.BackColor
                 r = cor.R
                 g = cor.G
@@ -129,7 +129,7 @@ Partial Public Class frmStilo
                 ' are to be displayed.
                 renderer = New MapObjectsLT2.GroupRenderer
                 renderer.Add(vmr)
-                frmMapa(ind).ptema(ato).pTema.Renderer = renderer
+                mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = renderer
                 grp = Nothing
                 renderer = Nothing
                 vmr = Nothing
@@ -138,7 +138,7 @@ Partial Public Class frmStilo
         ElseIf Me.Text = msg(2) Then
             If Tipoprivilia = "NORMAL" Then
                 simbolofinal = New MapObjectsLT2.Symbol
-                simbolofinal = frmMapa(ind).ptema(ato).pTema.Symbol
+                simbolofinal = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Symbol
                 cor = PictureBoxcolorline.BackColor
                 r = cor.R
                 g = cor.G
@@ -153,15 +153,15 @@ Partial Public Class frmStilo
                         teste = False
                         Exit Function
                     End If
-                    frmMapa(ind).ptema(ato).StringQuery = txtString.Text
-                    frmMapa(ind).ptema(ato).RecordsQuery = frmMapa(ind).ptema(ato).pTema.SearchExpression(frmMapa(ind).ptema(ato).StringQuery & " order by FeatureID")
+                    mdlGlobal.frmMapa(ind).ptema(ato).StringQuery = txtString.Text
+                    mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery = mdlGlobal.frmMapa(ind).ptema(ato).pTema.SearchExpression(mdlGlobal.frmMapa(ind).ptema(ato).StringQuery & " order by FeatureID")
                     refreshJanelaDados()
                 End If
 
                 Dim grp As MapObjectsLT2.GroupRenderer
                 Dim vmr As MapObjectsLT2.ValueMapRenderer
                 Dim lp As MapObjectsLT2.LabelPlacer
-                grp = frmMapa(ind).ptema(ato).pTema.Renderer
+                grp = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer
                 vmr = grp.Renderer(0)
                 If grp.Count = 2 Then
                     lp = grp.Renderer(1)
@@ -172,7 +172,7 @@ Partial Public Class frmStilo
                 Dim c As Long
                 If fraseAtual <> txtString.Text Then
                     str_unique = New MapObjectsLT2.Strings
-                    rs = frmMapa(ind).ptema(ato).RecordsQuery
+                    rs = mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery
                     Do While Not rs.EOF
                         str_unique.Add(rs.Fields(vmr.Field).ValueAsString)
                         rs.MoveNext()
@@ -188,7 +188,7 @@ Partial Public Class frmStilo
                 End If
                 fraseAtual = txtString.Text
                 simbolofinal = New MapObjectsLT2.Symbol
-                simbolofinal = frmMapa(ind).ptema(ato).pTema.Symbol
+                simbolofinal = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Symbol
                 cor = PictureBoxcolorline.BackColor
                 r = cor.R
                 g = cor.G
@@ -210,7 +210,7 @@ Partial Public Class frmStilo
                 Dim renderer As MapObjectsLT2.GroupRenderer
                 renderer = New MapObjectsLT2.GroupRenderer
                 renderer.Add(vmr)
-                frmMapa(ind).ptema(ato).pTema.Renderer = renderer
+                mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = renderer
                 grp = Nothing
                 renderer = Nothing
                 vmr = Nothing
@@ -219,7 +219,7 @@ Partial Public Class frmStilo
         ElseIf Me.Text = msg(3) Then
             If Tipoprivilia = "NORMAL" Then
                 simbolofinal = New MapObjectsLT2.Symbol
-                simbolofinal = frmMapa(ind).ptema(ato).pTema.Symbol
+                simbolofinal = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Symbol
                 cor = PictureBoxcolorpoint.BackColor
                 r = cor.R
                 g = cor.G
@@ -247,15 +247,15 @@ Partial Public Class frmStilo
                         teste = False
                         Exit Function
                     End If
-                    frmMapa(ind).ptema(ato).StringQuery = txtString.Text
-                    frmMapa(ind).ptema(ato).RecordsQuery = frmMapa(ind).ptema(ato).pTema.SearchExpression(frmMapa(ind).ptema(ato).StringQuery & " order by FeatureID")
+                    mdlGlobal.frmMapa(ind).ptema(ato).StringQuery = txtString.Text
+                    mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery = mdlGlobal.frmMapa(ind).ptema(ato).pTema.SearchExpression(mdlGlobal.frmMapa(ind).ptema(ato).StringQuery & " order by FeatureID")
                     refreshJanelaDados()
                 End If
 
                 Dim grp As MapObjectsLT2.GroupRenderer
                 Dim vmr As MapObjectsLT2.ValueMapRenderer
                 Dim lp As MapObjectsLT2.LabelPlacer
-                grp = frmMapa(ind).ptema(ato).pTema.Renderer
+                grp = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer
                 vmr = grp.Renderer(0)
                 If grp.Count = 2 Then
                     lp = grp.Renderer(1)
@@ -266,7 +266,7 @@ Partial Public Class frmStilo
                 Dim c As Long
                 If fraseAtual <> txtString.Text Then
                     str_unique = New MapObjectsLT2.Strings
-                    rs = frmMapa(ind).ptema(ato).RecordsQuery
+                    rs = mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery
                     Do While Not rs.EOF
                         str_unique.Add(rs.Fields(vmr.Field).ValueAsString)
                         rs.MoveNext()
@@ -282,7 +282,7 @@ Partial Public Class frmStilo
                 End If
                 fraseAtual = txtString.Text
                 simbolofinal = New MapObjectsLT2.Symbol
-                simbolofinal = frmMapa(ind).ptema(ato).pTema.Symbol
+                simbolofinal = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Symbol
                 cor = PictureBoxcolorpoint.BackColor
                 r = cor.R
                 g = cor.G
@@ -325,7 +325,7 @@ Partial Public Class frmStilo
                 Dim renderer As MapObjectsLT2.GroupRenderer
                 renderer = New MapObjectsLT2.GroupRenderer
                 renderer.Add(vmr)
-                frmMapa(ind).ptema(ato).pTema.Renderer = renderer
+                mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = renderer
                 grp = Nothing
                 renderer = Nothing
                 vmr = Nothing
@@ -336,59 +336,59 @@ Partial Public Class frmStilo
             If Tipoprivilia = "QUERY" Then
                 ' The layer extent is recomputed from the filtered records so that it covers only
                 ' the features the query keeps.
-                frmMapa(ind).ptema(ato).Rectangle = frmMapa(indice).Legenda1.calculaExtent(frmMapa(ind).ptema(ato).RecordsQuery)
+                mdlGlobal.frmMapa(ind).ptema(ato).Rectangle = mdlGlobal.frmMapa(indice).Legenda1.calculaExtent(mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery)
             End If
             ' The old legend bitmaps are disposed before being replaced. Two icons are kept: the
             ' last InsertIcone argument is False for Figura and True for FiguraEscala.
-            frmMapa(ind).ptema(ato).Figura.Dispose()
-            frmMapa(ind).ptema(ato).FiguraEscala.Dispose()
-            frmMapa(ind).ptema(ato).Figura = frmMapa(indice).Legenda1.InsertIcone(simbolofinal, "NORMAL", TipoTematico, False)
-            frmMapa(ind).ptema(ato).FiguraEscala = frmMapa(indice).Legenda1.InsertIcone(simbolofinal, "NORMAL", TipoTematico, True)
+            mdlGlobal.frmMapa(ind).ptema(ato).Figura.Dispose()
+            mdlGlobal.frmMapa(ind).ptema(ato).FiguraEscala.Dispose()
+            mdlGlobal.frmMapa(ind).ptema(ato).Figura = mdlGlobal.frmMapa(indice).Legenda1.InsertIcone(simbolofinal, "NORMAL", TipoTematico, False)
+            mdlGlobal.frmMapa(ind).ptema(ato).FiguraEscala = mdlGlobal.frmMapa(indice).Legenda1.InsertIcone(simbolofinal, "NORMAL", TipoTematico, True)
         End If
         'fazer labels
-        frmMapa(ind).ptema(ato).pFont = tipodeletra
+        mdlGlobal.frmMapa(ind).ptema(ato).pFont = tipodeletra
         ' A new label placer is built on every apply. Its settings come from letra, its field from
         ' guardafield and its text height from nudSize.
-        frmMapa(ind).ptema(ato).pLabel = New MapObjectsLT2.LabelPlacer
-        frmMapa(ind).ptema(ato).pLabel.AllowDuplicates = letra.AllowDuplicates
-        frmMapa(ind).ptema(ato).pLabel.DrawBackground = letra.DrawBackground
-        frmMapa(ind).ptema(ato).pLabel.Field = guardafield
-        frmMapa(ind).ptema(ato).pLabel.MaskColor = letra.MaskColor
-        frmMapa(ind).ptema(ato).pLabel.MaskLabels = letra.MaskLabels
-        frmMapa(ind).ptema(ato).pLabel.PlaceAbove = letra.PlaceAbove
-        frmMapa(ind).ptema(ato).pLabel.PlaceBelow = letra.PlaceBelow
-        frmMapa(ind).ptema(ato).pLabel.PlaceOn = letra.PlaceOn
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel = New MapObjectsLT2.LabelPlacer
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.AllowDuplicates = letra.AllowDuplicates
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DrawBackground = letra.DrawBackground
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Field = guardafield
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.MaskColor = letra.MaskColor
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.MaskLabels = letra.MaskLabels
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.PlaceAbove = letra.PlaceAbove
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.PlaceBelow = letra.PlaceBelow
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.PlaceOn = letra.PlaceOn
         '/// label simbology
-        frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Color = letra.DefaultSymbol.Color
-        frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.HorizontalAlignment = letra.DefaultSymbol.HorizontalAlignment
-        frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Rotation = letra.DefaultSymbol.Rotation
-        frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.VerticalAlignment = letra.DefaultSymbol.VerticalAlignment
-        frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Height = nudSize.Value
-        frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Font = tipodeletra
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Color = letra.DefaultSymbol.Color
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.HorizontalAlignment = letra.DefaultSymbol.HorizontalAlignment
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Rotation = letra.DefaultSymbol.Rotation
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.VerticalAlignment = letra.DefaultSymbol.VerticalAlignment
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Height = nudSize.Value
+        mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Font = tipodeletra
         If (Tipoprivilia = "QUERY") Then
             ' Query layers label per FeatureID, with one value per record, so only features
             ' returned by the query receive labels.
-            frmMapa(ind).ptema(ato).pLabel.UseDefault = False
-            frmMapa(ind).ptema(ato).pLabel.ValueField = "FeatureID"
+            mdlGlobal.frmMapa(ind).ptema(ato).pLabel.UseDefault = False
+            mdlGlobal.frmMapa(ind).ptema(ato).pLabel.ValueField = "FeatureID"
             Dim sp_unique As MapObjectsLT2.Strings
             sp_unique = New MapObjectsLT2.Strings
             ' This MoveFirst is required: RecordsQuery is the same object that the value loop
             ' above walked to EOF through rs. Without it no label values would be collected.
-            frmMapa(ind).ptema(ato).RecordsQuery.MoveFirst()
-            Do While Not frmMapa(ind).ptema(ato).RecordsQuery.EOF
-                sp_unique.Add(frmMapa(ind).ptema(ato).RecordsQuery.Fields("FeatureID").ValueAsString)
-                frmMapa(ind).ptema(ato).RecordsQuery.MoveNext()
+            mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery.MoveFirst()
+            Do While Not mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery.EOF
+                sp_unique.Add(mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery.Fields("FeatureID").ValueAsString)
+                mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery.MoveNext()
             Loop
-            frmMapa(ind).ptema(ato).pLabel.ValueCount = sp_unique.Count
+            mdlGlobal.frmMapa(ind).ptema(ato).pLabel.ValueCount = sp_unique.Count
             Dim j As Integer
             For j = 0 To sp_unique.Count - 1
-                frmMapa(ind).ptema(ato).pLabel.Value(j) = sp_unique.Item(j)
-                frmMapa(ind).ptema(ato).pLabel.Symbol(j).Color = frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Color
-                frmMapa(ind).ptema(ato).pLabel.Symbol(j).Font = frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Font
-                frmMapa(ind).ptema(ato).pLabel.Symbol(j).Height = frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Height
-                frmMapa(ind).ptema(ato).pLabel.Symbol(j).HorizontalAlignment = frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.HorizontalAlignment
-                frmMapa(ind).ptema(ato).pLabel.Symbol(j).Rotation = frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Rotation
-                frmMapa(ind).ptema(ato).pLabel.Symbol(j).VerticalAlignment = frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.VerticalAlignment
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Value(j) = sp_unique.Item(j)
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Symbol(j).Color = mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Color
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Symbol(j).Font = mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Font
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Symbol(j).Height = mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Height
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Symbol(j).HorizontalAlignment = mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.HorizontalAlignment
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Symbol(j).Rotation = mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.Rotation
+                mdlGlobal.frmMapa(ind).ptema(ato).pLabel.Symbol(j).VerticalAlignment = mdlGlobal.frmMapa(ind).ptema(ato).pLabel.DefaultSymbol.VerticalAlignment
             Next
             sp_unique = Nothing
         End If
@@ -396,52 +396,52 @@ Partial Public Class frmStilo
         ' one item. That is always true after a symbol branch has rebuilt the group. A NORMAL
         ' layer uses the label placer as its whole renderer.
         If CheckBoxDisplay.Checked = True Then
-            frmMapa(ind).ptema(ato).blnLabel = True
-            If frmMapa(ind).ptema(ato).Tipoprivilia <> "NORMAL" Then
+            mdlGlobal.frmMapa(ind).ptema(ato).blnLabel = True
+            If mdlGlobal.frmMapa(ind).ptema(ato).Tipoprivilia <> "NORMAL" Then
                 Dim renderer As New MapObjectsLT2.GroupRenderer
-                renderer = frmMapa(ind).ptema(ato).pTema.Renderer
+                renderer = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer
                 If renderer.Count = 1 Then
-                    renderer.Add(frmMapa(ind).ptema(ato).pLabel)
-                    frmMapa(ind).ptema(ato).pTema.Renderer = renderer
+                    renderer.Add(mdlGlobal.frmMapa(ind).ptema(ato).pLabel)
+                    mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = renderer
                     renderer = Nothing
                 End If
             Else
-                frmMapa(ind).ptema(ato).pTema.Renderer = frmMapa(ind).ptema(ato).pLabel
+                mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = mdlGlobal.frmMapa(ind).ptema(ato).pLabel
             End If
         Else
-            If frmMapa(ind).ptema(ato).Tipoprivilia <> "NORMAL" Then
-                frmMapa(ind).ptema(ato).blnLabel = False
+            If mdlGlobal.frmMapa(ind).ptema(ato).Tipoprivilia <> "NORMAL" Then
+                mdlGlobal.frmMapa(ind).ptema(ato).blnLabel = False
                 Dim renderer As New MapObjectsLT2.GroupRenderer
-                renderer = frmMapa(ind).ptema(ato).pTema.Renderer
+                renderer = mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer
                 ' Index 1 is the label placer slot; removing it leaves only the value renderer.
                 If renderer.Count = 2 Then
                     renderer.Remove(1)
-                    frmMapa(ind).ptema(ato).pTema.Renderer = renderer
+                    mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = renderer
                     renderer = Nothing
                 End If
             Else
-                frmMapa(ind).ptema(ato).blnLabel = False
+                mdlGlobal.frmMapa(ind).ptema(ato).blnLabel = False
                 ' Hiding labels on a NORMAL layer installs an empty label placer with no Field,
                 ' rather than clearing the renderer.
-                frmMapa(ind).ptema(ato).pTema.Renderer = New MapObjectsLT2.LabelPlacer
+                mdlGlobal.frmMapa(ind).ptema(ato).pTema.Renderer = New MapObjectsLT2.LabelPlacer
             End If
         End If
 
-        If frmMapa(ind).ptema(ato).Tipoprivilia = "QUERY" Then
+        If mdlGlobal.frmMapa(ind).ptema(ato).Tipoprivilia = "QUERY" Then
             If fraseAtual <> txtString.Text Then
-                frmMapa(ind).ptema(ato).Rectangle = frmMapa(indice).Legenda1.calculaExtent(frmMapa(ind).ptema(ato).RecordsQuery)
+                mdlGlobal.frmMapa(ind).ptema(ato).Rectangle = mdlGlobal.frmMapa(indice).Legenda1.calculaExtent(mdlGlobal.frmMapa(ind).ptema(ato).RecordsQuery)
             End If
         End If
 
         ' The legend is rebuilt and the map refreshed only after all renderer changes, then the
         ' project is flagged as changed and saving is enabled.
-        frmMapa(indice).checarActive()
+        mdlGlobal.frmMapa(indice).checarActive()
 
-        frmMapa(indice).Legenda1.iniciar2()
-        frmMapa(indice).Map1.CtlRefresh()
-        frmMapa(indice).Cursor = Cursors.Default
-        Arquivo.salvarsimnao = True
-        frmMapa(indice).habilitaSalvar()
+        mdlGlobal.frmMapa(indice).Legenda1.iniciar2()
+        mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
+        mdlGlobal.Arquivo.salvarsimnao = True
+        mdlGlobal.frmMapa(indice).habilitaSalvar()
         Return teste
     End Function
 

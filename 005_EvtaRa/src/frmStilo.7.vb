@@ -22,7 +22,7 @@ Partial Public Class frmStilo
         cor = ColorTranslator.FromOle(System.Convert.ToInt32(label.DefaultSymbol.Color))
         FontDialog1.Color = cor
         'UPGRADE_WARNING: Couldn't resolve default property of object frmMapa().pFoonte. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        FontDialog1.Font = frmMapa(indice).ptema(indicedomomento).pfoonte
+        FontDialog1.Font = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pfoonte
         ' Script choice is hidden because Charset is never copied into the StdFont below, so a
         ' script picked in the dialog could not reach the label.
         FontDialog1.AllowScriptChange = False
@@ -30,7 +30,7 @@ Partial Public Class frmStilo
         ' seeded from pfoonte above, reopening it starts from the last choice.
         If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'UPGRADE_WARNING: Couldn't resolve default property of object frmMapa().pFoonte. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-            frmMapa(indice).ptema(indicedomomento).pfoonte = FontDialog1.Font
+            mdlGlobal.frmMapa(indice).ptema(indicedomomento).pfoonte = FontDialog1.Font
 
             ' The label symbol takes an OLE StdFont, not a System.Drawing.Font, so the fields are
             ' copied one by one. Any StdFont property not copied here, such as Charset or Weight,

@@ -410,7 +410,7 @@ Partial Public Class frmStilo
     ''' </summary>
     Private Sub btEditQuery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btEditQuery.Click
         Dim setFilter As New frmStiloFilter
-        setFilter.nomedoarquivo = frmMapa.Item(indice).ptema(indicedomomento).pTema.File
+        setFilter.nomedoarquivo = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.File
         setFilter.RichTextBoxSQL.Text = txtString.Text
         setFilter.ShowDialog()
         If setFilter.ok = True Then
@@ -434,7 +434,7 @@ Partial Public Class frmStilo
             ' The check runs on a separate layer opened from the same file, so the layer shown on
             ' the map is not queried.
             Dim tabelatemp As New MapObjectsLT2.MapLayer
-            tabelatemp.File = frmMapa.Item(indice).ptema.Item(indicedomomento).pTema.File
+            tabelatemp.File = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.File
             Dim Query As String
             Query = txtString.Text
             Dim rec As MapObjectsLT2.Recordset
@@ -464,8 +464,8 @@ Partial Public Class frmStilo
         Dim p As frmDados
         For i = 0 To pDados.Count - 1
             p = pDados.Item(i)
-            If p.indiceTemaGeral = frmMapa.Item(indice).ptema.Item(indicedomomento).indiceGeral Then
-                p.query = frmMapa.Item(indice).ptema.Item(indicedomomento).StringQuery
+            If p.indiceTemaGeral = mdlGlobal.frmMapa(indice).ptema(indicedomomento).indiceGeral Then
+                p.query = mdlGlobal.frmMapa(indice).ptema(indicedomomento).StringQuery
                 p.refreshQuery()
             End If
             p = Nothing

@@ -79,6 +79,40 @@ Partial Public Class frmStiloFilter
         End If
 
     End Sub
+    ''' <summary>
+    ''' Show Values: lists the distinct values of the selected field in ListBoxValues and keeps the
+    ''' field's type code for quoting. A layer of 10000 records or more asks first (msg(5)), and
+    ''' at most 32767 values are listed (msg(6)).
+    ''' </summary>
+    Private Sub ButtonValues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ListBoxFields.SelectedIndex < 0 Then Exit Sub
+        If record.Count >= 10000 Then
+            If MsgBox(msg(5), MsgBoxStyle.YesNo + MsgBoxStyle.Question, msg(0)) = MsgBoxResult.No Then Exit Sub
+        End If
+        Dim valores As New MapObjectsLT2.Strings
+        Try
+            tipodocampo = record.TableDesc.FieldType(ListBoxFields.SelectedIndex)
+            record.MoveFirst()
+            Do While Not record.EOF
+                valores.Add(record.Fields(CStr(ListBoxFields.SelectedItem)).ValueAsString)
+                record.MoveNext()
+            Loop
+        Catch erro As Exception
+            MsgBox(msg(18), MsgBoxStyle.Critical, msg(0))
+            Exit Sub
+        End Try
+        Dim n As Integer = valores.Count
+        If n > 32767 Then
+            MsgBox(msg(6), MsgBoxStyle.Exclamation, msg(0))
+            n = 32767
+        End If
+        ListBoxValues.Items.Clear()
+        Dim i As Integer
+        For i = 0 To n - 1
+            ListBoxValues.Items.Add(valores.Item(i))
+        Next
+    End Sub
+
     Private Sub ButtonCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
         ok = False
         Me.Close()

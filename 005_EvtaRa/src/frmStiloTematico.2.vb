@@ -42,7 +42,7 @@ Partial Public Class frmStiloTematico
 
         ' The wait cursor is set on both the map form and this dialog. This constructor does not
         ' restore it.
-        frmMapa(meindice).Cursor = Cursors.WaitCursor
+        mdlGlobal.frmMapa(meindice).Cursor = Cursors.WaitCursor
         Me.Cursor = Cursors.WaitCursor
         indicedomom = IndiceDoMomento
         indice = meindice
@@ -88,7 +88,7 @@ Partial Public Class frmStiloTematico
 
             ' Label settings are copied one property at a time into a new placer, so the form
             ' works on its own LabelPlacer object.
-            Dim pLabel As LabelPlacer = frmMapa(indice).ptema(IndiceDoMomento).pLabel
+            Dim pLabel As LabelPlacer = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pLabel
             label = New LabelPlacerClass
             label.AllowDuplicates = pLabel.AllowDuplicates
             label.DefaultSymbol.Color = pLabel.DefaultSymbol.Color
@@ -108,7 +108,7 @@ Partial Public Class frmStiloTematico
             pLabel = Nothing
 
             tipodeletra = New stdole.StdFontClass
-            tipodeletra = frmMapa(indice).ptema(IndiceDoMomento).pFont
+            tipodeletra = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pFont
 
             gbDot.Visible = False
             gbRange.Visible = False
@@ -179,7 +179,7 @@ Partial Public Class frmStiloTematico
                 range.Symbol(indi).Font = rangeinicial.Symbol(indi).Font
             End If
 
-            Dim pLabel As LabelPlacer = frmMapa(indice).ptema(IndiceDoMomento).pLabel
+            Dim pLabel As LabelPlacer = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pLabel
             label = New LabelPlacerClass
             label.AllowDuplicates = pLabel.AllowDuplicates
             label.DefaultSymbol.Color = pLabel.DefaultSymbol.Color
@@ -199,14 +199,14 @@ Partial Public Class frmStiloTematico
             pLabel = Nothing
 
             tipodeletra = New stdole.StdFontClass
-            tipodeletra = frmMapa(indice).ptema(IndiceDoMomento).pFont
+            tipodeletra = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pFont
 
             Dim myRecordSet As Recordset
             Dim myItem As Statistics
-            myItem = CType(frmMapa(indice).ptema(IndiceDoMomento).pTema.Records, IMoRecordset).CalculateStatistics(range.Field)
+            myItem = CType(mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pTema.Records, IMoRecordset).CalculateStatistics(range.Field)
             Dim myValor As MapObjectsLT2.Strings
             myValor = New MapObjectsLT2.StringsClass
-            myRecordSet = frmMapa(indice).ptema(IndiceDoMomento).pTema.Records
+            myRecordSet = mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).pTema.Records
             Do While CType(myRecordSet, IMoRecordset).EOF = False
                 CType(myValor, IMoStrings).Add(CType(myRecordSet.Fields.Item(range.Field), IMoField).ValueAsString)
                 CType(myRecordSet, IMoRecordset).MoveNext()
@@ -229,11 +229,11 @@ Partial Public Class frmStiloTematico
             nudRanges.Value = range.BreakCount + 1
 
             ' Any TipoRange other than QUANTILE, EQUAL or CUSTOM falls back to msg(0).
-            If frmMapa(indice).ptema(IndiceDoMomento).TipoRange = "QUANTILE" Then
+            If mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).TipoRange = "QUANTILE" Then
                 cbClassification.Text = msg(1)
-            ElseIf frmMapa(indice).ptema(IndiceDoMomento).TipoRange = "EQUAL" Then
+            ElseIf mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).TipoRange = "EQUAL" Then
                 cbClassification.Text = msg(2)
-            ElseIf frmMapa(indice).ptema(IndiceDoMomento).TipoRange = "CUSTOM" Then
+            ElseIf mdlGlobal.frmMapa(indice).ptema(IndiceDoMomento).TipoRange = "CUSTOM" Then
                 cbClassification.Text = msg(3)
             Else
                 cbClassification.Text = msg(0)

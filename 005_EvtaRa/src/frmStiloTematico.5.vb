@@ -106,7 +106,7 @@ Partial Public Class frmStiloTematico
             ' contaload is 0 while CheckBoxDisplay is set from the layer's blnLabel and 1 after
             ' that.
             contaload = 0
-            If frmMapa(indice).ptema(indicedomom).blnLabel Then
+            If mdlGlobal.frmMapa(indice).ptema(indicedomom).blnLabel Then
                 CheckBoxDisplay.Checked = True
             Else
                 CheckBoxDisplay.Checked = False
@@ -127,7 +127,7 @@ Partial Public Class frmStiloTematico
                 nudSize.Enabled = False
             End If
 
-            Dim Rs As Recordset = frmMapa(indice).ptema(indicedomom).pTema.Records
+            Dim Rs As Recordset = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.Records
             Dim Td As TableDesc = Rs.TableDesc
 
             Dim cnt1, cont4 As Integer
@@ -150,7 +150,7 @@ Partial Public Class frmStiloTematico
         Else
             iniciaPanel()
         End If
-        frmMapa(indice).Cursor = Cursors.Default
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
         inicio = False
         inicializar = False
 
@@ -302,7 +302,7 @@ Partial Public Class frmStiloTematico
             Dim valor2 As String
             Dim valordouble As Double
             Dim symbol As Boolean
-            Dim statis As Statistics = frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics(range.Field)
+            Dim statis As Statistics = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics(range.Field)
             cnt1 = range.BreakCount
             Dim cont As Integer
             ' One list row per class. With breaks 10 and 20 and data from 0 to 35, the rows are
@@ -398,14 +398,14 @@ Partial Public Class frmStiloTematico
     Private Sub btRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btRefresh.Click
         ' Applies the current settings through aplic, then redraws the class list the same way
         ' Load does.
-        frmMapa(indice).Cursor = Cursors.WaitCursor
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
         aplic()
         If tipodetematico <> "RANGE" Then
             iniciar()
         Else
             iniciaPanel()
         End If
-        frmMapa(indice).Cursor = Cursors.Default
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
     End Sub
 
 
@@ -480,13 +480,13 @@ Partial Public Class frmStiloTematico
         pcolor = ColorTranslator.FromOle(lfrcolor)
 
         FontDialog1.Color = pcolor
-        FontDialog1.Font = frmMapa(indice).ptema(indicedomom).pfoonte
+        FontDialog1.Font = mdlGlobal.frmMapa(indice).ptema(indicedomom).pfoonte
 
         If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim cont As Integer
 
             Dim val, val1, val2 As Single
-            frmMapa(indice).ptema(indicedomom).pfoonte = FontDialog1.Font
+            mdlGlobal.frmMapa(indice).ptema(indicedomom).pfoonte = FontDialog1.Font
             Dim setFont As stdole.StdFont
             setFont = New stdole.StdFont
             setFont.Name = FontDialog1.Font.Name

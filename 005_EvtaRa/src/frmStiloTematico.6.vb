@@ -15,7 +15,7 @@ Partial Public Class frmStiloTematico
 
     'Botão que chama a rotina que aplica as formatações feitas na janela do stylo temático
     Private Sub btApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btApply.Click
-        frmMapa(indice).Cursor = Cursors.WaitCursor
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
 
         ' renascer runs after aplicar so the dialog's label placer is rebuilt from the one just
         ' applied to the layer.
@@ -28,7 +28,7 @@ Partial Public Class frmStiloTematico
         Else
             iniciar()
         End If
-        frmMapa(indice).Cursor = Cursors.Default
+        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
 
     End Sub
 
@@ -91,11 +91,11 @@ Partial Public Class frmStiloTematico
             ' TipoRange is chosen by comparing the combo box text with msg, so any other text
             ' leaves it as it was.
             If cbClassification.Text = msg(1) Then
-                frmMapa(indice).ptema(indicedomom).TipoRange = "QUANTILE"
+                mdlGlobal.frmMapa(indice).ptema(indicedomom).TipoRange = "QUANTILE"
             ElseIf cbClassification.Text = msg(2) Then
-                frmMapa(indice).ptema(indicedomom).TipoRange = "EQUAL"
+                mdlGlobal.frmMapa(indice).ptema(indicedomom).TipoRange = "EQUAL"
             ElseIf cbClassification.Text = msg(3) Then
-                frmMapa(indice).ptema(indicedomom).TipoRange = "CUSTOM"
+                mdlGlobal.frmMapa(indice).ptema(indicedomom).TipoRange = "CUSTOM"
             End If
         ElseIf tipodetematico = "DOT" Then
             groupRenderer.Add(dot)
@@ -104,7 +104,7 @@ Partial Public Class frmStiloTematico
         'atribui o tipo de letra para o Label
         If tipodetematico <> "DOT" Then
 
-            frmMapa(indice).ptema(indicedomom).pFont = tipodeletra
+            mdlGlobal.frmMapa(indice).ptema(indicedomom).pFont = tipodeletra
 
             'atribui o tipo de letra para o Label, e o campo linkado à ela
             'copia as propriedades de uma variavel para a outra, para não perder o source do symbol
@@ -116,7 +116,7 @@ Partial Public Class frmStiloTematico
             label.Field = guardafield
 
             'atribui para o mapa o tipos dos labels selecionados
-            frmMapa(indice).ptema(indicedomom).pLabel = label
+            mdlGlobal.frmMapa(indice).ptema(indicedomom).pLabel = label
 
             'acha para o display a camada do mapa que se está alterando
             'aplica o Group renderer da camada do mapa
@@ -124,26 +124,26 @@ Partial Public Class frmStiloTematico
             If CheckBoxDisplay.Checked = True Then
                 ' The label placer joins the group renderer only while display is checked, and
                 ' blnLabel records that state.
-                frmMapa(indice).ptema(indicedomom).blnLabel = True
-                groupRenderer.Add(frmMapa(indice).ptema(indicedomom).pLabel)
+                mdlGlobal.frmMapa(indice).ptema(indicedomom).blnLabel = True
+                groupRenderer.Add(mdlGlobal.frmMapa(indice).ptema(indicedomom).pLabel)
             Else
-                frmMapa(indice).ptema(indicedomom).blnLabel = False
+                mdlGlobal.frmMapa(indice).ptema(indicedomom).blnLabel = False
             End If
         End If
 
-            frmMapa(indice).ptema(indicedomom).pTema.Renderer = groupRenderer
+            mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.Renderer = groupRenderer
             'devolve a nova variavel local
             groupRenderer = Nothing
 
 
-            frmMapa(indice).checarActive()
-            frmMapa(indice).Legenda1.iniciar2()
-            frmMapa(indice).Map1.CtlRefresh()
-            frmMapa(indice).Cursor = Cursors.Default
+            mdlGlobal.frmMapa(indice).checarActive()
+            mdlGlobal.frmMapa(indice).Legenda1.iniciar2()
+            mdlGlobal.frmMapa(indice).Map1.CtlRefresh()
+            mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
 
             ' Marks the project as having unsaved changes.
-            Arquivo.salvarsimnao = True
-            frmMapa(indice).habilitaSalvar()
+            mdlGlobal.Arquivo.salvarsimnao = True
+            mdlGlobal.frmMapa(indice).habilitaSalvar()
 
     End Sub
     'Sub para considerar as alterações nos Symbolos e Outros do Stylo temático
@@ -176,12 +176,12 @@ Partial Public Class frmStiloTematico
                 Dim res1 As Integer
                 Dim res3 As Integer
 
-                estat = frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics("FeatureID")
+                estat = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics("FeatureID")
 
                 ' Sorting by the classified field makes walking the cursor forward walk up the
                 ' values in order.
                 search = "FeatureId > -1 order by " & range.Field
-                saveRecordset = frmMapa(indice).ptema(indicedomom).pTema.SearchExpression(search)
+                saveRecordset = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.SearchExpression(search)
 
                 saveRecordset.MoveFirst()
                 valor = (saveRecordset.Fields.Item(range.Field).Value)
@@ -238,7 +238,7 @@ Partial Public Class frmStiloTematico
             ElseIf cbClassification.Text = msg(2) Then
                 Dim res24 As MapObjectsLT2.Statistics
                 Dim res18 As Double
-                res24 = frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics(range.Field)
+                res24 = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics(range.Field)
                 ' The class width is the range split evenly. For example, min 0, max 100 and 4
                 ' classes give a width of 25 and breaks of 25, 50 and 75, each plus 0.000001.
                 res18 = (res24.Max - res24.Min) / (range.BreakCount + 1)
@@ -327,7 +327,7 @@ Partial Public Class frmStiloTematico
 
     Public Sub renascer()
         If tipodetematico <> "DOT" Then
-            Dim label2 As MapObjectsLT2.LabelPlacer = frmMapa(indice).ptema(indicedomom).pLabel
+            Dim label2 As MapObjectsLT2.LabelPlacer = mdlGlobal.frmMapa(indice).ptema(indicedomom).pLabel
             ' Edits go to a new placer copied property by property, not to the placer the layer
             ' holds, until apply.
             label = New MapObjectsLT2.LabelPlacer
@@ -350,7 +350,7 @@ Partial Public Class frmStiloTematico
 
             tipodeletra = New stdole.StdFont
             'atribui o tipo de letra para o Label
-            tipodeletra = frmMapa(indice).ptema(indicedomom).pFont
+            tipodeletra = mdlGlobal.frmMapa(indice).ptema(indicedomom).pFont
 
             letra = New MapObjectsLT2.LabelPlacer
             ' From here letra and label name the same placer.
@@ -393,15 +393,15 @@ Partial Public Class frmStiloTematico
             aplic()
             cbClassification.Text = msg(2)
         End If
-        Dim janela As New frmCustom(range, frmMapa(indice).ptema(indicedomom).pTema)
+        Dim janela As New frmCustom(range, mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema)
         janela.ShowDialog()
         If janela.ok Then
             valores = janela.valores
-            frmMapa(indice).Cursor = Cursors.WaitCursor
+            mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
 
             aplic()
             iniciar()
-            frmMapa(indice).Cursor = Cursors.Default
+            mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
 
         End If
 

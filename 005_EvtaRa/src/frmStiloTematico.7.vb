@@ -124,7 +124,7 @@ Partial Public Class frmStiloTematico
         ReDim min(range.BreakCount - 1)
 
         'calicula estatisticas para pegar valor minimo
-        stat = frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics(range.Field)
+        stat = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.Records.CalculateStatistics(range.Field)
 
         ' pos sets the tab order: button, min box and max box in each row, row after row.
         pos = 0
@@ -445,7 +445,7 @@ Partial Public Class frmStiloTematico
             sql = sql.Replace(",", ".")
 
             'executa commando sql
-            recset = frmMapa(indice).ptema(indicedomom).pTema.SearchExpression(sql)
+            recset = mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema.SearchExpression(sql)
 
             'verifica quantidade de poligonos
             quans = recset.Count

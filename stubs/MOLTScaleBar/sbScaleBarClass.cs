@@ -55,7 +55,7 @@ namespace MOLTScaleBar
         public uint BarColor1 { get { return barColor1; } set { barColor1 = value; Invalidate(); } }
         public uint BarColor2 { get { return barColor2; } set { barColor2 = value; Invalidate(); } }
         public short BarWidth { get; set; } = 5;
-        public sbMapUnits MapUnits { get; set; } = sbMapUnits.muMeters;
+        public sbMapUnits MapUnits { get; set; } = sbMapUnits.muDecimalDegrees;
         public sbScaleText ScaleText { get; set; } = sbScaleText.RepresentativeFraction;
         public uint TextColor { get { return textColor; } set { textColor = value; Invalidate(); } }
         uint _sbScaleBar.BackColor { get { return ToOle(BackColor); } set { BackColor = FromOle(value); } }

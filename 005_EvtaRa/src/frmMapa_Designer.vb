@@ -1,4 +1,0 @@
-Partial Public Class frmMapa
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class frmStiloTematico
-    Inherits System.Windows.Forms.Form
-
-End Class
