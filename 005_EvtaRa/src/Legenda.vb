@@ -314,17 +314,33 @@ Public Class Legenda
                     Next
                     grupo.Add(vm)
                 Case "RANGE"
-                    ' Equal intervals between the field's minimum and maximum, coloured from the
-                    ' start colour to the end colour chosen in the form.
-                    .TipoRange = "EQUAL"
+                    ' Breaks by quantile (the same number of features in each class) or by equal
+                    ' intervals between the field's minimum and maximum, as chosen in the form;
+                    ' colours and sizes run from the form's start values to its end values.
                     .nudMax = 100
-                    Dim stat As MapObjectsLT2.Statistics = .pTema.Records.CalculateStatistics(frm.CampoSelecionado)
                     Dim cb As MapObjectsLT2.ClassBreaksRenderer = frm.range
                     cb.SymbolType = .pTema.Symbol.SymbolType
                     Dim k As Integer
-                    For k = 0 To cb.BreakCount - 1
-                        cb.Break(k) = stat.Min + (stat.Max - stat.Min) * (k + 1) / (cb.BreakCount + 1)
-                    Next
+                    If frm.cbClassification.FindStringExact(frm.cbClassification.Text) = 1 Then
+                        .TipoRange = "EQUAL"
+                        Dim stat As MapObjectsLT2.Statistics = .pTema.Records.CalculateStatistics(frm.CampoSelecionado)
+                        For k = 0 To cb.BreakCount - 1
+                            cb.Break(k) = stat.Min + (stat.Max - stat.Min) * (k + 1) / (cb.BreakCount + 1)
+                        Next
+                    Else
+                        .TipoRange = "QUANTILE"
+                        Dim valores As New List(Of Double)
+                        Dim rs As MapObjectsLT2.Recordset = .pTema.Records
+                        Do While Not rs.EOF
+                            valores.Add(CDbl(rs.Fields(frm.CampoSelecionado).Value))
+                            rs.MoveNext()
+                        Loop
+                        valores.Sort()
+                        For k = 0 To cb.BreakCount - 1
+                            cb.Break(k) = valores(Math.Max(0, (k + 1) * valores.Count \ (cb.BreakCount + 1) - 1))
+                        Next
+                    End If
+                    cb.SizeSymbols(frm.nudSimboloInicial.Value, frm.nudSimboloFinal.Value)
                     cb.RampColors(Convert.ToUInt32(RGB(frm.pbCorInicial.BackColor.R, frm.pbCorInicial.BackColor.G, frm.pbCorInicial.BackColor.B)), Convert.ToUInt32(RGB(frm.pbCorFinal.BackColor.R, frm.pbCorFinal.BackColor.G, frm.pbCorFinal.BackColor.B)))
                     grupo.Add(cb)
                 Case "DOT"
