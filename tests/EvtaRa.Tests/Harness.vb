@@ -135,7 +135,7 @@ Public Module Program
             ev.AddEventHandler(main, [Delegate].CreateDelegate(ev.EventHandlerType, main, pair(1)))
         Next
         CallMember(main, "inicializaMensagens")
-        ProgramPath = AppDomain.CurrentDomain.BaseDirectory
+        ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Directory.CreateDirectory(ProgramPath & "System/Temp")
         Idioma = CStr(key.GetValue("Language"))
         CallMember(main, "traduz")

@@ -33,7 +33,7 @@ Public Module TestData
         For i = 0 To 2
             Dim x = -51 + i * 4
             areas.Add(New Feature(gf.CreatePolygon({New Coordinate(x, -21), New Coordinate(x, -17), New Coordinate(x + 3, -17), New Coordinate(x + 3, -21), New Coordinate(x, -21)}),
-                New AttributesTable From {{"NAME", "Area" & i}, {"POP", (i + 1) * 100}, {"KIND", Chr(65 + i)}}))
+                New AttributesTable From {{"NAME", "Area" & i}, {"POP", (i + 1) * 100}, {"KIND", ChrW(65 + i).ToString()}}))
         Next
         Shapefile.WriteAllFeatures(areas, IO.Path.Combine(dir, "areas.shp"))
         Return dir
