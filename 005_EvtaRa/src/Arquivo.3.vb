@@ -421,7 +421,7 @@ Partial Public Class Arquivo
                             ' connection's current folder, e.g. "C:\old\rios.shp" with folder
                             ' "D:\dados" gives "D:\dados\rios.shp". With no matching connection
                             ' the saved path is kept.
-                            TemaCorrente.File_Path = pconexao(i).Path & TemaCorrente.File_Path.Substring(TemaCorrente.File_Path.LastIndexOf("\"))
+                            TemaCorrente.File_Path = pconexao(i).Path & TemaCorrente.File_Path.Substring(TemaCorrente.File_Path.LastIndexOfAny("\/".ToCharArray()))
                         End If
                     Next
                     'recuperando dados referente ao PTEMA

@@ -82,7 +82,7 @@ Partial Public Class frmPrincipal
                 ' This is reset before the extension check, so a rejected extension returns with
                 ' cancelou False.
                 cancelou = False
-                nomeArq = dlgSaveGeoWorkspace.FileName.Trim()
+                nomeArq = dlgSaveGeoWorkspace.FileName.Trim().Replace("/", "\")
                 ' The extension runs from the last dot to the end. The comparison is
                 ' case-sensitive, so "CITY.GMP" is rejected.
                 extension = nomeArq.Substring(nomeArq.LastIndexOf("."), nomeArq.Length - nomeArq.LastIndexOf("."))
@@ -200,7 +200,7 @@ Partial Public Class frmPrincipal
 
         If dlgOpenGeoWorkspace.ShowDialog = DialogResult.OK Then
 
-            nomeArq = dlgOpenGeoWorkspace.FileName.Trim()
+            nomeArq = dlgOpenGeoWorkspace.FileName.Trim().Replace("/", "\")
             extension = nomeArq.Substring(nomeArq.LastIndexOf("."), nomeArq.Length - nomeArq.LastIndexOf("."))
 
             If extension <> ".gmp" Then
@@ -365,7 +365,7 @@ Partial Public Class frmPrincipal
 
         If dlgSaveGeoWorkspace.ShowDialog = DialogResult.OK Then
             Dim extension As Object
-            nomeArq = dlgSaveGeoWorkspace.FileName.Trim()
+            nomeArq = dlgSaveGeoWorkspace.FileName.Trim().Replace("/", "\")
             extension = nomeArq.Substring(nomeArq.LastIndexOf("."), nomeArq.Length - nomeArq.LastIndexOf("."))
 
             If extension <> ".gmp" Then
