@@ -862,27 +862,25 @@ Partial Public Class Arquivo
 
                 pGrid2 = pDados(Dr_contador)
 
-                ' colVisible must be set even for inactive grids, because its Length is read
-                ' before ativo is checked. For an inactive grid, the loop runs but writes nothing.
+                ' Only open grids are written, as for Dados; a grid that failed to load is
+                ' closed and has no colVisible.
+                If pGrid2.ativo = True Then
                 For count As Integer = 0 To pGrid2.colVisible.Length - 1 Step 1
-
-                    If pGrid2.ativo = True Then
 
                         Query18 = New OleDbCommand(sqlttcolunas, Conn)
 
-                        ' @indice is the grid's position in pDados, counting inactive grids, so it
-                        ' can skip numbers compared with the order of the Dados rows. Example: if
-                        ' grid 0 is inactive and grid 1 is active, Dados gets one row and its
-                        ' column rows are stored under indice 1.
-                        Query18.Parameters.Add("@indice", Dr_contador)
+                        ' @indice is the grid's row among the Dados rows written above, the key
+                        ' the reader uses. Example: if grid 0 is inactive and grid 1 is active,
+                        ' Dados gets one row and its column rows are stored under indice 0.
+                        Query18.Parameters.Add("@indice", vlrX)
                         Query18.Parameters.Add("@coluna", count)
                         Query18.Parameters.Add("@status", pGrid2.colVisible(count))
 
                         Query18.ExecuteNonQuery()
 
-                    End If
-
                 Next
+                    vlrX += 1
+                End If
 
                 Dr_contador += 1
 

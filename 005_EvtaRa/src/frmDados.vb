@@ -112,6 +112,8 @@ Public Class frmDados
             MsgBox(msg(8), vbCritical)
             testeConexao = False
             zica = True
+            ' The grid is bound to the empty table, as Mono's DataGrid needs a list when it loses focus.
+            dgDados.DataSource = dt
         End Try
 
 

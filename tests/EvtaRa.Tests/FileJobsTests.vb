@@ -33,12 +33,42 @@ Public Module FileJobsKit
     End Function
 
     ''' <summary>Program.Start, with the program folder ending in a separator as the program's own start gives it.</summary>
+    ''' The pointer is moved off the windows first, so that no stray mouse move reaches a map.
     Public Function Start() As frmPrincipal
+        Process.Start("xdotool", "mousemove 1279 1023").WaitForExit()
         Dim main = Program.Start()
         ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Directory.CreateDirectory(ProgramPath & "System/Temp")
         Return main
     End Function
+
+    ''' <summary>
+    ''' Installs a Letter-size printer "Test" the way Mono lists CUPS printers, as this machine has
+    ''' none (print jobs need page settings, which Mono takes from an installed printer).
+    ''' </summary>
+    Public Sub Printer()
+        Dim f = BindingFlags.NonPublic Or BindingFlags.Static Or BindingFlags.Instance
+        Dim asm = GetType(Drawing.Printing.PrinterSettings).Assembly
+        Dim services = asm.GetType("System.Drawing.Printing.PrintingServicesUnix", True)
+        Dim printers As New Installed()
+        Dim ps As New Drawing.Printing.PrinterSettings()
+        GetType(Drawing.Printing.PrinterSettings).GetField("paper_sizes", f).SetValue(ps, New Drawing.Printing.PrinterSettings.PaperSizeCollection({New Drawing.Printing.PaperSize("Letter", 850, 1100)}))
+        GetType(Drawing.Printing.PrinterSettings).GetField("paper_sources", f).SetValue(ps, New Drawing.Printing.PrinterSettings.PaperSourceCollection({}))
+        GetType(Drawing.Printing.PrinterSettings).GetField("printer_resolutions", f).SetValue(ps, New Drawing.Printing.PrinterSettings.PrinterResolutionCollection({}))
+        Dim p = Activator.CreateInstance(asm.GetType("System.Drawing.Printing.SysPrn+Printer", True), {"", "", "", ""})
+        p.GetType().GetField("Settings").SetValue(p, ps)
+        printers("Test") = p
+        services.GetField("installed_printers", f).SetValue(Nothing, printers)
+        services.GetField("cups_installed", f).SetValue(Nothing, True)
+        services.GetField("default_printer", f).SetValue(Nothing, "Test")
+    End Sub
+
+    ''' <summary>Mono clears its printer list to reload it from CUPS; this list keeps "Test".</summary>
+    Private Class Installed
+        Inherits Hashtable
+        Public Overrides Sub Clear()
+        End Sub
+    End Class
 
     ''' <summary>Types file into the next file dialog shown and presses its Open/Save button.</summary>
     Public Sub Pick(ByVal dlg As FileDialog, ByVal file As String)
@@ -110,6 +140,18 @@ Public Module FileJobsKit
         Return file
     End Function
 
+    ''' <summary>Runs one SQL statement on a saved workspace (an SQLite file) and gives its output.</summary>
+    Public Function Sql(ByVal file As String, ByVal statement As String) As String
+        Dim psi As New Diagnostics.ProcessStartInfo("sqlite3", """" & file & """ """ & statement & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Using p = Diagnostics.Process.Start(psi)
+            Dim output = p.StandardOutput.ReadToEnd().Trim()
+            p.WaitForExit()
+            Return output
+        End Using
+    End Function
+
     Public Sub Open(ByVal main As frmPrincipal, ByVal file As String)
         Pick(main.dlgOpenGeoWorkspace, file)
         Program.Click(main.mnbOpenWorkspace)
@@ -146,6 +188,198 @@ Public Class FileJobsTests
                    Assert.True(m0.ptema(2).blnLabel)
                    Assert.Equal(colours, Enumerable.Range(0, 3).Select(Function(i) m0.ptema(i).pTema.Symbol.Color).ToArray())
                    Assert.Equal({"cities", "roads", "areas"}, m0.Legenda1.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewWorkspaceAsksToSaveThenLeavesOneEmptyMap()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Workspace(main)
+                   Dialogs.Answer = DialogResult.No
+                   Program.Click(main.mnbNewWorkspace)
+                   Assert.Equal({CType(Program.GetField(main, "msg"), String())(6)}, Dialogs.Messages.ToArray())
+                   Assert.Equal(1, contamapa)
+                   Assert.Equal(0, contaconexao)
+                   Assert.Equal("Map1", mdlGlobal.frmMapa(0).Text)
+                   Assert.Equal(0, mdlGlobal.frmMapa(0).Map1.Layers.Count)
+                   Assert.Equal(1, main.MdiChildren.Count(Function(f) f.Visible))
+                   Assert.False(mdlGlobal.Arquivo.salvarsimnao)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsWritesEveryTableToTheNewName()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Workspace(main)
+                   mdlGlobal.frmMapa(0).Activate()
+                   Dim file = IO.Path.Combine(TestData.NewFolder("ws"), "other.gmp")
+                   Pick(main.dlgSaveGeoWorkspace, file)
+                   Program.Click(main.mnbSaveWorkspaceAs)
+                   Assert.Equal("EvtaRa - other", main.Text)
+                   Assert.Equal(1, mdlGlobal.Arquivo.status)
+                   For Each table In {"Workspace", "Conexao", "Mapa", "Legenda", "Escala", "Zoom", "Extents", "Texto", "Tema", "PTema", "PLabel"}
+                       Assert.NotEqual("0", Sql(file, "select count(*) from " & table))
+                   Next
+                   Assert.Equal("1.3/2009", Sql(file, "select Versao from Workspace"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenAsksForAMissingFolderAndListsMissingFiles()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Dim dir = Workspace(main)
+                   mdlGlobal.frmMapa(0).Activate()
+                   Dim file = Saved(main, "moved")
+                   Dim moved = TestData.NewFolder("moved")
+                   For Each f In IO.Directory.GetFiles(dir).Where(Function(x) Not IO.Path.GetFileName(x).StartsWith("roads"))
+                       IO.File.Move(f, IO.Path.Combine(moved, IO.Path.GetFileName(f)))
+                   Next
+                   IO.Directory.Delete(dir, True)
+                   Dim asked As String = Nothing, listed As String() = Nothing
+                   Dialogs.WhenShown(Of frmAlteraConexao)(Sub(f)
+                                                              asked = f.txtAtual.Text
+                                                              f.txtNew.Text = moved
+                                                              f.btOK.PerformClick()
+                                                          End Sub)
+                   Dialogs.WhenShown(Of frmLista)(Sub(f)
+                                                      listed = f.ListBox1.Items.Cast(Of String).ToArray()
+                                                      f.Close()
+                                                  End Sub)
+                   Open(main, file)
+                   Assert.Equal(dir, asked)
+                   Assert.Equal(moved, pconexao(0).Path)
+                   Assert.Equal(2, mdlGlobal.frmMapa(0).Map1.Layers.Count)
+                   Assert.Equal(1, listed.Length)
+                   Assert.Contains("roads", listed(0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenRefusesAnotherVersionWithItsMessage()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Workspace(main)
+                   mdlGlobal.frmMapa(0).Activate()
+                   Dim file = Saved(main, "old")
+                   Sql(file, "update Workspace set Versao = '0.9/2004'")
+                   Open(main, file)
+                   Assert.Equal({CStr(mdlGlobal.Arquivo.msg(2))}, Dialogs.Messages.ToArray())
+                   Assert.Equal(1, contamapa)
+                   Assert.Equal(0, mdlGlobal.frmMapa(0).Map1.Layers.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DataWindowColumnsComeBackOnTheirWindowPastOneThatFailed()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Dim dir = Workspace(main)
+                   Dim dbf = IO.Path.Combine(dir, "roads.dbf")
+                   Dim good = IO.File.ReadAllBytes(dbf)
+                   IO.File.WriteAllBytes(dbf, {1, 2, 3})
+                   mdlGlobal.frmMapa(0).Activate()
+                   Activate(0, 1)
+                   Program.Click(main.mnbDataWindow)
+                   IO.File.WriteAllBytes(dbf, good)
+                   mdlGlobal.frmMapa(0).Activate()
+                   Activate(0, 0)
+                   Program.Click(main.mnbDataWindow)
+                   Dim areas As frmDados = pDados(1)
+                   Dialogs.WhenShown(Of frmPropDados)(Sub(f)
+                                                          f.ch.SetItemChecked(2, False)
+                                                          f.btOK.PerformClick()
+                                                      End Sub)
+                   Program.Click(areas.mnProperties)
+                   Assert.Equal({True, True, False}, areas.colVisible)
+                   mdlGlobal.frmMapa(0).Activate()
+                   Dialogs.Messages.Clear()
+                   Dim file = Saved(main, "grids")
+                   Assert.Empty(Dialogs.Messages)
+                   Open(main, file)
+                   Assert.Equal(1, pDados.Count)
+                   Assert.Equal("areas", CType(pDados(0), frmDados).Text)
+                   Assert.Equal({True, True, False}, CType(pDados(0), frmDados).colVisible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CopyAndExportBmpGiveTheMapPicture()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Workspace(main)
+                   Dim m = mdlGlobal.frmMapa(0)
+                   m.Activate()
+                   Clipboard.Clear()
+                   Program.Click(main.mnbCopy)
+                   Assert.True(Clipboard.ContainsImage())
+                   Dim file = IO.Path.Combine(TestData.NewFolder("export"), "map.bmp")
+                   Pick(m.dlgSalvarImagem, file)
+                   Program.Click(main.mnbExport)
+                   Using b As New System.Drawing.Bitmap(file)
+                       Assert.Equal(m.Map1.ClientSize, b.Size)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintJobsSetUpPreviewAndPrintTheMap()
+        UI.Run(Sub()
+                   Printer()
+                   Dim main = FileJobsKit.Start()
+                   Workspace(main)
+                   Dim m = mdlGlobal.frmMapa(0)
+                   m.Activate()
+                   m.PrintDocument1.DefaultPageSettings.Margins.Left = 40
+                   Dialogs.WhenShown(Of Form)(Sub(f) f.AcceptButton.PerformClick())
+                   Program.Click(main.mnbPrintSetup)
+                   ' One inch, give or take the dialog's round trip through millimetres.
+                   Assert.InRange(m.PrintDocument1.DefaultPageSettings.Margins.Left, 98, 100)
+                   Assert.True(m.PrintDocument1.DefaultPageSettings.Landscape)
+                   Dim previewed = 0
+                   Dialogs.WhenShown(Of PrintPreviewDialog)(Sub(f)
+                                                                UI.Pump(300)
+                                                                previewed = CType(Program.GetField(f.PrintPreviewControl, "page_infos"), Drawing.Printing.PreviewPageInfo()).Length
+                                                                f.Close()
+                                                            End Sub)
+                   Program.Click(main.mnbPrintPreview)
+                   UI.Pump(400)
+                   Assert.Equal(1, previewed)
+                   Dim shot = CType(Program.GetField(m, "Print_Form"), Drawing.Bitmap)
+                   Assert.Equal(m.Size, shot.Size)
+                   Assert.NotEqual(shot.GetPixel(1, 1), shot.GetPixel(m.Map1.Left + m.Map1.Width \ 2, m.Map1.Top + m.Map1.Height \ 2))
+                   Dim pages As New Drawing.Printing.PreviewPrintController
+                   m.PrintDocument1.PrintController = pages
+                   Dialogs.WhenShown(Of Form)(Sub(f) f.AcceptButton.PerformClick())
+                   Program.Click(main.mnbPrintMap)
+                   Assert.Equal(1, pages.GetPreviewPageInfo().Length)
+                   Dim prn = IO.Path.Combine(TestData.NewFolder("print"), "map.prn")
+                   Dialogs.WhenShown(Of frmPrint)(Sub(f)
+                                                      f.cbPrinttoFile.Checked = True
+                                                      f.tbFile.Text = prn
+                                                      f.Button1.PerformClick()
+                                                  End Sub)
+                   Program.Click(main.mnbPrintVetorial)
+                   Assert.True(New IO.FileInfo(prn).Length > 0)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksToSaveAndCancelKeepsTheProgram()
+        UI.Run(Sub()
+                   Dim main = FileJobsKit.Start()
+                   Workspace(main)
+                   Dialogs.Answer = DialogResult.Cancel
+                   Program.Click(main.mnbExit)
+                   Assert.Equal({CType(Program.GetField(main, "msg"), String())(8)}, Dialogs.Messages.ToArray())
+                   Assert.True(main.Visible)
+                   mdlGlobal.Arquivo.salvarsimnao = False
+                   Dialogs.Answer = DialogResult.No
+                   Program.Click(main.mnbExit)
+                   Assert.Equal(CType(Program.GetField(main, "msg"), String())(9), Dialogs.Messages.Last())
+                   Assert.True(main.Visible)
                End Sub)
     End Sub
 End Class
