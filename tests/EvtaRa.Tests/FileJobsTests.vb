@@ -160,6 +160,18 @@ Public Module FileJobsKit
 End Module
 
 Public Class FileJobsTests
+    Implements IDisposable
+
+    ''' <summary>Hides the windows and puts the pointer back in the middle of the screen, where Start took it from.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                       f.Hide()
+                   Next
+                   UI.Pump()
+               End Sub)
+        Process.Start("xdotool", "mousemove 640 512").WaitForExit()
+    End Sub
     <Fact>
     Public Sub SaveThenOpenGivesBackTheWorkspace()
         UI.Run(Sub()
@@ -169,6 +181,7 @@ Public Class FileJobsTests
                    mdlGlobal.frmMapa(0).Activate()
                    Dim e = mdlGlobal.frmMapa(0).Map1.Extent
                    Dim extent = {e.Left + e.Width / 2, e.Top, e.Bottom}
+                   Dim size = main.Size
                    Dim file = Saved(main, "two")
                    Assert.True(IO.File.Exists(file))
                    Assert.False(mdlGlobal.Arquivo.salvarsimnao)
@@ -186,6 +199,8 @@ Public Class FileJobsTests
                    Assert.Equal(1, m0.controlet)
                    Assert.Equal("Hello", m0.teto(0))
                    Assert.True(m0.ptema(2).blnLabel)
+                   Assert.IsAssignableFrom(Of LabelPlacer)(m0.ptema(2).pTema.Renderer)
+                   Assert.Equal(size, main.Size)
                    Assert.Equal(colours, Enumerable.Range(0, 3).Select(Function(i) m0.ptema(i).pTema.Symbol.Color).ToArray())
                    Assert.Equal({"cities", "roads", "areas"}, m0.Legenda1.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
                End Sub)
@@ -223,6 +238,10 @@ Public Class FileJobsTests
                        Assert.NotEqual("0", Sql(file, "select count(*) from " & table))
                    Next
                    Assert.Equal("1.3/2009", Sql(file, "select Versao from Workspace"))
+                   ' From now on Save writes there without asking.
+                   Program.Click(main.mnbNewMapWindow)
+                   Program.Click(main.mnbSaveWorkspace)
+                   Assert.Equal("3", Sql(file, "select count(*) from Mapa"))
                End Sub)
     End Sub
 
