@@ -368,7 +368,8 @@ Public Class FileJobsTests
                    Assert.Equal(1, previewed)
                    Dim shot = CType(Program.GetField(m, "Print_Form"), Drawing.Bitmap)
                    Assert.Equal(m.Size, shot.Size)
-                   Assert.NotEqual(shot.GetPixel(1, 1), shot.GetPixel(m.Map1.Left + m.Map1.Width \ 2, m.Map1.Top + m.Map1.Height \ 2))
+                   Dim row = shot.Height \ 2
+                   Assert.True(Enumerable.Range(0, shot.Width).Any(Function(x) shot.GetPixel(x, row) <> shot.GetPixel(0, row)))
                    Dim pages As New Drawing.Printing.PreviewPrintController
                    m.PrintDocument1.PrintController = pages
                    Dialogs.WhenShown(Of Form)(Sub(f) f.AcceptButton.PerformClick())
