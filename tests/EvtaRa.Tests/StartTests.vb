@@ -17,9 +17,12 @@ Public Class StartTests
                 If line Is Nothing Then Exit Do
                 If line.Contains("ENTER: System.Windows.Forms.MessageBox:Show") Then shown = line
             Loop
-            Threading.Thread.Sleep(1500)
-            Process.Start("xdotool", "key Return").WaitForExit()
-            Assert.True(p.WaitForExit(30000))
+            ' The user answers the message box; it may take a moment to show.
+            For i = 1 To 30
+                Process.Start("xdotool", "key Return").WaitForExit()
+                If p.WaitForExit(1000) Then Exit For
+            Next
+            Assert.True(p.HasExited)
             Assert.Equal(0, p.ExitCode)
         End Using
         Assert.Contains("The license file is not found", shown)
