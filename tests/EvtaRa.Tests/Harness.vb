@@ -82,11 +82,10 @@ Public Module Dialogs
     ''' <summary>Runs act on the next shown form of type T, once.</summary>
     Public Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
         handlers.Add(Function(f As Form)
-                         If TypeOf f Is T Then
-                             act(CType(f, T))
-                             Return True
-                         End If
-                         Return False
+                         If Not TypeOf f Is T Then Return False
+                         ' Run outside the timer's Tick, so that a dialog the action opens is answered too.
+                         f.BeginInvoke(Sub() act(CType(f, T)))
+                         Return True
                      End Function)
     End Sub
 
@@ -117,6 +116,8 @@ Public Module Program
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Hide()
         Next
+        ' Keep the X pointer off the windows: without a window manager it would move over the map.
+        Diagnostics.Process.Start("xdotool", "mousemove 0 0").WaitForExit()
         GetType(mdlGlobal).TypeInitializer?.Invoke(Nothing, Nothing)
         Dialogs.Reset()
         Dim main = CType(FormatterServices.GetUninitializedObject(GetType(frmPrincipal)), frmPrincipal)

@@ -19,7 +19,8 @@ Public Class StartTests
             Loop
             ' The user answers the message box; it may take a moment to show.
             For i = 1 To 30
-                Process.Start("xdotool", "key Return").WaitForExit()
+                ' Without a window manager the keyboard follows the pointer: point at the centred box.
+                Process.Start("xdotool", "mousemove 640 512 key Return").WaitForExit()
                 If p.WaitForExit(1000) Then Exit For
             Next
             Assert.True(p.HasExited)
