@@ -314,18 +314,30 @@ Public Class Legenda
                     Next
                     grupo.Add(vm)
                 Case "RANGE"
-                    ' Equal intervals between the field's minimum and maximum, coloured from the
-                    ' start colour to the end colour chosen in the form.
-                    .TipoRange = "EQUAL"
+                    ' Quantiles (classes of near-equal record counts) or equal intervals between the
+                    ' field's minimum and maximum, as chosen in the form, coloured from the start
+                    ' colour to the end colour; point symbols grow from the start to the end size.
+                    .TipoRange = IIf(frm.cbClassification.Text = CStr(frm.cbClassification.Items(1)), "EQUAL", "QUANTILE")
                     .nudMax = 100
                     Dim stat As MapObjectsLT2.Statistics = .pTema.Records.CalculateStatistics(frm.CampoSelecionado)
+                    Dim ordem As MapObjectsLT2.Recordset = .pTema.SearchExpression("FeatureID > -1 order by " & frm.CampoSelecionado)
+                    Dim valores As New List(Of Double)
+                    Do While Not ordem.EOF
+                        valores.Add(ordem.Fields(frm.CampoSelecionado).Value)
+                        ordem.MoveNext()
+                    Loop
                     Dim cb As MapObjectsLT2.ClassBreaksRenderer = frm.range
                     cb.SymbolType = .pTema.Symbol.SymbolType
                     Dim k As Integer
                     For k = 0 To cb.BreakCount - 1
-                        cb.Break(k) = stat.Min + (stat.Max - stat.Min) * (k + 1) / (cb.BreakCount + 1)
+                        If .TipoRange = "QUANTILE" Then
+                            cb.Break(k) = valores(CInt(Math.Ceiling(valores.Count * (k + 1) / (cb.BreakCount + 1))) - 1)
+                        Else
+                            cb.Break(k) = stat.Min + (stat.Max - stat.Min) * (k + 1) / (cb.BreakCount + 1)
+                        End If
                     Next
                     cb.RampColors(Convert.ToUInt32(RGB(frm.pbCorInicial.BackColor.R, frm.pbCorInicial.BackColor.G, frm.pbCorInicial.BackColor.B)), Convert.ToUInt32(RGB(frm.pbCorFinal.BackColor.R, frm.pbCorFinal.BackColor.G, frm.pbCorFinal.BackColor.B)))
+                    If .Tipo = "PONTO" Then cb.SizeSymbols(frm.nudSimboloInicial.Value, frm.nudSimboloFinal.Value)
                     grupo.Add(cb)
                 Case "DOT"
                     frm.dot.DrawBackground = False
