@@ -68,7 +68,7 @@ Partial Public Class Arquivo
                     With .ptema(temas)
                         ' Path keeps File_Path up to, but not including, the last separator.
                         ' Example: "C:\dados\rios.shp" gives "C:\dados".
-                        .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                        .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOfAny({"\"c, "/"c}))
 
                         .EscalaMax = TemaCorrente.EscalaMax
                         .EscalaMin = TemaCorrente.EscalaMin
