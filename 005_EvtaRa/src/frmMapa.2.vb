@@ -887,6 +887,7 @@ Partial Public Class frmMapa
 		'frmMapa
 		'
 		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+		Me.CancelButton = Me.btESC
 		Me.ClientSize = New System.Drawing.Size(678, 370)
 		Me.Controls.Add(Me.lbEdit)
 		Me.Controls.Add(Me.txtTexto)

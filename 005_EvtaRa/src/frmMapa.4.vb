@@ -76,7 +76,7 @@ Partial Public Class frmMapa
                         ExtAtual.Right = (ExtRect.Left + ExtRect.Width()) + largura
                         ExtAtual.Left = (ExtRect.Left()) - largura
                         ExtAtual.Top = (ExtRect.Top()) + altura
-                        ExtAtual.Bottom = (ExtRect.Top() + ExtRect.Height()) - altura
+                        ExtAtual.Bottom = (ExtRect.Top() - ExtRect.Height()) - altura
                         Map1.Extent = ExtAtual
                         mdlGlobal.Arquivo.salvarsimnao = True
                         frmPrincipal.mnbSaveWorkspace.Enabled = True

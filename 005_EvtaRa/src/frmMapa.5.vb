@@ -61,7 +61,7 @@ Partial Public Class frmMapa
         'FIM DAS ACOES DO MOUSE
     End Sub
     ''' <summary>
-    ''' Starts a scale bar drag. The real panel is hidden and PanelMove is dragged in its place; the
+    ''' Starts a scale bar drag. PanelMove is dragged in place of the real panel, which stays put; the
     ''' position is copied back on release.
     ''' </summary>
     Private Sub Panelscala_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelEscala.MouseDown
@@ -84,7 +84,6 @@ Partial Public Class frmMapa
 
 		PanelMove.Location = PanelEscala.Location
 
-		PanelEscala.Visible = False
 		PanelMove.Visible = True
     End Sub
     Private Sub Panelscala_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelEscala.MouseUp
@@ -94,8 +93,8 @@ Partial Public Class frmMapa
 		PanelEscala.Location = PanelMove.Location
     End Sub
     ''' <summary>
-    ''' Still fires while PanelEscala is hidden, because the panel kept mouse capture from
-    ''' MouseDown. e is therefore relative to the panel's unmoved position.
+    ''' The panel stays in place, with the mouse capture from MouseDown, while PanelMove is
+    ''' dragged. e is therefore relative to the panel's unmoved position.
     ''' </summary>
     Private Sub Panelscala_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelEscala.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -188,9 +187,6 @@ Partial Public Class frmMapa
 		    Legenda2.Width = Legenda1.Width
 		    Legenda2.Location = Legenda1.Location
 		    LabelMoveLegend.Location = LabelLegenda.Location
-
-		    Legenda1.Visible = False
-		    LabelLegenda.Visible = False
 
             Legenda2.vindoarrastar = True
             Legenda2.iniciar2()
