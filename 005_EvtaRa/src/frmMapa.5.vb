@@ -629,7 +629,7 @@ Partial Public Class frmMapa
         contadorer = contadorer + 1
 
         Do While contadorer < quantum
-            If Map1.Layers.Item(ptema(contadorer).LegIndice).Visible = True Then
+            If Map1.Layers.Item(quantum - 1 - contadorer).Visible = True Then
                 ' In map units Top is greater than Bottom, so the union keeps the larger Top and
                 ' the smaller Bottom. Example: (T10, B0, L0, R5) and (T8, B-2, L3, R12) give T10,
                 ' B-2, L0, R12.

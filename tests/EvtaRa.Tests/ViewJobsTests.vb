@@ -50,6 +50,15 @@ Public Module ViewKit
         Return mdlGlobal.frmMapa(0)
     End Function
 
+    ''' <summary>Insert > Query's steps once frmFilter is answered: a query theme of areas, on top.</summary>
+    Public Sub AddQuery(ByVal name As String, ByVal where As String)
+        numeroConexao = 0
+        Assert.True(Program.CallMember(Map.Legenda1, "prepararTema", IO.Path.Combine(ShapeDir, "areas.shp"), name, "QUERY"))
+        mdlGlobal.Arquivo.TemaCorrente.StringQuery = where
+        Assert.True(mdlGlobal.Arquivo.addVetorial())
+        Map.Legenda1.iniciar2()
+    End Sub
+
     ''' <summary>Selects the legend row of theme t, which makes it the active theme.</summary>
     Public Sub Activate(ByVal t As Integer)
         Dim lv = Map.Legenda1.ListView1
@@ -241,6 +250,10 @@ Public Class ViewJobsTests
                    ClickAt(Map.Map1, Px(-45.5, -19))
                    Assert.Equal({"NAME=Area1", "POP=200"}, rows)
                    Assert.EndsWith("(areas)", title)
+                   ' The tool rests a moment before it answers clicks again.
+                   Assert.Equal("POINT", Map.strMapaAcao)
+                   UI.Pump(3000)
+                   Assert.Equal("INFO", Map.strMapaAcao)
                End Sub)
     End Sub
 
@@ -251,12 +264,7 @@ Public Class ViewJobsTests
                    Program.Click(main.mnbInfo)
                    ClickAt(Map.Map1, Px(-45.5, -19))
                    Assert.Equal({Map.msg(8)}, Dialogs.Messages.ToArray())
-                   ' Insert > Query's steps once frmFilter is answered: areas with POP >= 200.
-                   numeroConexao = 0
-                   Assert.True(Program.CallMember(Map.Legenda1, "prepararTema", IO.Path.Combine(ShapeDir, "areas.shp"), "big", "QUERY"))
-                   mdlGlobal.Arquivo.TemaCorrente.StringQuery = "POP >= 200 "
-                   Assert.True(mdlGlobal.Arquivo.addVetorial())
-                   Map.Legenda1.iniciar2()
+                   AddQuery("big", "POP >= 200 ")
                    Activate(2)
                    Dim titles As New List(Of String)
                    Dialogs.WhenShown(Of frmInfo)(Sub(f)
@@ -358,12 +366,14 @@ Public Class ViewJobsTests
     Public Sub FullExtentShowsEveryVisibleLayer()
         UI.Run(Sub()
                    Dim main = ViewKit.Open()
+                   AddQuery("big", "POP >= 200 ")
                    SetExtent(-50, -49, -18, -19)
                    Program.Click(main.mnbFull)
                    ' Areas span -51..-40 x -21..-17, cities -50..-42 x -20..-16: the union fits by its height.
                    Dim e = Map.Map1.Extent
                    Assert.Equal({-45.5, -18.5, 5.0}, {(e.Left + e.Right) / 2, (e.Top + e.Bottom) / 2, e.Height}.Select(Function(v) Math.Round(v, 6)).ToArray())
-                   Map.Legenda1.ListView1.Items(0).Checked = False
+                   ' Hiding cities, the middle row, leaves the areas, fitted by their width.
+                   Map.Legenda1.ListView1.Items(1).Checked = False
                    UI.Pump(100)
                    Program.Click(main.mnbFull)
                    e = Map.Map1.Extent
