@@ -229,6 +229,9 @@ Public Class ToolBarContainer
         across += thick
         If vertical AndAlso Width <> across Then Width = across
         If Not vertical AndAlso Height <> across Then Height = across
+        ' An empty container is hidden rather than left at zero size: Mono stacks the map window
+        ' above the controls drawn over it when a zero-size window lies between them.
+        Visible = bars.Count > 0
     End Sub
 
     ''' <summary>The size a bar needs for its shown items, from the items' own preferred sizes.</summary>

@@ -400,15 +400,10 @@ Public Class ViewJobsTests
     End Sub
 
     <Fact>
-    Public Sub LegendHidesShowsAndIsDraggedWithinTheMap()
+    Public Sub LegendIsDraggedWithinTheMapAndHidesAndShows()
         UI.Run(Sub()
                    Dim main = ViewKit.Open()
                    Dim lg = Map.Legenda1
-                   Program.Click(main.mnbLegend)
-                   Assert.False(lg.Visible Or Map.LabelLegenda.Visible Or main.mnbLegend.Checked)
-                   Program.Click(main.mnbLegend)
-                   Assert.True(lg.Visible And Map.LabelLegenda.Visible And main.mnbLegend.Checked)
-                   Assert.Equal(2, lg.ListView1.Items.Count)
                    Dim start = lg.Location
                    Drag(Map.LabelLegenda, Pt(50, 10), Pt(250, 110))
                    Assert.Equal(Pt(start.X + 200, start.Y + 100), lg.Location)
@@ -416,6 +411,11 @@ Public Class ViewJobsTests
                    Assert.True(lg.Visible And Not Map.Legenda2.Visible)
                    Drag(Map.LabelLegenda, Pt(50, 10), Pt(1000, 700))
                    Assert.Equal(Pt(Map.Map1.Width - lg.Width, Map.Map1.Height - lg.Height), lg.Location)
+                   Program.Click(main.mnbLegend)
+                   Assert.False(lg.Visible Or Map.LabelLegenda.Visible Or main.mnbLegend.Checked)
+                   Program.Click(main.mnbLegend)
+                   Assert.True(lg.Visible And Map.LabelLegenda.Visible And main.mnbLegend.Checked)
+                   Assert.Equal(2, lg.ListView1.Items.Count)
                End Sub)
     End Sub
 
@@ -490,13 +490,13 @@ Public Class ViewJobsTests
                    Activate(0)
                    Assert.Equal(Map.msg(21) & "areas", main.sbpTema.Text)
                    SetExtent(-52, -40, -15, -20)
-                   Xdo($"mousemove {Scr(Map.Map1, Pt(100, 50))} sleep 0.1 mousemove {Scr(Map.Map1, Pt(101, 50))}")
-                   Dim p = Map.Map1.ToMapPoint(101, 50)
+                   Xdo($"mousemove {Scr(Map.Map1, Pt(400, 200))} sleep 0.1 mousemove {Scr(Map.Map1, Pt(401, 200))}")
+                   Dim p = Map.Map1.ToMapPoint(401, 200)
                    Assert.Equal("LAT: " & p.Y.ToString("#,##0.000") & "  LON: " & p.X.ToString("#,##0.000"), main.StatusBarPanel4.Text)
                    Assert.Equal(Map.msg(6) & Map.Escala.RFScale.ToString("###,###,###,###,###"), main.StatusBarPanel2.Text)
                    Assert.True(Map.Escala.RFScale > 1000)
                    SetExtent(7500000, 7600000, 200000, 100000)
-                   Xdo($"mousemove {Scr(Map.Map1, Pt(100, 60))}")
+                   Xdo($"mousemove {Scr(Map.Map1, Pt(400, 210))}")
                    Assert.Equal(Map.msg(24), main.StatusBarPanel4.Text)
                End Sub)
     End Sub
