@@ -20,7 +20,7 @@ Partial Public Class frmBuy
 
     Private Sub btBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBuy.Click
         ' Opens the page in the default browser. The form stays open.
-        Call System.Diagnostics.Process.Start("http://www.vendor.example/viewer")
+        abrirNoSistema("http://www.vendor.example/viewer")
     End Sub
     Public Sub traduz()
         Dim T As New Traducao(33)

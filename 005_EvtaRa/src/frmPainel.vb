@@ -13,7 +13,7 @@ Public contador As Integer      'conta vezes com duplo clique do label 53
 Public vimdostilo As Boolean    'verifica se vim da execucao de temas por estilo
 Private Sub frmPainel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-    salvarsimnao.Text = mdlGlobal.salvarsimnao
+    salvarsimnao.Text = mdlGlobal.Arquivo.salvarsimnao
     dblScale.Text = mdlGlobal.dblScale
     Try
         ' mdlGlobal.Current may be Nothing. Reading .Text on it throws, so the exception message

@@ -648,8 +648,9 @@ Partial Public Class frmPrincipal
 
     Private Sub mnbHelpTopics_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnbHelpTopics.Activate
         Try
-            ' A failure to open help is shown to the user instead of ending the command.
-            System.Diagnostics.Process.Start(hp.HelpNamespace)
+            ' The help file is found from the program's folder. A failure to open it is shown to the
+            ' user instead of ending the command.
+            abrirNoSistema(IO.Path.Combine(ProgramPath, hp.HelpNamespace))
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

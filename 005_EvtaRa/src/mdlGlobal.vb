@@ -130,4 +130,15 @@ Friend Module mdlGlobal
     Public pathTriaguloGoogle As String
     Public pathCruzGoogle As String
     Public pathOutrosGoogle As String
+
+    ''' <summary>
+    ''' Hands a file or an address to the system's handler: the shell on Windows, xdg-open elsewhere.
+    ''' </summary>
+    Public Sub abrirNoSistema(ByVal alvo As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & alvo & """")
+        Else
+            Process.Start(alvo)
+        End If
+    End Sub
 End Module
