@@ -32,16 +32,6 @@ Public Module FileJobsKit
         Return dir
     End Function
 
-    ''' <summary>Program.Start, with the program folder ending in a separator as the program's own start gives it.</summary>
-    ''' The pointer is moved off the windows first, so that no stray mouse move reaches a map.
-    Public Function Start() As frmPrincipal
-        Process.Start("xdotool", "mousemove 1279 1023").WaitForExit()
-        Dim main = Program.Start()
-        ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
-        Directory.CreateDirectory(ProgramPath & "System/Temp")
-        Return main
-    End Function
-
     ''' <summary>
     ''' Installs a Letter-size printer "Test" the way Mono lists CUPS printers, as this machine has
     ''' none (print jobs need page settings, which Mono takes from an installed printer).
@@ -175,7 +165,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub SaveThenOpenGivesBackTheWorkspace()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    Dim colours = Enumerable.Range(0, 3).Select(Function(i) mdlGlobal.frmMapa(0).ptema(i).pTema.Symbol.Color).ToArray()
                    mdlGlobal.frmMapa(0).Activate()
@@ -209,7 +199,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub NewWorkspaceAsksToSaveThenLeavesOneEmptyMap()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    Dialogs.Answer = DialogResult.No
                    Program.Click(main.mnbNewWorkspace)
@@ -226,7 +216,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub SaveAsWritesEveryTableToTheNewName()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    mdlGlobal.frmMapa(0).Activate()
                    Dim file = IO.Path.Combine(TestData.NewFolder("ws"), "other.gmp")
@@ -248,7 +238,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub OpenAsksForAMissingFolderAndListsMissingFiles()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Dim dir = Workspace(main)
                    mdlGlobal.frmMapa(0).Activate()
                    Dim file = Saved(main, "moved")
@@ -279,7 +269,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub OpenRefusesAnotherVersionWithItsMessage()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    mdlGlobal.frmMapa(0).Activate()
                    Dim file = Saved(main, "old")
@@ -294,7 +284,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub DataWindowColumnsComeBackOnTheirWindowPastOneThatFailed()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Dim dir = Workspace(main)
                    Dim dbf = IO.Path.Combine(dir, "roads.dbf")
                    Dim good = IO.File.ReadAllBytes(dbf)
@@ -327,7 +317,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub CopyAndExportBmpGiveTheMapPicture()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    Dim m = mdlGlobal.frmMapa(0)
                    m.Activate()
@@ -347,7 +337,7 @@ Public Class FileJobsTests
     Public Sub PrintJobsSetUpPreviewAndPrintTheMap()
         UI.Run(Sub()
                    Printer()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    Dim m = mdlGlobal.frmMapa(0)
                    m.Activate()
@@ -389,7 +379,7 @@ Public Class FileJobsTests
     <Fact>
     Public Sub ExitAsksToSaveAndCancelKeepsTheProgram()
         UI.Run(Sub()
-                   Dim main = FileJobsKit.Start()
+                   Dim main = Program.Start()
                    Workspace(main)
                    Dialogs.Answer = DialogResult.Cancel
                    Program.Click(main.mnbExit)

@@ -19,7 +19,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub NewConnectionOkAddsItAndApplyKeepsTheDialogOpenWithTheNextName()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             Dim dir1 = InsertData.Shapes(), dir2 = InsertData.Shapes()
             Dim nextName As String = Nothing
             InsertData.OnShown(Of frmConexao)(Sub(f)
@@ -40,7 +40,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub NewConnectionRefusesBadNamesFoldersAndDuplicates()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             Dim dir = InsertData.Shapes()
             InsertData.Connect(main, dir)
             Dim empty = TestData.NewFolder("noshp")
@@ -66,7 +66,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub ConnectionManagerListsAddsEditsRenamesAndRemoves()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             Dim dir1 = InsertData.Shapes(), dir2 = InsertData.Shapes(), dir3 = InsertData.Shapes()
             InsertData.Connect(main, dir1)
             Dim rows As New List(Of String)
@@ -105,7 +105,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub ConnectionManagerRefusesToEditOrRemoveAConnectionInUse()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             Dim dir = InsertData.Shapes()
             InsertData.Connect(main, dir)
             InsertData.AddLayers(main, "roads")
@@ -126,7 +126,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddShapefileLayersPutsEachOnTopOfMapAndLegendAndSelectingOneMakesItActive()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             InsertData.AddLayers(main, "areas", "cities")
             Dim m = mdlGlobal.frmMapa(0)
@@ -149,7 +149,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddShapefileMarksFilesThatCannotBeOpenedAndRefusesToAddThem()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             Dim dir = InsertData.Shapes()
             IO.File.WriteAllText(IO.Path.Combine(dir, "broken.shp"), "not a shapefile")
             InsertData.Connect(main, dir)
@@ -171,7 +171,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddImageTakesItsExtentFromTheWorldFile()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.ChooseFile(TestData.Image())
             Program.Click(main.mnbAddImage)
             UI.Pump(100)
@@ -186,7 +186,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddLabelLayerDrawsAFieldAsText()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             InsertData.OnShown(Of frmLabel)(Sub(f)
                 f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf("cities")
@@ -204,7 +204,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddQueryBuildsTheExpressionWithItsButtonsAndAddsTheMatchingFeatures()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             Dim values As String() = Nothing
             InsertData.OnShown(Of frmFilter)(Sub(f)
@@ -231,7 +231,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub QueryShowsDistinctQuotedTextValuesAndRefusesEmptyNoHitAndTooManyHits()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             Dim big = TestData.NewFolder("big")
             NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(Enumerable.Range(0, 32768).Select(Function(i) New NetTopologySuite.Features.Feature(New NetTopologySuite.Geometries.Point(i Mod 200, i \ 200), New NetTopologySuite.Features.AttributesTable From {{"N", i}})), IO.Path.Combine(big, "many.shp"))
@@ -272,7 +272,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddThematicUniqueValuesGivesEachValueItsOwnSymbol()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             Dim vm = CType(InsertData.Thematic(main, "areas", Sub(f) f.ListBoxFields.SelectedItem = "KIND"), ValueMapRenderer)
             Dim m = mdlGlobal.frmMapa(0)
@@ -286,7 +286,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddThematicRangesByQuantileOrEqualIntervalRampColoursAndSizes()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             Dim ranges = Function(kind As String) CType(InsertData.Thematic(main, "cities", Sub(f)
                 f.RadioButtonRange.Checked = True
@@ -311,7 +311,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub AddThematicDotDensityAndFieldStatistics()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             Dim stats As New List(Of String)
             Dim dot = CType(InsertData.Thematic(main, "areas", Sub(f)
@@ -332,7 +332,7 @@ Public Class InsertJobsTests
     <Fact>
     Public Sub RemoveThemeTakesTheActiveThemeOffMapAndLegend()
         UI.Run(Sub()
-            Dim main = InsertData.Start()
+            Dim main = Program.Start()
             InsertData.Connect(main, InsertData.Shapes())
             For Each n In {"areas", "cities", "roads"}
                 InsertData.AddLayers(main, n)
@@ -356,16 +356,6 @@ Public Module InsertData
 
     Private Function Feature(ByVal g As NetTopologySuite.Geometries.Geometry, ByVal name As String, ByVal pop As Integer, ByVal kind As String) As NetTopologySuite.Features.IFeature
         Return New NetTopologySuite.Features.Feature(g, New NetTopologySuite.Features.AttributesTable From {{"NAME", name}, {"POP", pop}, {"KIND", kind}})
-    End Function
-
-    ''' <summary>Program.Start, with the program folder ending in a separator as the program's own start gives it.</summary>
-    ''' The pointer is put in the screen's corner, away from the maps, as a user's mouse would rest elsewhere.
-    Public Function Start() As frmPrincipal
-        Diagnostics.Process.Start("xdotool", "mousemove 0 0").WaitForExit()
-        Dim main = Program.Start()
-        ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
-        Directory.CreateDirectory(ProgramPath & "System/Temp")
-        Return main
     End Function
 
     Public Sub Connect(ByVal main As frmPrincipal, ByVal dir As String)

@@ -30,8 +30,6 @@ Public Module ViewKit
     ''' <summary>The main window with map 1 holding areas and cities, added as frmConexoes' Apply adds them.</summary>
     Public Function Open() As frmPrincipal
         Dim main = Program.Start()
-        ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
-        Directory.CreateDirectory(ProgramPath & "System/Temp")
         ShapeDir = Shapes()
         pconexao(0).Path = ShapeDir : pconexao(0).Name = "shapes" : pconexao(0).Ativa = True
         contaconexao = 1
@@ -455,7 +453,6 @@ Public Class ViewJobsTests
     Public Sub ToolbarsAndStatusBarShowAndHideAndTheLayoutGoesWithTheWorkspace()
         UI.Run(Sub()
                    Dim main = Program.Start()
-                   ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
                    Dim pairs = {(main.mnbStandartT, main.toolbarstandart), (main.mnbConnectionT, main.ToolBarConnection),
                        (main.mnbInsertT, main.toolbarconection), (main.mnbViewT, main.toolbarview), (main.mnbPrintT, main.toolbarsprint),
                        (main.mnbWindowT, main.ToolBarWindow), (main.mnbAnnotationT, main.toolbarsInsert),

@@ -9,7 +9,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub ChangeLanguageListsTheLanguageColumnsWritesTheRegistryAndAsksForARestart()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    ' The key is opened by the path the program writes and reads it with.
                    Dim key = Registry.LocalMachine.OpenSubKey("SOFTWARE\\Privilia\EvtaRa\1.3.3", True)
                    key.SetValue("Language", "none")
@@ -35,7 +35,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub DebugPanelShowsTheSaveFlagOpensTheTestWindowAndSwitchesToMasterMode()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Program.Click(main.mnbCascade)
                    Dim shown As String = Nothing
                    Dim teste = False
@@ -69,7 +69,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub StandardAppliesColoursEscActionScrollBarsRefreshCountAndScaleVisibility()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = mdlGlobal.frmMapa(0)
                    Dim scale = m.mnScale.Checked
                    Dialogs.WhenShown(Of frmPainel)(Sub(f)
@@ -100,7 +100,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub NewMapWindowsUpToTenThenTileVerticallyAndCascade()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    For i = 1 To 10
                        Program.Click(main.mnbNewMapWindow)
                    Next
@@ -120,7 +120,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub RenameTakesTheTypedNameAndRefusesOneOverAHundredCharacters()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = mdlGlobal.frmMapa(0)
                    WindowJobs.Answer("Rivers")
                    Program.Click(main.mnbWindowname)
@@ -135,7 +135,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub MapPropertiesSetMapAndScaleColoursAndScaleVisibility()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = mdlGlobal.frmMapa(0)
                    Dim scale = m.mnScale.Checked
                    Dialogs.WhenShown(Of frmMapaProp)(Sub(f)
@@ -155,7 +155,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub DataWindowShowsTheLayersRecordsWithRecordAndColumnInTheStatusBar()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = WindowJobs.Layer(main)
                    Dim dados = WindowJobs.OpenData(main)
                    Assert.Equal(WindowJobs.LayerNames(m.ptema(0).pTema.Records), WindowJobs.GridNames(dados))
@@ -169,7 +169,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub DataWindowOfAQueryThemeShowsOnlyItsMatchingRecords()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = WindowJobs.Layer(main)
                    Dialogs.WhenShown(Of frmFilter)(Sub(f)
                                                        f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.Cast(Of Object).ToList().FindIndex(Function(x) CStr(x).StartsWith("cities"))
@@ -190,7 +190,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub DataWindowWithoutAnActiveThemeOpensNothingAndSaysSo()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim before = pDados.Count
                    Program.Click(main.mnbDataWindow)
                    Assert.Equal({"There is no active theme selected in the legend."}, Dialogs.Messages)
@@ -201,7 +201,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub FindAndFindNextMatchAPrefixWithOrWithoutCase()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    WindowJobs.Layer(main)
                    Dim dados = WindowJobs.OpenData(main)
                    Program.Click(dados.mnProcurar)
@@ -224,7 +224,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub TablePropertiesShowTheCheckedFieldsInTheChosenStyle()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    WindowJobs.Layer(main)
                    Dim dados = WindowJobs.OpenData(main)
                    Dialogs.WhenShown(Of frmPropDados)(Sub(f)
@@ -243,7 +243,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub ClosingAMapClosesItsDataWindows()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = WindowJobs.Layer(main)
                    Dim dados = WindowJobs.OpenData(main)
                    m.Activate()
@@ -258,7 +258,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub FieldStatisticsOfTheActiveThemesNumericField()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim m = WindowJobs.Layer(main)
                    Dim shown As String() = Nothing
                    Dialogs.WhenShown(Of frmStat)(Sub(f)
@@ -274,7 +274,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub HelpTopicsHandsTheShippedHelpFileToTheSystem()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim calls = WindowJobs.Handler()
                    Program.Click(main.mnbHelpTopics)
                    Dim target = WindowJobs.Handed(calls)
@@ -287,7 +287,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub AboutShowsTheEditionAndCloses()
         UI.Run(Sub()
-                   Dim main = WindowJobs.Start()
+                   Dim main = Program.Start()
                    Dim texts As String() = Nothing
                    Dialogs.WhenShown(Of frmAbout)(Sub(f)
                                                       texts = {f.Text, CStr(f.lbNome.Visible), CStr(f.lbEVA.Visible)}
@@ -301,7 +301,7 @@ Public Class WindowJobsTests
     <Fact>
     Public Sub SplashClosesByItselfAndBuyOpensTheAddressThroughTheSystem()
         UI.Run(Sub()
-                   WindowJobs.Start()
+                   Program.Start()
                    Dim started = DateTime.Now
                    Using s As New frmSplash
                        s.ShowDialog()
@@ -341,16 +341,6 @@ End Class
 
 Public Module WindowJobs
     Private ReadOnly Root As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../.."))
-
-    ''' <summary>The main window, with the pointer moved off the map first (a map under it gets mouse moves as windows change).</summary>
-    Public Function Start() As frmPrincipal
-        Process.Start("xdotool", "mousemove 0 0").WaitForExit()
-        Dim main = Program.Start()
-        ' The program's folder ends with a separator, as the program's own start gives it.
-        ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
-        Directory.CreateDirectory(ProgramPath & "System/Temp")
-        Return main
-    End Function
 
     ''' <summary>Answers the next input box with text.</summary>
     Public Sub Answer(ByVal text As String)
