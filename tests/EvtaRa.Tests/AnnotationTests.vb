@@ -1,0 +1,265 @@
+Imports System.Diagnostics
+Imports System.Drawing
+Imports NetTopologySuite.Features
+Imports Coordinate = NetTopologySuite.Geometries.Coordinate
+Imports GeometryFactory = NetTopologySuite.Geometries.GeometryFactory
+Imports NetTopologySuite.IO.Esri
+
+''' <summary>
+''' A map the annotation tests draw on, the mouse as the user moves it (xdotool on the X display),
+''' and the map as exported to a BMP.
+''' </summary>
+Public Module AnnotMap
+    Public ReadOnly Blue As Color = Color.FromArgb(0, 0, 255)
+    Public ReadOnly Red As Color = Color.FromArgb(255, 0, 0)
+    Public ReadOnly Green As Color = Color.FromArgb(0, 160, 0)
+
+    ''' <summary>Cities: points at (-50 + 2i, -20 + i) named City0..City4.</summary>
+    Public Function Cities() As String
+        Dim dir = TestData.NewFolder("annot")
+        Dim f = Enumerable.Range(0, 5).Select(Function(i) CType(New Feature(New GeometryFactory().CreatePoint(New Coordinate(-50 + i * 2, -20 + i)),
+            New AttributesTable From {{"NAME", "City" & i}, {"POP", (i + 1) * 10}}), IFeature))
+        Shapefile.WriteAllFeatures(f, IO.Path.Combine(dir, "cities.shp"))
+        Return IO.Path.Combine(dir, "cities.shp")
+    End Function
+
+    ''' <summary>Puts the layer on the map and in its theme list as Add Layer leaves it, as the active theme.</summary>
+    Public Sub AddLayer(ByVal map As frmMapa, ByVal file As String)
+        Dim layer As New MapObjectsLT2.MapLayer
+        layer.File = file
+        map.Map1.Layers.Add(layer)
+        map.ptema(0).pTema = layer
+        map.ptema(0).blnTema = True
+        map.ptema(0).blnTemaV = True
+        map.ptema(0).Tipo = "NORMAL"
+        map.ptema(0).Tipoprivilia = "NORMAL"
+        map.TemaAtivo = 0
+        Dim ext = map.Map1.Extent
+        ext.Left = -60 : ext.Right = -30 : ext.Bottom = -30 : ext.Top = -10
+        map.Map1.Extent = ext
+    End Sub
+
+    ''' <summary>Starts the program behind the check; its first map, maximized, shows the cities.</summary>
+    Public Function Make() As frmMapa
+        Program.Start()
+        Dim map = mdlGlobal.frmMapa(0)
+        AddLayer(map, Cities())
+        map.WindowState = FormWindowState.Maximized
+        UI.Pump(200)
+        Return map
+    End Function
+
+    Public Function Main(ByVal map As frmMapa) As frmPrincipal
+        Return CType(Program.GetField(map, "frmPrincipal"), frmPrincipal)
+    End Function
+
+    ''' <summary>The map pixel of a map point.</summary>
+    Public Function Px(ByVal map As frmMapa, ByVal x As Double, ByVal y As Double) As Point
+        Dim o = map.Map1.ToMapPoint(0, 0), u = map.Map1.ToMapPoint(100, 100)
+        Return New Point(CInt((x - o.X) * 100 / (u.X - o.X)), CInt((y - o.Y) * 100 / (u.Y - o.Y)))
+    End Function
+
+    ''' <summary>Runs xdotool steps (map pixels as Points, other steps as commands) while the program handles them.</summary>
+    Public Sub Mouse(ByVal map As frmMapa, ByVal ParamArray steps() As Object)
+        Dim args = steps.Select(Function(s)
+                                    If TypeOf s Is Point Then
+                                        Dim p = map.Map1.PointToScreen(CType(s, Point))
+                                        Return "mousemove " & p.X & " " & p.Y & " sleep 0.15"
+                                    End If
+                                    Return CStr(s) & " sleep 0.15"
+                                End Function)
+        Using p = Process.Start("xdotool", String.Join(" ", args))
+            Do Until p.HasExited
+                UI.Pump(20)
+            Loop
+        End Using
+        UI.Pump(300)
+    End Sub
+
+    Public Sub Drag(ByVal map As frmMapa, ByVal a As Point, ByVal b As Point)
+        Mouse(map, a, "mousedown 1", New Point((a.X + b.X) \ 2, (a.Y + b.Y) \ 2), b, "mouseup 1")
+    End Sub
+
+    ''' <summary>A line from a to b: a click, then a double-click that ends it.</summary>
+    Public Sub TrackLine(ByVal map As frmMapa, ByVal a As Point, ByVal b As Point)
+        Mouse(map, a, "click 1", b, "click --repeat 2 --delay 80 1")
+    End Sub
+
+    Public Sub ClickAt(ByVal map As frmMapa, ByVal p As Point)
+        Mouse(map, p, "click 1")
+    End Sub
+
+    ''' <summary>The map as File > Export Map writes it (ExportMap to a BMP).</summary>
+    Public Function Shot(ByVal map As frmMapa) As Bitmap
+        Dim file = IO.Path.Combine(TestData.NewFolder("shot"), "map.bmp")
+        map.Map1.ExportMap(MapObjectsLT2.ExportMapConstants.moExportBMP, file, 1)
+        Using b As New Bitmap(file)
+            Return New Bitmap(b)
+        End Using
+    End Function
+
+    ''' <summary>How many pixels near colour c lie within r pixels of p.</summary>
+    Public Function Count(ByVal bmp As Bitmap, ByVal c As Color, ByVal p As Point, Optional ByVal r As Integer = 3) As Integer
+        Dim n = 0
+        For x = Math.Max(0, p.X - r) To Math.Min(bmp.Width - 1, p.X + r)
+            For y = Math.Max(0, p.Y - r) To Math.Min(bmp.Height - 1, p.Y + r)
+                Dim q = bmp.GetPixel(x, y)
+                If Math.Abs(CInt(q.R) - c.R) + Math.Abs(CInt(q.G) - c.G) + Math.Abs(CInt(q.B) - c.B) < 60 Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    Public Function Has(ByVal bmp As Bitmap, ByVal c As Color, ByVal p As Point, Optional ByVal r As Integer = 3) As Boolean
+        Return Count(bmp, c, p, r) > 0
+    End Function
+
+    ''' <summary>Fills frmTexto when it opens: text, size, colour, OK.</summary>
+    Public Sub AnswerText(ByVal text As String, ByVal size As Integer, ByVal c As Color)
+        Dialogs.WhenShown(Of frmTexto)(Sub(f)
+                                           f.TextBox1.Text = text
+                                           f.nudSize.Value = size
+                                           f.pbColor.BackColor = c
+                                           f.ButtonOK.PerformClick()
+                                       End Sub)
+    End Sub
+
+    ''' <summary>Help > Painel, its Normal/Master switch, close.</summary>
+    Public Sub MasterMode(ByVal main As frmPrincipal)
+        Dialogs.WhenShown(Of frmPainel)(Sub(f)
+                                            f.Button2.PerformClick()
+                                            f.Close()
+                                        End Sub)
+        Program.Click(main.mnbPainel)
+    End Sub
+End Module
+
+Public Class AnnotationTests
+    Private Shared Function P(ByVal x As Integer, ByVal y As Integer) As Point
+        Return New Point(x, y)
+    End Function
+
+    Private Shared Function Km(ByVal map As frmMapa, ByVal a As Point, ByVal b As Point) As String
+        Return Format(map.Map1.ToMapPoint(a.X, a.Y).DistanceTo(map.Map1.ToMapPoint(b.X, b.Y)) * 110, "0.00") & " Km"
+    End Function
+
+    <Fact>
+    Public Sub MeasureShowsTheTrackedLineInKmAndDrawsIt()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbMeasure)
+                   AnnotMap.TrackLine(map, P(300, 200), P(400, 260))
+                   Assert.Equal("Measure: " & Km(map, P(300, 200), P(400, 260)), main.StatusBarPanel3.Text)
+                   Assert.True(AnnotMap.Has(AnnotMap.Shot(map), AnnotMap.Red, P(350, 230)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RadiusShowsTheTrackedCircleRadiusInKmAndDrawsIt()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbRadius)
+                   AnnotMap.Drag(map, P(300, 250), P(300, 310))
+                   Assert.Equal("Radius: " & Km(map, P(300, 250), P(300, 310)), main.StatusBarPanel5.Text)
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Red, P(360, 250)))
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Red, P(300, 250), 20))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResetMeasureAndResetRadiusTakeEachOffTheMap()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbMeasure)
+                   AnnotMap.TrackLine(map, P(300, 200), P(400, 200))
+                   Program.Click(main.mnbRadius)
+                   AnnotMap.Drag(map, P(300, 350), P(300, 400))
+                   Program.Click(main.mnbResetMeasure)
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Red, P(350, 200)))
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Red, P(350, 350)))
+                   Assert.Equal("Measure", main.StatusBarPanel3.Text)
+                   Program.Click(main.mnbResetRadius)
+                   Assert.False(AnnotMap.Has(AnnotMap.Shot(map), AnnotMap.Red, P(350, 350)))
+                   Assert.DoesNotContain("Km", main.StatusBarPanel5.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TextAsksForTextSizeAndColourDrawsItAndClearTextRemovesIt()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbText)
+                   AnnotMap.AnswerText("Hello", 24, AnnotMap.Green)
+                   AnnotMap.ClickAt(map, P(300, 200))
+                   Assert.Equal("Hello", map.teto(0))
+                   Assert.Equal(24, map.Texto(0).Font.Size)
+                   Assert.True(AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(300, 188), 40) > 30)
+                   Program.Click(main.mnbClearText)
+                   Assert.Equal(0, AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(300, 188), 40))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PointTextDrawsAMarkAndItsTextAndClearPointTextRemovesThem()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbPoint)
+                   AnnotMap.AnswerText("Here", 18, AnnotMap.Green)
+                   AnnotMap.ClickAt(map, P(300, 200))
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(300, 200)))
+                   Assert.True(AnnotMap.Count(shot, AnnotMap.Green, P(300, 190), 30) > 20)
+                   Program.Click(main.mnbClearPoint)
+                   shot = AnnotMap.Shot(map)
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Blue, P(300, 200)))
+                   Assert.Equal(0, AnnotMap.Count(shot, AnnotMap.Green, P(300, 190), 30))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CircleRectangleAndLineAreDrawnAndClearLastTakesEachOff()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbCircle)
+                   AnnotMap.Drag(map, P(200, 150), P(240, 150))
+                   Program.Click(main.mnbRect)
+                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   Program.Click(main.mnbLine)
+                   AnnotMap.TrackLine(map, P(450, 380), P(550, 380))
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(160, 150)))
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)) AndAlso AnnotMap.Has(shot, AnnotMap.Blue, P(400, 285)))
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 285), 20))
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(500, 380)))
+                   Program.Click(main.mnbClearCircle)
+                   Program.Click(main.mnbClearRect)
+                   Program.Click(main.mnbClearLine)
+                   shot = AnnotMap.Shot(map)
+                   For Each q In {P(160, 150), P(350, 250), P(500, 380)}
+                       Assert.False(AnnotMap.Has(shot, AnnotMap.Blue, q))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearAllTakesEveryDrawingMeasureAndRadiusOff()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbRect)
+                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   Program.Click(main.mnbMeasure)
+                   AnnotMap.TrackLine(map, P(300, 400), P(400, 400))
+                   Program.Click(main.mnbClearAll)
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)))
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Red, P(350, 400)))
+                   Assert.Equal("Measure", main.StatusBarPanel3.Text)
+                   ' The next rectangle starts the list again.
+                   Program.Click(main.mnbRect)
+                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   Assert.Equal(1, map.controler)
+               End Sub)
+    End Sub
+End Class
