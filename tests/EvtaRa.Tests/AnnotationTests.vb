@@ -23,17 +23,21 @@ Public Module AnnotMap
         Return IO.Path.Combine(dir, "cities.shp")
     End Function
 
-    ''' <summary>Puts the layer on the map and in its theme list as Add Layer leaves it, as the active theme.</summary>
+    ''' <summary>
+    ''' Adds the cities to the map as frmConexoes' Apply does, through a connection to their folder, and
+    ''' makes them the active theme by selecting their legend row; the map shows them at a fixed extent.
+    ''' </summary>
     Public Sub AddLayer(ByVal map As frmMapa, ByVal file As String)
-        Dim layer As New MapObjectsLT2.MapLayer
-        layer.File = file
-        map.Map1.Layers.Add(layer)
-        map.ptema(0).pTema = layer
-        map.ptema(0).blnTema = True
-        map.ptema(0).blnTemaV = True
-        map.ptema(0).Tipo = "NORMAL"
-        map.ptema(0).Tipoprivilia = "NORMAL"
-        map.TemaAtivo = 0
+        pconexao(0).Name = "Cities"
+        pconexao(0).Path = IO.Path.GetDirectoryName(file)
+        pconexao(0).Ativa = True
+        contaconexao = 1
+        numeroConexao = 0
+        mdlGlobal.path = file
+        map.Legenda1.addlayer()
+        map.Legenda1.iniciar2()
+        map.Legenda1.ListView1.Items(0).Selected = True
+        map.ptema(0).pTema.Symbol.Color = Convert.ToUInt32(&H808080)   ' grey marks: black on the map is annotation text
         Dim ext = map.Map1.Extent
         ext.Left = -60 : ext.Right = -30 : ext.Bottom = -30 : ext.Top = -10
         map.Map1.Extent = ext
@@ -42,6 +46,7 @@ Public Module AnnotMap
     ''' <summary>Starts the program behind the check; its first map, maximized, shows the cities.</summary>
     Public Function Make() As frmMapa
         Program.Start()
+        ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Dim map = mdlGlobal.frmMapa(0)
         AddLayer(map, Cities())
         map.WindowState = FormWindowState.Maximized
@@ -122,6 +127,15 @@ Public Module AnnotMap
                                            f.pbColor.BackColor = c
                                            f.ButtonOK.PerformClick()
                                        End Sub)
+    End Sub
+
+    ''' <summary>Types file into the next file dialog and presses its Open/Save button (Mono's FileDialog).</summary>
+    Public Sub PickFile(ByVal dlg As FileDialog, ByVal file As String)
+        Dialogs.WhenShown(Of Form)(Sub(f)
+                                       Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                       CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = file
+                                       CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
+                                   End Sub)
     End Sub
 
     ''' <summary>Help > Painel, its Normal/Master switch, close.</summary>
@@ -260,6 +274,114 @@ Public Class AnnotationTests
                    Program.Click(main.mnbRect)
                    AnnotMap.Drag(map, P(300, 250), P(400, 320))
                    Assert.Equal(1, map.controler)
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub ClickAnnotationInMasterModeLabelsTheClickedCityWithTheToolbarFieldAndSize()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   AnnotMap.MasterMode(main)
+                   Assert.True(main.mnbClikAnnotation.Visible)
+                   Program.Click(main.mnbClikAnnotation)
+                   Assert.True(main.toolbarCampo.Visible)
+                   main.cbCampoItem.ControlText = "NAME"
+                   main.cbTamanho.ControlText = "1"
+                   Dim city = AnnotMap.Px(map, -46, -18)
+                   AnnotMap.ClickAt(map, city)
+                   Dim ann As frmMapa.labelAnn = map.arrayLabelAnn(0)
+                   Assert.Equal("City2", ann.texto)
+                   Assert.Equal(1.0, ann.symbol.Height)
+                   Assert.True(AnnotMap.Count(AnnotMap.Shot(map), Color.Black, city, 30) > 20)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThemeAnnotationLabelsEveryCityWithTheFieldChosenInFrmCampos()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   AnnotMap.MasterMode(main)
+                   Assert.True(main.mnbThemeAnn.Visible)
+                   Dialogs.WhenShown(Of frmCampos)(Sub(f)
+                                                       f.cbCampo.SelectedItem = "NAME"
+                                                       f.btOK.PerformClick()
+                                                   End Sub)
+                   Program.Click(main.mnbThemeAnn)
+                   Assert.Equal({"City0", "City1", "City2", "City3", "City4"}, map.arrayLabelAnn.Cast(Of frmMapa.labelAnn).Select(Function(a) a.texto))
+                   Dim shot = AnnotMap.Shot(map)
+                   For i = 0 To 4
+                       Assert.True(AnnotMap.Count(shot, Color.Black, AnnotMap.Px(map, -50 + i * 2, -20 + i), 15) > 20)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ApagaTextEditsAndDeletesTheClickedAnnotation()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   AnnotMap.MasterMode(main)
+                   Assert.True(main.mnbApagaText.Visible)
+                   Dialogs.WhenShown(Of frmCampos)(Sub(f)
+                                                       f.cbCampo.SelectedItem = "NAME"
+                                                       f.btOK.PerformClick()
+                                                   End Sub)
+                   Program.Click(main.mnbThemeAnn)
+                   Program.Click(main.mnbApagaText)
+                   AnnotMap.ClickAt(map, AnnotMap.Px(map, -48, -19))
+                   Assert.True(map.lbDel.Visible AndAlso map.lbEdit.Visible)
+                   Assert.Equal("City1", map.txtTexto.Text)
+                   Program.CallMember(map.lbEdit, "OnClick", EventArgs.Empty)
+                   Assert.True(map.txtTexto.Visible)
+                   map.txtTexto.Text = "Capital"
+                   ' A click elsewhere on the map keeps the edit.
+                   AnnotMap.ClickAt(map, P(200, 400))
+                   Assert.Equal("Capital", CType(map.arrayLabelAnn(1), frmMapa.labelAnn).texto)
+                   Assert.False(map.lbDel.Visible)
+                   AnnotMap.ClickAt(map, AnnotMap.Px(map, -44, -17))
+                   Program.CallMember(map.lbDel, "OnClick", EventArgs.Empty)
+                   UI.Pump()
+                   Assert.Equal({"City0", "Capital", "City2", "City4"}, map.arrayLabelAnn.Cast(Of frmMapa.labelAnn).Select(Function(a) a.texto))
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub AnnotationsSurviveARefreshAndComeBackWithTheSavedWorkspace()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbRect)
+                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   Program.Click(main.mnbCircle)
+                   AnnotMap.Drag(map, P(200, 150), P(240, 150))
+                   Program.Click(main.mnbRadius)
+                   AnnotMap.Drag(map, P(700, 350), P(700, 390))
+                   Program.Click(main.mnbText)
+                   AnnotMap.AnswerText("Hello", 24, AnnotMap.Green)
+                   AnnotMap.ClickAt(map, P(200, 400))
+                   Program.Click(main.mnbPoint)
+                   AnnotMap.AnswerText("Here", 18, AnnotMap.Green)
+                   AnnotMap.ClickAt(map, P(850, 250))
+                   Program.Click(main.mnbMapRefresh)
+                   UI.Pump(300)
+                   Dim seen = Sub(shot As Bitmap)
+                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)))
+                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(160, 150)))
+                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Red, P(740, 350)))
+                                  Assert.True(AnnotMap.Count(shot, AnnotMap.Green, P(200, 388), 40) > 30)
+                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(850, 250)))
+                              End Sub
+                   seen(AnnotMap.Shot(map))
+                   Dim dir = TestData.NewFolder("workspace")
+                   Dim file = IO.Path.Combine(TestData.NewFolder("workspace"), "annot.gmp")
+                   AnnotMap.PickFile(main.dlgSaveGeoWorkspace, file)
+                   Program.Click(main.mnbSaveWorkspace)
+                   Program.Click(main.mnbNewWorkspace)
+                   AnnotMap.PickFile(main.dlgOpenGeoWorkspace, file)
+                   Program.Click(main.mnbOpenWorkspace)
+                   Assert.Empty(Dialogs.Messages)
+                   Assert.NotSame(map, mdlGlobal.frmMapa(0))
+                   map = mdlGlobal.frmMapa(0)
+                   map.WindowState = FormWindowState.Maximized
+                   UI.Pump(300)
+                   seen(AnnotMap.Shot(map))
+                   Assert.Equal({"Hello", "Here"}, {map.teto(0), map.textopontostring(0)})
                End Sub)
     End Sub
 End Class
