@@ -12,7 +12,7 @@ Imports NetTopologySuite.IO.Esri
 Public Module AnnotMap
     Public ReadOnly Blue As Color = Color.FromArgb(0, 0, 255)
     Public ReadOnly Red As Color = Color.FromArgb(255, 0, 0)
-    Public ReadOnly Green As Color = Color.FromArgb(0, 160, 0)
+    Public ReadOnly Green As Color = Color.FromArgb(0, 128, 0)
 
     ''' <summary>Cities: points at (-50 + 2i, -20 + i) named City0..City4.</summary>
     Public Function Cities() As String
@@ -27,7 +27,7 @@ Public Module AnnotMap
     ''' Adds the cities to the map as frmConexoes' Apply does, through a connection to their folder, and
     ''' makes them the active theme by selecting their legend row; the map shows them at a fixed extent.
     ''' </summary>
-    Public Sub AddLayer(ByVal map As frmMapa, ByVal file As String)
+    Public Sub AddLayer(ByVal map As frmMapa, ByVal file As String, Optional ByVal active As Boolean = True)
         pconexao(0).Name = "Cities"
         pconexao(0).Path = IO.Path.GetDirectoryName(file)
         pconexao(0).Ativa = True
@@ -36,7 +36,7 @@ Public Module AnnotMap
         mdlGlobal.path = file
         map.Legenda1.addlayer()
         map.Legenda1.iniciar2()
-        map.Legenda1.ListView1.Items(0).Selected = True
+        map.Legenda1.ListView1.Items(0).Selected = active
         map.ptema(0).pTema.Symbol.Color = Convert.ToUInt32(&H808080)   ' grey marks: black on the map is annotation text
         Dim ext = map.Map1.Extent
         ext.Left = -60 : ext.Right = -30 : ext.Bottom = -30 : ext.Top = -10
@@ -44,11 +44,11 @@ Public Module AnnotMap
     End Sub
 
     ''' <summary>Starts the program behind the check; its first map, maximized, shows the cities.</summary>
-    Public Function Make() As frmMapa
+    Public Function Make(Optional ByVal active As Boolean = True) As frmMapa
         Program.Start()
         ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Dim map = mdlGlobal.frmMapa(0)
-        AddLayer(map, Cities())
+        AddLayer(map, Cities(), active)
         map.WindowState = FormWindowState.Maximized
         UI.Pump(200)
         Return map
@@ -119,14 +119,41 @@ Public Module AnnotMap
         Return Count(bmp, c, p, r) > 0
     End Function
 
-    ''' <summary>Fills frmTexto when it opens: text, size, colour, OK.</summary>
-    Public Sub AnswerText(ByVal text As String, ByVal size As Integer, ByVal c As Color)
+    ''' <summary>Fills frmTexto when it opens: text, size, the green of its colour dialog, OK.</summary>
+    Public Sub AnswerText(ByVal text As String, ByVal size As Integer)
         Dialogs.WhenShown(Of frmTexto)(Sub(f)
                                            f.TextBox1.Text = text
                                            f.nudSize.Value = size
-                                           f.pbColor.BackColor = c
-                                           f.ButtonOK.PerformClick()
+                                           Dialogs.WhenShown(Of Form)(AddressOf PickGreen)
+                                           f.BeginInvoke(Sub()
+                                                             f.btColor.PerformClick()
+                                                             f.ButtonOK.PerformClick()
+                                                         End Sub)
                                        End Sub)
+    End Sub
+
+    Private Iterator Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        For Each k As Control In c.Controls
+            Yield k
+            For Each x In AllControls(k)
+                Yield x
+            Next
+        Next
+    End Function
+
+    ''' <summary>Clicks the green swatch of Mono's colour dialog with the mouse, then OK.</summary>
+    Private Sub PickGreen(ByVal form As Form)
+        Dim all = AllControls(form).ToList()
+        Dim swatch = all.First(Function(c) c.GetType().Name = "SmallColorControl" AndAlso
+            CType(c.GetType().GetField("internalcolor", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c), Color).ToArgb() = Green.ToArgb())
+        Dim p = swatch.PointToScreen(New Point(swatch.Width \ 2, swatch.Height \ 2))
+        Using x = Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " sleep 0.2 click 1")
+            Do Until x.HasExited
+                UI.Pump(20)
+            Loop
+        End Using
+        UI.Pump(200)
+        all.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
     End Sub
 
     ''' <summary>Types file into the next file dialog and presses its Open/Save button (Mono's FileDialog).</summary>
@@ -205,10 +232,11 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbText)
-                   AnnotMap.AnswerText("Hello", 24, AnnotMap.Green)
+                   AnnotMap.AnswerText("Hello", 24)
                    AnnotMap.ClickAt(map, P(300, 200))
                    Assert.Equal("Hello", map.teto(0))
                    Assert.Equal(24, map.Texto(0).Font.Size)
+                   Assert.Equal(CUInt(ColorTranslator.ToOle(AnnotMap.Green)), map.Texto(0).Color)
                    Assert.True(AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(300, 188), 40) > 30)
                    Program.Click(main.mnbClearText)
                    Assert.Equal(0, AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(300, 188), 40))
@@ -220,7 +248,7 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbPoint)
-                   AnnotMap.AnswerText("Here", 18, AnnotMap.Green)
+                   AnnotMap.AnswerText("Here", 18)
                    AnnotMap.ClickAt(map, P(300, 200))
                    Dim shot = AnnotMap.Shot(map)
                    Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(300, 200)))
@@ -353,10 +381,10 @@ Public Class AnnotationTests
                    Program.Click(main.mnbRadius)
                    AnnotMap.Drag(map, P(700, 350), P(700, 390))
                    Program.Click(main.mnbText)
-                   AnnotMap.AnswerText("Hello", 24, AnnotMap.Green)
+                   AnnotMap.AnswerText("Hello", 24)
                    AnnotMap.ClickAt(map, P(200, 400))
                    Program.Click(main.mnbPoint)
-                   AnnotMap.AnswerText("Here", 18, AnnotMap.Green)
+                   AnnotMap.AnswerText("Here", 18)
                    AnnotMap.ClickAt(map, P(850, 250))
                    Program.Click(main.mnbMapRefresh)
                    UI.Pump(300)
@@ -382,6 +410,76 @@ Public Class AnnotationTests
                    UI.Pump(300)
                    seen(AnnotMap.Shot(map))
                    Assert.Equal({"Hello", "Here"}, {map.teto(0), map.textopontostring(0)})
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub TextDialogWithoutTextWarnsAndACancelledTextLeavesItsSlotToTheNext()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbText)
+                   Dim stayed As Boolean
+                   ' OK runs from the message loop, where the watcher can close the message it shows.
+                   Dialogs.WhenShown(Of frmTexto)(Sub(f) f.BeginInvoke(Sub()
+                                                                           f.ButtonOK.PerformClick()
+                                                                           stayed = f.Visible
+                                                                           f.ButtonCancel.PerformClick()
+                                                                       End Sub))
+                   AnnotMap.ClickAt(map, P(300, 200))
+                   Assert.True(stayed)
+                   Assert.Equal({"Type the text."}, Dialogs.Messages.ToArray())
+                   Assert.Equal(0, map.controlet)
+                   Assert.Equal(0, AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(300, 188), 60))
+                   AnnotMap.AnswerText("Two", 24)
+                   AnnotMap.ClickAt(map, P(600, 400))
+                   Assert.Equal(1, map.controlet)
+                   Assert.True(AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(600, 388), 40) > 30)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClearLastTakesOffOnlyTheLatestOfItsKind()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbRect)
+                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   AnnotMap.Drag(map, P(150, 300), P(250, 380))
+                   Program.Click(main.mnbCircle)
+                   AnnotMap.Drag(map, P(800, 300), P(840, 300))
+                   Program.Click(main.mnbClearRect)
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)))
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Blue, P(200, 300)))
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(840, 300)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AHundredRectanglesIsTheMostAMapTakes()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
+                   Program.Click(main.mnbRect)
+                   map.controler = 99
+                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   Assert.Empty(Dialogs.Messages)
+                   AnnotMap.Drag(map, P(150, 300), P(250, 380))
+                   Assert.Equal({"You cannot draw more than one hundred rectangles"}, Dialogs.Messages.ToArray())
+                   Assert.Equal(100, map.controler)
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)))
+                   Assert.False(AnnotMap.Has(shot, AnnotMap.Blue, P(200, 300)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClickAndThemeAnnotationWaitForAnActiveTheme()
+        UI.Run(Sub()
+                   Dim map = AnnotMap.Make(active:=False), main = AnnotMap.Main(map)
+                   AnnotMap.MasterMode(main)
+                   map.ativacao()
+                   Assert.False(main.mnbClikAnnotation.Enabled OrElse main.mnbThemeAnn.Enabled)
+                   map.Legenda1.ListView1.Items(0).Selected = True
+                   UI.Pump()
+                   Assert.True(main.mnbClikAnnotation.Enabled AndAlso main.mnbThemeAnn.Enabled)
                End Sub)
     End Sub
 End Class
