@@ -249,7 +249,7 @@ Partial Public Class Arquivo
 				' a different value.
 				texto.VerticalAlignment = CType(2, MapObjectsLT2.AlignmentConstants)
 
-				texto.HorizontalAlignment = CType(3, MapObjectsLT2.AlignmentConstants)
+				texto.HorizontalAlignment = MapObjectsLT2.AlignmentConstants.moAlignCenter   ' centred over its mark, as the Point Text tool draws it
 
 				string1 = CType(conteudo.Item(index).Item(NomedasColunas(8)), String)
 				indice_arrayatom = CType(conteudo.Item(index).Item(NomedasColunas(9)), Integer)

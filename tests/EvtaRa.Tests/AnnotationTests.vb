@@ -304,6 +304,7 @@ Public Class AnnotationTests
                    Assert.Equal(1, map.controler)
                End Sub)
     End Sub
+
     <Fact>
     Public Sub ClickAnnotationInMasterModeLabelsTheClickedCityWithTheToolbarFieldAndSize()
         UI.Run(Sub()
@@ -370,6 +371,7 @@ Public Class AnnotationTests
                    Assert.Equal({"City0", "Capital", "City2", "City4"}, map.arrayLabelAnn.Cast(Of frmMapa.labelAnn).Select(Function(a) a.texto))
                End Sub)
     End Sub
+
     <Fact>
     Public Sub AnnotationsSurviveARefreshAndComeBackWithTheSavedWorkspace()
         UI.Run(Sub()
@@ -388,15 +390,11 @@ Public Class AnnotationTests
                    AnnotMap.ClickAt(map, P(850, 250))
                    Program.Click(main.mnbMapRefresh)
                    UI.Pump(300)
-                   Dim seen = Sub(shot As Bitmap)
-                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)))
-                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(160, 150)))
-                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Red, P(740, 350)))
-                                  Assert.True(AnnotMap.Count(shot, AnnotMap.Green, P(200, 388), 40) > 30)
-                                  Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(850, 250)))
-                              End Sub
-                   seen(AnnotMap.Shot(map))
-                   Dim dir = TestData.NewFolder("workspace")
+                   Dim shot = AnnotMap.Shot(map)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)) AndAlso AnnotMap.Has(shot, AnnotMap.Blue, P(160, 150)))
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Red, P(740, 350)))
+                   Assert.True(AnnotMap.Count(shot, AnnotMap.Green, P(200, 388), 40) > 30)
+                   Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(850, 250)) AndAlso AnnotMap.Has(shot, AnnotMap.Green, P(838, 244), 8))
                    Dim file = IO.Path.Combine(TestData.NewFolder("workspace"), "annot.gmp")
                    AnnotMap.PickFile(main.dlgSaveGeoWorkspace, file)
                    Program.Click(main.mnbSaveWorkspace)
@@ -408,10 +406,12 @@ Public Class AnnotationTests
                    map = mdlGlobal.frmMapa(0)
                    map.WindowState = FormWindowState.Maximized
                    UI.Pump(300)
-                   seen(AnnotMap.Shot(map))
-                   Assert.Equal({"Hello", "Here"}, {map.teto(0), map.textopontostring(0)})
+                   ' The reopened map looks the same, pixel for pixel.
+                   Dim again = AnnotMap.Shot(map)
+                   Assert.Equal(0, Enumerable.Range(0, shot.Width * shot.Height).Count(Function(i) shot.GetPixel(i Mod shot.Width, i \ shot.Width) <> again.GetPixel(i Mod shot.Width, i \ shot.Width)))
                End Sub)
     End Sub
+
     <Fact>
     Public Sub TextDialogWithoutTextWarnsAndACancelledTextLeavesItsSlotToTheNext()
         UI.Run(Sub()
