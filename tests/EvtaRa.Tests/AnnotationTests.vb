@@ -44,7 +44,12 @@ Public Module AnnotMap
     End Sub
 
     ''' <summary>Starts the program behind the check; its first map, maximized, shows the cities.</summary>
+    ''' <summary>Where the pointer was before a test moved it.</summary>
+    Public Pointer As String
+
     Public Function Make(Optional ByVal active As Boolean = True) As frmMapa
+        Dim psi As New ProcessStartInfo("xdotool", "getmouselocation") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Pointer = String.Join(" ", Process.Start(psi).StandardOutput.ReadLine().Split(" "c).Take(2).Select(Function(w) w.Substring(2)))
         Program.Start()
         ProgramPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Dim map = mdlGlobal.frmMapa(0)
@@ -124,8 +129,15 @@ Public Module AnnotMap
         Dialogs.WhenShown(Of frmTexto)(Sub(f)
                                            f.TextBox1.Text = text
                                            f.nudSize.Value = size
-                                           Dialogs.WhenShown(Of Form)(AddressOf PickGreen)
                                            f.BeginInvoke(Sub()
+                                                             Dim t As New Timer With {.Interval = 100}
+                                                             AddHandler t.Tick, Sub()
+                                                                                    Dim d = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                                                                                    If d Is Nothing Then Return
+                                                                                    t.Stop()
+                                                                                    PickGreen(d)
+                                                                                End Sub
+                                                             t.Start()
                                                              f.btColor.PerformClick()
                                                              f.ButtonOK.PerformClick()
                                                          End Sub)
@@ -176,6 +188,22 @@ Public Module AnnotMap
 End Module
 
 Public Class AnnotationTests
+    Implements IDisposable
+
+    ''' <summary>Puts the pointer back where the test found it (keyboard focus follows it without a window manager) and hides the windows.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   Using p = Process.Start("xdotool", "mousemove " & AnnotMap.Pointer)
+                       p.WaitForExit()
+                   End Using
+                   UI.Pump(200)
+                   For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                       f.Hide()
+                   Next
+                   UI.Pump(200)
+               End Sub)
+    End Sub
+
     Private Shared Function P(ByVal x As Integer, ByVal y As Integer) As Point
         Return New Point(x, y)
     End Function
