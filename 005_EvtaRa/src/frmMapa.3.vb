@@ -581,7 +581,7 @@ Partial Public Class frmMapa
         projy = VB6.Format("" & CStr(Map1.ToMapPoint(x, y).X) & "", "#,##0.000")
 
 
-        If Me.frmPrincipal.ActiveMdiChild.Name = "frmMapa" Then
+        If Me.frmPrincipal.ActiveMdiChild IsNot Nothing AndAlso Me.frmPrincipal.ActiveMdiChild.Name = "frmMapa" Then
             ' With Option Strict Off, these string-to-number comparisons convert the text.
             ' Coordinates outside ±90 latitude or ±180 longitude, as with projected units such as
             ' 7500000, show msg(24) instead of LAT/LON.

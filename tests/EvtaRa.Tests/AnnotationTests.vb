@@ -190,16 +190,16 @@ End Module
 Public Class AnnotationTests
     Implements IDisposable
 
-    ''' <summary>Puts the pointer back where the test found it (keyboard focus follows it without a window manager) and hides the windows.</summary>
+    ''' <summary>Puts the pointer back where the test found it (keyboard focus follows it without a window manager) once its windows are hidden.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.Run(Sub()
-                   Using p = Process.Start("xdotool", "mousemove " & AnnotMap.Pointer)
-                       p.WaitForExit()
-                   End Using
-                   UI.Pump(200)
                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
                        f.Hide()
                    Next
+                   UI.Pump(200)
+                   Using p = Process.Start("xdotool", "mousemove " & AnnotMap.Pointer)
+                       p.WaitForExit()
+                   End Using
                    UI.Pump(200)
                End Sub)
     End Sub
