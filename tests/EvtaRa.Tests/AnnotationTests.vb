@@ -43,10 +43,10 @@ Public Module AnnotMap
         map.Map1.Extent = ext
     End Sub
 
-    ''' <summary>Starts the program behind the check; its first map, maximized, shows the cities.</summary>
     ''' <summary>Where the pointer was before a test moved it.</summary>
     Public Pointer As String
 
+    ''' <summary>Starts the program behind the check; its first map, maximized, shows the cities.</summary>
     Public Function Make(Optional ByVal active As Boolean = True) As frmMapa
         Dim psi As New ProcessStartInfo("xdotool", "getmouselocation") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Pointer = String.Join(" ", Process.Start(psi).StandardOutput.ReadLine().Split(" "c).Take(2).Select(Function(w) w.Substring(2)))
