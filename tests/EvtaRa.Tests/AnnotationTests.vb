@@ -78,25 +78,13 @@ Public Module AnnotMap
                                     End If
                                     Return CStr(s) & " sleep 0.15"
                                 End Function)
-        Using p = Process.Start("xdotool", String.Join(" ", args))
-            Do Until p.HasExited
-                UI.Pump(20)
-            Loop
-        End Using
-        UI.Pump(300)
-    End Sub
-
-    Public Sub Drag(ByVal map As frmMapa, ByVal a As Point, ByVal b As Point)
-        Mouse(map, a, "mousedown 1", New Point((a.X + b.X) \ 2, (a.Y + b.Y) \ 2), b, "mouseup 1")
+        XMouse.Xdo(String.Join(" ", args))
+        UI.Pump(150)
     End Sub
 
     ''' <summary>A line from a to b: a click, then a double-click that ends it.</summary>
     Public Sub TrackLine(ByVal map As frmMapa, ByVal a As Point, ByVal b As Point)
         Mouse(map, a, "click 1", b, "click --repeat 2 --delay 80 1")
-    End Sub
-
-    Public Sub ClickAt(ByVal map As frmMapa, ByVal p As Point)
-        Mouse(map, p, "click 1")
     End Sub
 
     ''' <summary>The map as File > Export Map writes it (ExportMap to a BMP).</summary>
@@ -228,7 +216,7 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbRadius)
-                   AnnotMap.Drag(map, P(300, 250), P(300, 310))
+                   XMouse.Drag(map.Map1, P(300, 250), P(300, 310))
                    Assert.Equal("Radius: " & Km(map, P(300, 250), P(300, 310)), main.StatusBarPanel5.Text)
                    Dim shot = AnnotMap.Shot(map)
                    Assert.True(AnnotMap.Has(shot, AnnotMap.Red, P(360, 250)))
@@ -243,7 +231,7 @@ Public Class AnnotationTests
                    Program.Click(main.mnbMeasure)
                    AnnotMap.TrackLine(map, P(300, 200), P(400, 200))
                    Program.Click(main.mnbRadius)
-                   AnnotMap.Drag(map, P(300, 350), P(300, 400))
+                   XMouse.Drag(map.Map1, P(300, 350), P(300, 400))
                    Program.Click(main.mnbResetMeasure)
                    Dim shot = AnnotMap.Shot(map)
                    Assert.False(AnnotMap.Has(shot, AnnotMap.Red, P(350, 200)))
@@ -261,7 +249,7 @@ Public Class AnnotationTests
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbText)
                    AnnotMap.AnswerText("Hello", 24)
-                   AnnotMap.ClickAt(map, P(300, 200))
+                   XMouse.ClickAt(map.Map1, P(300, 200))
                    Assert.Equal("Hello", map.teto(0))
                    Assert.Equal(24, map.Texto(0).Font.Size)
                    Assert.Equal(CUInt(ColorTranslator.ToOle(AnnotMap.Green)), map.Texto(0).Color)
@@ -277,7 +265,7 @@ Public Class AnnotationTests
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbPoint)
                    AnnotMap.AnswerText("Here", 18)
-                   AnnotMap.ClickAt(map, P(300, 200))
+                   XMouse.ClickAt(map.Map1, P(300, 200))
                    Dim shot = AnnotMap.Shot(map)
                    Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(300, 200)))
                    Assert.True(AnnotMap.Count(shot, AnnotMap.Green, P(300, 190), 30) > 20)
@@ -293,9 +281,9 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbCircle)
-                   AnnotMap.Drag(map, P(200, 150), P(240, 150))
+                   XMouse.Drag(map.Map1, P(200, 150), P(240, 150))
                    Program.Click(main.mnbRect)
-                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   XMouse.Drag(map.Map1, P(300, 250), P(400, 320))
                    Program.Click(main.mnbLine)
                    AnnotMap.TrackLine(map, P(450, 380), P(550, 380))
                    Dim shot = AnnotMap.Shot(map)
@@ -318,7 +306,7 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbRect)
-                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   XMouse.Drag(map.Map1, P(300, 250), P(400, 320))
                    Program.Click(main.mnbMeasure)
                    AnnotMap.TrackLine(map, P(300, 400), P(400, 400))
                    Program.Click(main.mnbClearAll)
@@ -328,7 +316,7 @@ Public Class AnnotationTests
                    Assert.Equal("Measure", main.StatusBarPanel3.Text)
                    ' The next rectangle starts the list again.
                    Program.Click(main.mnbRect)
-                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   XMouse.Drag(map.Map1, P(300, 250), P(400, 320))
                    Assert.Equal(1, map.controler)
                End Sub)
     End Sub
@@ -344,7 +332,7 @@ Public Class AnnotationTests
                    main.cbCampoItem.ControlText = "NAME"
                    main.cbTamanho.ControlText = "1"
                    Dim city = AnnotMap.Px(map, -46, -18)
-                   AnnotMap.ClickAt(map, city)
+                   XMouse.ClickAt(map.Map1, city)
                    Dim ann As frmMapa.labelAnn = map.arrayLabelAnn(0)
                    Assert.Equal("City2", ann.texto)
                    Assert.Equal(1.0, ann.symbol.Height)
@@ -383,17 +371,17 @@ Public Class AnnotationTests
                                                    End Sub)
                    Program.Click(main.mnbThemeAnn)
                    Program.Click(main.mnbApagaText)
-                   AnnotMap.ClickAt(map, AnnotMap.Px(map, -48, -19))
+                   XMouse.ClickAt(map.Map1, AnnotMap.Px(map, -48, -19))
                    Assert.True(map.lbDel.Visible AndAlso map.lbEdit.Visible)
                    Assert.Equal("City1", map.txtTexto.Text)
                    Program.CallMember(map.lbEdit, "OnClick", EventArgs.Empty)
                    Assert.True(map.txtTexto.Visible)
                    map.txtTexto.Text = "Capital"
                    ' A click elsewhere on the map keeps the edit.
-                   AnnotMap.ClickAt(map, P(200, 400))
+                   XMouse.ClickAt(map.Map1, P(200, 400))
                    Assert.Equal("Capital", CType(map.arrayLabelAnn(1), frmMapa.labelAnn).texto)
                    Assert.False(map.lbDel.Visible)
-                   AnnotMap.ClickAt(map, AnnotMap.Px(map, -44, -17))
+                   XMouse.ClickAt(map.Map1, AnnotMap.Px(map, -44, -17))
                    Program.CallMember(map.lbDel, "OnClick", EventArgs.Empty)
                    UI.Pump()
                    Assert.Equal({"City0", "Capital", "City2", "City4"}, map.arrayLabelAnn.Cast(Of frmMapa.labelAnn).Select(Function(a) a.texto))
@@ -405,17 +393,17 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbRect)
-                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   XMouse.Drag(map.Map1, P(300, 250), P(400, 320))
                    Program.Click(main.mnbCircle)
-                   AnnotMap.Drag(map, P(200, 150), P(240, 150))
+                   XMouse.Drag(map.Map1, P(200, 150), P(240, 150))
                    Program.Click(main.mnbRadius)
-                   AnnotMap.Drag(map, P(700, 350), P(700, 390))
+                   XMouse.Drag(map.Map1, P(700, 350), P(700, 390))
                    Program.Click(main.mnbText)
                    AnnotMap.AnswerText("Hello", 24)
-                   AnnotMap.ClickAt(map, P(200, 400))
+                   XMouse.ClickAt(map.Map1, P(200, 400))
                    Program.Click(main.mnbPoint)
                    AnnotMap.AnswerText("Here", 18)
-                   AnnotMap.ClickAt(map, P(850, 250))
+                   XMouse.ClickAt(map.Map1, P(850, 250))
                    Program.Click(main.mnbMapRefresh)
                    UI.Pump(300)
                    Dim shot = AnnotMap.Shot(map)
@@ -452,13 +440,13 @@ Public Class AnnotationTests
                                                                            stayed = f.Visible
                                                                            f.ButtonCancel.PerformClick()
                                                                        End Sub))
-                   AnnotMap.ClickAt(map, P(300, 200))
+                   XMouse.ClickAt(map.Map1, P(300, 200))
                    Assert.True(stayed)
                    Assert.Equal({"Type the text."}, Dialogs.Messages.ToArray())
                    Assert.Equal(0, map.controlet)
                    Assert.Equal(0, AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(300, 188), 60))
                    AnnotMap.AnswerText("Two", 24)
-                   AnnotMap.ClickAt(map, P(600, 400))
+                   XMouse.ClickAt(map.Map1, P(600, 400))
                    Assert.Equal(1, map.controlet)
                    Assert.True(AnnotMap.Count(AnnotMap.Shot(map), AnnotMap.Green, P(600, 388), 40) > 30)
                End Sub)
@@ -469,10 +457,10 @@ Public Class AnnotationTests
         UI.Run(Sub()
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbRect)
-                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
-                   AnnotMap.Drag(map, P(150, 300), P(250, 380))
+                   XMouse.Drag(map.Map1, P(300, 250), P(400, 320))
+                   XMouse.Drag(map.Map1, P(150, 300), P(250, 380))
                    Program.Click(main.mnbCircle)
-                   AnnotMap.Drag(map, P(800, 300), P(840, 300))
+                   XMouse.Drag(map.Map1, P(800, 300), P(840, 300))
                    Program.Click(main.mnbClearRect)
                    Dim shot = AnnotMap.Shot(map)
                    Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(350, 250)))
@@ -487,9 +475,9 @@ Public Class AnnotationTests
                    Dim map = AnnotMap.Make(), main = AnnotMap.Main(map)
                    Program.Click(main.mnbRect)
                    map.controler = 99
-                   AnnotMap.Drag(map, P(300, 250), P(400, 320))
+                   XMouse.Drag(map.Map1, P(300, 250), P(400, 320))
                    Assert.Empty(Dialogs.Messages)
-                   AnnotMap.Drag(map, P(150, 300), P(250, 380))
+                   XMouse.Drag(map.Map1, P(150, 300), P(250, 380))
                    Assert.Equal({"You cannot draw more than one hundred rectangles"}, Dialogs.Messages.ToArray())
                    Assert.Equal(100, map.controler)
                    Dim shot = AnnotMap.Shot(map)

@@ -164,3 +164,28 @@ Public Module Program
         UI.Pump()
     End Sub
 End Module
+
+''' <summary>The user's mouse and keys on the X display (xdotool), while the program handles what they cause.</summary>
+Public Module XMouse
+    Public Sub Xdo(ByVal args As String)
+        Using p = Diagnostics.Process.Start("xdotool", args)
+            Do Until p.HasExited
+                UI.Pump(20)
+            Loop
+        End Using
+        UI.Pump(150)
+    End Sub
+
+    Public Function Scr(ByVal c As Control, ByVal p As Drawing.Point) As String
+        p = c.PointToScreen(p)
+        Return p.X & " " & p.Y
+    End Function
+
+    Public Sub Drag(ByVal c As Control, ByVal a As Drawing.Point, ByVal b As Drawing.Point)
+        Xdo($"mousemove {Scr(c, a)} sleep 0.1 mousedown 1 sleep 0.1 mousemove {Scr(c, New Drawing.Point((a.X + b.X) \ 2, (a.Y + b.Y) \ 2))} sleep 0.1 mousemove {Scr(c, b)} sleep 0.1 mouseup 1")
+    End Sub
+
+    Public Sub ClickAt(ByVal c As Control, ByVal p As Drawing.Point)
+        Xdo($"mousemove {Scr(c, p)} sleep 0.1 click 1")
+    End Sub
+End Module

@@ -64,20 +64,6 @@ Public Module ViewKit
         UI.Pump()
     End Sub
 
-    Public Sub Xdo(ByVal args As String)
-        Using p = Process.Start("xdotool", args)
-            Do Until p.HasExited
-                UI.Pump(20)
-            Loop
-        End Using
-        UI.Pump(150)
-    End Sub
-
-    Public Function Scr(ByVal c As Control, ByVal p As Drawing.Point) As String
-        p = c.PointToScreen(p)
-        Return p.X & " " & p.Y
-    End Function
-
     Public Function Pt(ByVal x As Integer, ByVal y As Integer) As Drawing.Point
         Return New Drawing.Point(x, y)
     End Function
@@ -87,14 +73,6 @@ Public Module ViewKit
         Dim e = Map.Map1.Extent
         Return Pt(CInt((x - e.Left) / e.Width * Map.Map1.Width), CInt((e.Top - y) / e.Height * Map.Map1.Height))
     End Function
-
-    Public Sub Drag(ByVal c As Control, ByVal a As Drawing.Point, ByVal b As Drawing.Point)
-        Xdo($"mousemove {Scr(c, a)} sleep 0.1 mousedown 1 sleep 0.1 mousemove {Scr(c, Pt((a.X + b.X) \ 2, (a.Y + b.Y) \ 2))} sleep 0.1 mousemove {Scr(c, b)} sleep 0.1 mouseup 1")
-    End Sub
-
-    Public Sub ClickAt(ByVal c As Control, ByVal p As Drawing.Point)
-        Xdo($"mousemove {Scr(c, p)} sleep 0.1 click 1")
-    End Sub
 
     ''' <summary>The map's extent as {left, right, top, bottom}, to 3 decimals.</summary>
     Public Function Ext() As Double()
@@ -199,9 +177,9 @@ Public Class ViewJobsTests
                    Dim main = ViewKit.Open()
                    Dim e0 = Ext()
                    Program.Click(main.mnbZoomIn)
-                   ViewKit.ClickAt(Map.Map1, Pt(200, 150))
+                   XMouse.ClickAt(Map.Map1, Pt(200, 150))
                    Dim e1 = Ext()
-                   ViewKit.ClickAt(Map.Map1, Pt(300, 100))
+                   XMouse.ClickAt(Map.Map1, Pt(300, 100))
                    Dim e2 = Ext()
                    Program.Click(main.mnbUndoView)
                    Assert.Equal(e1, Ext())
@@ -223,7 +201,7 @@ Public Class ViewJobsTests
                    Dim views As New List(Of Double())
                    For i = 0 To 12
                        views.Add(Ext())
-                       If i < 12 Then ViewKit.Drag(Map.Map1, Pt(100, 100), Pt(120, 100))
+                       If i < 12 Then XMouse.Drag(Map.Map1, Pt(100, 100), Pt(120, 100))
                    Next
                    For i = 1 To 12
                        Program.Click(main.mnbUndoView)
@@ -245,7 +223,7 @@ Public Class ViewJobsTests
                                                      title = f.Text
                                                      f.bt.PerformClick()
                                                  End Sub)
-                   ViewKit.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
+                   XMouse.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
                    Assert.Equal({"NAME=Area1", "POP=200"}, rows)
                    Assert.EndsWith("(areas)", title)
                    ' The tool rests a moment before it answers clicks again.
@@ -260,7 +238,7 @@ Public Class ViewJobsTests
         UI.Run(Sub()
                    Dim main = ViewKit.Open()
                    Program.Click(main.mnbInfo)
-                   ViewKit.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
+                   XMouse.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
                    Assert.Equal({Map.msg(8)}, Dialogs.Messages.ToArray())
                    AddQuery("big", "POP >= 200 ")
                    ViewKit.Activate(2)
@@ -269,9 +247,9 @@ Public Class ViewJobsTests
                                                      titles.Add(f.Text & ":" & f.ListView1.Items(0).SubItems(1).Text)
                                                      f.bt.PerformClick()
                                                  End Sub)
-                   ViewKit.ClickAt(Map.Map1, ViewKit.Px(-49.5, -19))
+                   XMouse.ClickAt(Map.Map1, ViewKit.Px(-49.5, -19))
                    Assert.Empty(titles)
-                   ViewKit.ClickAt(Map.Map1, ViewKit.Px(-41.5, -19))
+                   XMouse.ClickAt(Map.Map1, ViewKit.Px(-41.5, -19))
                    Assert.Equal(1, titles.Count)
                    Assert.EndsWith("(big):Area2", titles(0))
                End Sub)
@@ -291,8 +269,8 @@ Public Class ViewJobsTests
                    Assert.True(main.mnbPointer.Checked)
                    Assert.False(main.mnbZoomIn.Checked)
                    Dim before = Ext()
-                   ViewKit.ClickAt(Map.Map1, Pt(200, 100))
-                   ViewKit.Drag(Map.Map1, Pt(100, 100), Pt(300, 200))
+                   XMouse.ClickAt(Map.Map1, Pt(200, 100))
+                   XMouse.Drag(Map.Map1, Pt(100, 100), Pt(300, 200))
                    Assert.Equal(before, Ext())
                    Program.Click(main.mnbZoomOut)
                    Program.Click(main.mnbPointer)
@@ -307,14 +285,14 @@ Public Class ViewJobsTests
                    SetExtent(-52, -40, -15, -20)
                    Program.Click(main.mnbZoomIn)
                    Dim want = {Map.Map1.ToMapPoint(100, 100), Map.Map1.ToMapPoint(300, 200)}
-                   ViewKit.Drag(Map.Map1, Pt(100, 100), Pt(300, 200))
+                   XMouse.Drag(Map.Map1, Pt(100, 100), Pt(300, 200))
                    Dim e = Map.Map1.Extent
                    ' The dragged rectangle is shown whole, centred.
                    Assert.Equal((want(0).X + want(1).X) / 2, (e.Left + e.Right) / 2, 6)
                    Assert.Equal((want(0).Y + want(1).Y) / 2, (e.Top + e.Bottom) / 2, 6)
                    Assert.True(e.Width >= want(1).X - want(0).X - 0.000001 And e.Height >= want(0).Y - want(1).Y - 0.000001)
                    Dim w = e.Width, c = Map.Map1.ToMapPoint(250, 150)
-                   ViewKit.ClickAt(Map.Map1, Pt(250, 150))
+                   XMouse.ClickAt(Map.Map1, Pt(250, 150))
                    e = Map.Map1.Extent
                    Assert.Equal(w / 2, e.Width, 6)
                    Assert.Equal(c.X, (e.Left + e.Right) / 2, 6)
@@ -329,14 +307,14 @@ Public Class ViewJobsTests
                    SetExtent(-52, -40, -15, -20)
                    Program.Click(main.mnbZoomOut)
                    Dim w = Map.Map1.Extent.Width, c = Map.Map1.ToMapPoint(250, 150)
-                   ViewKit.ClickAt(Map.Map1, Pt(250, 150))
+                   XMouse.ClickAt(Map.Map1, Pt(250, 150))
                    Dim e = Map.Map1.Extent
                    Assert.Equal(2 * w, e.Width, 6)
                    Assert.Equal(c.X, (e.Left + e.Right) / 2, 6)
                    Assert.Equal(c.Y, (e.Top + e.Bottom) / 2, 6)
                    w = e.Width
                    Dim a = Map.Map1.ToMapPoint(100, 150), b = Map.Map1.ToMapPoint(500, 170)
-                   ViewKit.Drag(Map.Map1, Pt(100, 150), Pt(500, 170))
+                   XMouse.Drag(Map.Map1, Pt(100, 150), Pt(500, 170))
                    e = Map.Map1.Extent
                    Assert.Equal(2 * w + b.X - a.X, e.Width, 6)
                    Assert.Equal((a.X + b.X) / 2, (e.Left + e.Right) / 2, 6)
@@ -351,7 +329,7 @@ Public Class ViewJobsTests
                    Program.Click(main.mnbMoveMap)
                    Dim grabbed = Map.Map1.ToMapPoint(100, 100)
                    Dim w = Map.Map1.Extent.Width
-                   ViewKit.Drag(Map.Map1, Pt(100, 100), Pt(300, 250))
+                   XMouse.Drag(Map.Map1, Pt(100, 100), Pt(300, 250))
                    Dim now = Map.Map1.ToMapPoint(300, 250)
                    Assert.Equal(grabbed.X, now.X, 6)
                    Assert.Equal(grabbed.Y, now.Y, 6)
@@ -385,11 +363,11 @@ Public Class ViewJobsTests
                    Dim main = ViewKit.Open()
                    Program.Click(main.mnbZoombyclick)
                    Dim before = Ext()
-                   ViewKit.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
+                   XMouse.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
                    Assert.Equal({Map.msg(7)}, Dialogs.Messages.ToArray())
                    Assert.Equal(before, Ext())
                    ViewKit.Activate(0)
-                   ViewKit.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
+                   XMouse.ClickAt(Map.Map1, ViewKit.Px(-45.5, -19))
                    Dim e = Map.Map1.Extent
                    Assert.Equal(-45.5, (e.Left + e.Right) / 2, 6)
                    Assert.Equal(-19.0, (e.Top + e.Bottom) / 2, 6)
@@ -403,11 +381,11 @@ Public Class ViewJobsTests
                    Dim main = ViewKit.Open()
                    Dim lg = Map.Legenda1
                    Dim start = lg.Location
-                   ViewKit.Drag(Map.LabelLegenda, Pt(50, 10), Pt(250, 110))
+                   XMouse.Drag(Map.LabelLegenda, Pt(50, 10), Pt(250, 110))
                    Assert.Equal(Pt(start.X + 200, start.Y + 100), lg.Location)
                    Assert.Equal(lg.Location, Map.LabelLegenda.Location)
                    Assert.True(lg.Visible And Not Map.Legenda2.Visible)
-                   ViewKit.Drag(Map.LabelLegenda, Pt(50, 10), Pt(1000, 700))
+                   XMouse.Drag(Map.LabelLegenda, Pt(50, 10), Pt(1000, 700))
                    Assert.Equal(Pt(Map.Map1.Width - lg.Width, Map.Map1.Height - lg.Height), lg.Location)
                    Program.Click(main.mnbLegend)
                    Assert.False(lg.Visible Or Map.LabelLegenda.Visible Or main.mnbLegend.Checked)
@@ -425,12 +403,12 @@ Public Class ViewJobsTests
                    Program.Click(main.mnbScale)
                    Assert.True(sb.Visible And main.mnbScale.Checked)
                    Dim start = sb.Location
-                   ViewKit.Drag(sb, Pt(200, 5), Pt(100, -95))
+                   XMouse.Drag(sb, Pt(200, 5), Pt(100, -95))
                    Assert.Equal(Pt(start.X - 100, start.Y - 100), sb.Location)
                    Assert.True(sb.Visible And Not Map.PanelMove.Visible)
-                   ViewKit.Drag(sb, Pt(200, 5), Pt(900, 900))
+                   XMouse.Drag(sb, Pt(200, 5), Pt(900, 900))
                    Assert.Equal(Pt(Map.Map1.Width - sb.Width - 5, Map.Map1.Height - sb.Height - 5), sb.Location)
-                   ViewKit.Drag(sb, Pt(200, 5), Pt(-560, -330))
+                   XMouse.Drag(sb, Pt(200, 5), Pt(-560, -330))
                    Assert.Equal(Pt(0, 0), sb.Location)
                    Program.Click(main.mnbScale)
                    Assert.False(sb.Visible Or main.mnbScale.Checked)
