@@ -66,10 +66,9 @@ Partial Public Class Arquivo
                 If .Map1.Layers.Add(.ptema(temas).pTema) Then
                     retorno = True ' addVetorial true
                     With .ptema(temas)
-                        ' Path keeps File_Path up to, but not including, the last backslash.
-                        ' Example: "C:\dados\rios.shp" gives "C:\dados". File_Path must contain a
-                        ' backslash, or LastIndexOf returns -1 and Substring throws.
-                        .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOf("\"))
+                        ' Path keeps File_Path up to, but not including, the last separator.
+                        ' Example: "C:\dados\rios.shp" gives "C:\dados".
+                        .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                         .EscalaMax = TemaCorrente.EscalaMax
                         .EscalaMin = TemaCorrente.EscalaMin

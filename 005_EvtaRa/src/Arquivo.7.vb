@@ -20,9 +20,8 @@ Partial Public Class Arquivo
                     addRaster = True
                     'Definicao das caracteristicas
                     With .ptema(ilayer)
-                        ' File_Path must contain a backslash. With none, LastIndexOf gives -1 and
-                        ' Substring throws. For example, "C:\maps\city.tif" gives "C:\maps".
-                        .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOf("\"))
+                        ' For example, "C:\maps\city.tif" gives "C:\maps".
+                        .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOf(IO.Path.DirectorySeparatorChar))
                         .EscalaMax = TemaCorrente.EscalaMax
                         .EscalaMin = TemaCorrente.EscalaMin
                         .blnTema = TemaCorrente.blnTema

@@ -48,6 +48,7 @@ Public Class expGoogle
         mName = name
         mTipoPrivilia = type
         mTipoTematico = typeTematic
+        mTipoRange = typerange
         mRecords = pTema.Records
         traduz()
     End Sub

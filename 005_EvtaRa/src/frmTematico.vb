@@ -55,7 +55,7 @@ Public Class frmTematico
         pri1 = False
         Dim path, arq As String
         Dim ua As String
-        cont = pconexao.Length
+        cont = contaconexao
         ComboBoxConection.Items.Clear()
         Dim i As Integer
         For i = 0 To cont - 1

@@ -1,0 +1,359 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' A map made through the program's Insert jobs: cities, roads, areas, a query on cities, unique,
+''' range and dot thematics on areas, a label theme on cities and an image.
+''' </summary>
+Public Module ThemeMap
+    Public Main As frmPrincipal
+
+    Public Function Mapa() As frmMapa
+        Return mdlGlobal.frmMapa(0)
+    End Function
+
+    Private Sub Pick(ByVal combo As ComboBox, ByVal name As String)
+        combo.SelectedIndex = combo.Items.IndexOf(name)
+    End Sub
+
+    ''' <summary>Starts the program with one connection on a new shapes folder and adds layers.</summary>
+    Public Function Make(ByVal k As Double, ByVal extra As Integer, ByVal ParamArray themes() As String) As frmMapa
+        Main = Program.Start()
+        ' The harness's ProgramPath has no trailing separator; Figuras exports icons to ProgramPath & "/System/Temp".
+        Directory.CreateDirectory(ProgramPath & "/System/Temp")
+        Dim dir = ThemeData.Shapes(k, extra)
+        pconexao(0).Path = dir : pconexao(0).Name = "shapes" : pconexao(0).Ativa = True
+        contaconexao = 1
+        For Each t In themes
+            Add(t)
+        Next
+        Return Mapa()
+    End Function
+
+    Public Sub Add(ByVal theme As String)
+        Select Case theme
+            Case "cities", "roads", "areas"
+                Dialogs.WhenShown(Of frmConexoes)(Sub(f)
+                                                       f.ListBoxFile.ClearSelected()
+                                                       f.ListBoxFile.SetSelected(f.ListBoxFile.Items.IndexOf(theme), True)
+                                                       f.BeginInvoke(New Action(Sub() f.ButtonOK.PerformClick()))
+                                                   End Sub)
+                Program.Click(Main.mnbAddLayer)
+            Case "query"
+                Dialogs.WhenShown(Of frmFilter)(Sub(f)
+                                                     Pick(f.ComboBoxLayers, "cities")
+                                                     f.ListBoxFields.SelectedIndex = f.ListBoxFields.Items.IndexOf("POP")
+                                                     f.RichTextBoxSQL.Text = "POP > 20 "
+                                                     f.TextBoxQueryName.Text = "query"
+                                                     f.BeginInvoke(New Action(Sub() f.ButtonOK.PerformClick()))
+                                                 End Sub)
+                Program.Click(Main.mnbAddQuery)
+            Case "unique", "range", "dot"
+                Dialogs.WhenShown(Of frmTematico)(Sub(f)
+                                                       Pick(f.ComboBoxLayers, "areas")
+                                                       If theme = "range" Then f.RadioButtonRange.Checked = True
+                                                       If theme = "dot" Then f.RadioButtonDot.Checked = True
+                                                       f.ListBoxFields.SelectedIndex = f.ListBoxFields.Items.IndexOf(If(theme = "unique", "KIND", "POP"))
+                                                       f.TextBoxQueryName.Text = theme
+                                                       f.BeginInvoke(New Action(Sub() f.ButtonOK.PerformClick()))
+                                                   End Sub)
+                Program.Click(Main.mnbAddThematic)
+            Case "label"
+                Dialogs.WhenShown(Of frmLabel)(Sub(f)
+                                                    Pick(f.ComboBoxLayers, "cities")
+                                                    f.ListBoxFields.SelectedIndex = f.ListBoxFields.Items.IndexOf("NAME")
+                                                    f.TextBoxQueryName.Text = "label"
+                                                    f.BeginInvoke(New Action(Sub() f.ButtonOK.PerformClick()))
+                                                End Sub)
+                Program.Click(Main.mnbAddLabel)
+            Case "image"
+                Dim file = TestData.Image()
+                FileDialog(file, "Open")
+                Program.Click(Main.mnbAddImage)
+        End Select
+        UI.Pump(100)
+    End Sub
+
+    ''' <summary>Answers the next file dialog with a path and its Open/Save button.</summary>
+    Public Sub FileDialog(ByVal file As String, ByVal button As String)
+        Dialogs.WhenShown(Of Form)(Sub(f)
+                                       Dim all = Descendants(f)
+                                       all.Where(Function(c) c.GetType() Is GetType(ComboBox)).ElementAt(1).Text = file
+                                       f.BeginInvoke(New Action(Sub() all.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()))
+                                   End Sub)
+    End Sub
+
+    Private Function Descendants(ByVal c As Control) As List(Of Control)
+        Dim l As New List(Of Control)
+        For Each x As Control In c.Controls
+            l.Add(x)
+            l.AddRange(Descendants(x))
+        Next
+        Return l
+    End Function
+
+    ''' <summary>Makes the named theme active by selecting its legend row, as a click does.</summary>
+    Public Sub Activate(ByVal name As String)
+        Dim lv = Mapa().Legenda1.ListView1
+        lv.SelectedItems.Clear()
+        lv.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = name).Selected = True
+        UI.Pump()
+    End Sub
+
+    Public Function Rows() As String()
+        Return Mapa().Legenda1.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+    End Function
+
+    Public Function Active() As frmMapa.Tema
+        Return Mapa().ptema(Mapa().TemaAtivo)
+    End Function
+End Module
+
+''' <summary>TestData's shapes with KIND as text; f scales every coordinate, extra adds points to cities.</summary>
+Public Module ThemeData
+    Private ReadOnly gf As New NetTopologySuite.Geometries.GeometryFactory()
+
+    Private Function P(ByVal x As Double, ByVal y As Double) As NetTopologySuite.Geometries.Coordinate
+        Return New NetTopologySuite.Geometries.Coordinate(x, y)
+    End Function
+
+    Private Function F(ByVal g As NetTopologySuite.Geometries.Geometry, ByVal ParamArray kv() As Object) As NetTopologySuite.Features.IFeature
+        Dim a As New NetTopologySuite.Features.AttributesTable
+        For i = 0 To kv.Length - 1 Step 2
+            a.Add(CStr(kv(i)), kv(i + 1))
+        Next
+        Return New NetTopologySuite.Features.Feature(g, a)
+    End Function
+
+    Public Function Shapes(Optional ByVal k As Double = 1, Optional ByVal extra As Integer = 0) As String
+        Dim dir = TestData.NewFolder("theme")
+        Dim names = {"Alpha", "Beta", "Gamma", "Delta", "Epsilon"}
+        Dim cities As New List(Of NetTopologySuite.Features.IFeature)
+        For i = 0 To 4 + extra
+            cities.Add(F(gf.CreatePoint(P((-50 + (i Mod 5) * 2) * k, (-20 + (i Mod 5)) * k)), "NAME", names(i Mod 5), "POP", (i + 1) * 10, "KIND", If(i Mod 2 = 0, "A", "B")))
+        Next
+        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(cities, IO.Path.Combine(dir, "cities.shp"))
+        Dim roads As New List(Of NetTopologySuite.Features.IFeature) From {
+            F(gf.CreateLineString({P(-50 * k, -20 * k), P(-46 * k, -18 * k)}), "NAME", "North", "LANES", 2),
+            F(gf.CreateLineString({P(-46 * k, -18 * k), P(-42 * k, -16 * k), P(-42 * k, -20 * k)}), "NAME", "South", "LANES", 4)}
+        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(roads, IO.Path.Combine(dir, "roads.shp"))
+        Dim areas As New List(Of NetTopologySuite.Features.IFeature)
+        For i = 0 To 2
+            Dim x = -51 + i * 4
+            areas.Add(F(gf.CreatePolygon({P(x * k, -21 * k), P(x * k, -17 * k), P((x + 3) * k, -17 * k), P((x + 3) * k, -21 * k), P(x * k, -21 * k)}), "NAME", "Area" & i, "POP", (i + 1) * 100, "KIND", "ABC".Substring(i, 1)))
+        Next
+        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(areas, IO.Path.Combine(dir, "areas.shp"))
+        Return dir
+    End Function
+End Module
+
+Public Class ThemeJobsTests
+    ''' <summary>Legend rows, map layers and ptema agree: row i is layer i is ptema(n - 1 - i).</summary>
+    Private Shared Sub AssertOrder(ByVal ParamArray names() As String)
+        Dim m = ThemeMap.Mapa()
+        Assert.Equal(names, ThemeMap.Rows())
+        For i = 0 To names.Length - 1
+            Assert.Same(If(CObj(m.ptema(names.Length - 1 - i).pTema), m.ptema(names.Length - 1 - i).pImagem), m.Map1.Layers.Item(i))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub MoveThemeTopUpDownBottomKeepsMapAndLegendTogether()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "cities", "roads", "areas", "query", "unique", "range", "dot", "label", "image")
+                   AssertOrder("photo", "label", "dot", "range", "unique", "query", "areas", "roads", "cities")
+                   ThemeMap.Activate("cities")
+                   Program.Click(ThemeMap.Main.mnbMoveTop)
+                   AssertOrder("cities", "photo", "label", "dot", "range", "unique", "query", "areas", "roads")
+                   Program.Click(ThemeMap.Main.mnbMoveDown)
+                   AssertOrder("photo", "cities", "label", "dot", "range", "unique", "query", "areas", "roads")
+                   Program.Click(ThemeMap.Main.mnbMoveBottom)
+                   AssertOrder("photo", "label", "dot", "range", "unique", "query", "areas", "roads", "cities")
+                   Program.Click(ThemeMap.Main.mnbMoveUp)
+                   AssertOrder("photo", "label", "dot", "range", "unique", "query", "areas", "cities", "roads")
+                   Assert.Equal("cities", ThemeMap.Active().NomeLegenda)
+                   Assert.Empty(Dialogs.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DisplayLabelAndByScaleToggleWhatTheMapDraws()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "cities", "unique")
+                   ThemeMap.Activate("cities")
+                   Program.Click(ThemeMap.Main.mnbDisplay)
+                   UI.Pump(200)
+                   Assert.False(m.Legenda1.ListView1.Items(1).Checked)
+                   Assert.False(m.ptema(0).pTema.Visible)
+                   Program.Click(ThemeMap.Main.mnbDisplay)
+                   UI.Pump(200)
+                   Assert.True(m.Legenda1.ListView1.Items(1).Checked)
+                   Assert.True(m.ptema(0).pTema.Visible)
+                   ' Labels: a plain theme's renderer becomes its label placer and back.
+                   Program.Click(ThemeMap.Main.mnbLabel)
+                   Assert.Same(m.ptema(0).pLabel, m.ptema(0).pTema.Renderer)
+                   Program.Click(ThemeMap.Main.mnbLabel)
+                   Assert.IsAssignableFrom(Of MapObjectsLT2.LabelPlacer)(m.ptema(0).pTema.Renderer)
+                   Assert.NotSame(m.ptema(0).pLabel, m.ptema(0).pTema.Renderer)
+                   ' A thematic theme's group gains and loses the label placer.
+                   ThemeMap.Activate("unique")
+                   Dim grupo = CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer)
+                   Program.Click(ThemeMap.Main.mnbLabel)
+                   Assert.Equal(2, grupo.Count)
+                   Program.Click(ThemeMap.Main.mnbLabel)
+                   Assert.Equal(1, grupo.Count)
+                   ' By scale: outside its range the theme is not drawn.
+                   m.ptema(1).EscalaMax = 2
+                   Program.Click(ThemeMap.Main.mnbByScale)
+                   UI.Pump(200)
+                   Assert.False(m.ptema(1).pTema.Visible)
+                   Program.Click(ThemeMap.Main.mnbByScale)
+                   UI.Pump(200)
+                   Assert.True(m.ptema(1).pTema.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScaleBoundsFromTheCurrentScaleAndTheScaleRangeDialog()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "cities")
+                   ThemeMap.Activate("cities")
+                   Dim escala = m.Escala.RFScale
+                   Assert.True(escala > 1)
+                   Program.Click(ThemeMap.Main.mnbSetMaximum)
+                   Program.Click(ThemeMap.Main.mnbSetMinimum)
+                   Assert.Equal({escala, escala}, {m.ptema(0).EscalaMax, m.ptema(0).EscalaMin})
+                   ' Scale Range refuses min >= max, then stores a good range with display by scale.
+                   Dim escalas As frmEscala = Nothing
+                   Dialogs.WhenShown(Of frmEscala)(Sub(f)
+                                                       escalas = f
+                                                       f.ComboBox1.Text = "5000" : f.ComboBox2.Text = "100"
+                                                       f.BeginInvoke(New Action(Sub() f.Button1.PerformClick()))
+                                                   End Sub)
+                   Dim late = New Timer With {.Interval = 400, .Enabled = True}
+                   AddHandler late.Tick, Sub()
+                                             late.Stop()
+                                             escalas.ComboBox2.Text = "90000" : escalas.CheckBoxDisplay.Checked = True
+                                             escalas.Button1.PerformClick()
+                                         End Sub
+                   Program.Click(ThemeMap.Main.mnbScaleRange)
+                   Assert.Single(Dialogs.Messages)
+                   Assert.Equal({5000.0, 90000.0}, {m.ptema(0).EscalaMin, m.ptema(0).EscalaMax})
+                   Assert.True(m.ptema(0).blnTemaE)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ZoomToTheActiveTheme()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "cities", "areas")
+                   ThemeMap.Activate("areas")
+                   Program.Click(ThemeMap.Main.mnbZoomActive)
+                   Dim r = m.Map1.Extent
+                   Assert.True(r.Left <= -51 AndAlso r.Right >= -40 AndAlso r.Right < -30 AndAlso r.Top >= -17 AndAlso r.Bottom <= -21)
+               End Sub)
+    End Sub
+    ''' <summary>Export to Google Earth KML of the active theme into a new file; the text written, or Nothing.</summary>
+    Private Shared Function Kml(ByVal theme As String, Optional ByVal nome As String = "NAME", Optional ByVal desc As String = "", Optional ByVal comCampo As Boolean = False) As String
+        ThemeMap.Activate(theme)
+        Dim file = IO.Path.Combine(TestData.NewFolder("kml"), theme & ".kml")
+        ThemeMap.FileDialog(file, "Save")
+        Dialogs.WhenShown(Of frmFieldList)(Sub(f)
+                                               f.cbNome.Text = nome : f.cbDescricao.Text = desc : f.chCampo.Checked = comCampo
+                                               f.BeginInvoke(New Action(Sub() f.btOK.PerformClick()))
+                                           End Sub)
+        Program.Click(ThemeMap.Main.mnbExportGoogle)
+        UI.Pump(300)
+        Return If(IO.File.Exists(file), IO.File.ReadAllText(file), Nothing)
+    End Function
+
+    Private Shared Function Count(ByVal text As String, ByVal part As String) As Integer
+        Return (text.Length - text.Replace(part, "").Length) \ part.Length
+    End Function
+
+    <Fact>
+    Public Sub ExportPointsLinesPolygonsAndAQueryToKmlWithNameAndDescription()
+        UI.Run(Sub()
+                   ThemeMap.Make(1, 0, "cities", "roads", "areas", "query")
+                   Dim k = Kml("cities", "NAME", "POP", True)
+                   Assert.StartsWith("<?xml version=""1.0"" encoding=""UTF-8""?>", k)
+                   Assert.Equal(5, Count(k, "<Placemark>"))
+                   Assert.Contains("<name><![CDATA[Alpha]]></name>" & vbCrLf & "<description><![CDATA[POP = 10]]></description>", k.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+                   Assert.Contains("<coordinates>-42,-16,0</coordinates>", k)
+                   Assert.Contains("<IconStyle>", k)
+                   k = Kml("roads", "LANES", "NAME")
+                   Assert.Equal(2, Count(k, "<LineString>"))
+                   Assert.Contains("<description><![CDATA[South]]></description>", k)
+                   Assert.Contains("-42,-16,0", k)
+                   Assert.Contains("<LineStyle>", k)
+                   k = Kml("areas")
+                   Assert.Equal(3, Count(k, "<Polygon>"))
+                   Assert.Contains("<name><![CDATA[Area2]]></name>", k)
+                   Assert.Contains("-43,-21,0", k)
+                   Assert.Contains("<PolyStyle>", k)
+                   k = Kml("query")
+                   Assert.Equal({"Gamma", "Delta", "Epsilon"}, Regex.Matches(k, "<name><!\[CDATA\[(\w+)").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).ToArray())
+                   Assert.Empty(Dialogs.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportUniqueAndRangeThemesWritesAStylePerValueAndAFolderPerClass()
+        UI.Run(Sub()
+                   ThemeMap.Make(1, 0, "unique", "range")
+                   Dim k = Kml("unique")
+                   Assert.Equal(3, Count(k, "<Style id="))
+                   Assert.Equal(3, Count(k, "<Polygon>"))
+                   Dim colors = Regex.Matches(k, "<PolyStyle>\s*<color>(\w+)").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).Distinct()
+                   Assert.Equal(3, colors.Count())
+                   k = Kml("range")
+                   Assert.Equal({"Range 1", "Range 2", "Range 3"}, Regex.Matches(k, "<name>(Range \d)</name>").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).ToArray())
+                   Assert.Equal(3, Count(k, "<Polygon>"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportRefusesDotTextAndImageThemesAndWarnsOutsideDegreesOrWhenLarge()
+        UI.Run(Sub()
+                   ThemeMap.Make(1, 0, "dot", "label", "image")
+                   Assert.Null(Kml("dot"))
+                   Assert.Null(Kml("label"))
+                   Assert.Null(Kml("photo"))
+                   Assert.Equal(3, Dialogs.Messages.Count)
+                   Assert.All(Dialogs.Messages, Sub(x) Assert.Equal(Dialogs.Messages(0), x))
+                   ' Projected coordinates: a warning; Cancel writes nothing.
+                   ThemeMap.Make(100000, 0, "areas")
+                   Dialogs.Answer = DialogResult.Cancel
+                   Assert.Null(Kml("areas"))
+                   Dim msg = CType(Program.GetField(ThemeMap.Main, "msg"), String())
+                   Assert.Equal({msg(33)}, Dialogs.Messages)
+                   ' More than 20000 points: a warning; OK writes them all.
+                   ThemeMap.Make(1, 20000, "cities")
+                   Dim k = Kml("cities")
+                   Assert.Equal({msg(32)}, Dialogs.Messages)
+                   Assert.Equal(20005, Count(k, "<Placemark>"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SeeThematicSymbolsListsValuesOrRangesWithIcons()
+        UI.Run(Sub()
+                   ThemeMap.Make(1, 0, "unique", "range")
+                   Dim items As String() = Nothing, icons As Integer
+                   For Each t In {"unique", "range"}
+                       ThemeMap.Activate(t)
+                       Dialogs.WhenShown(Of frmRenders)(Sub(f)
+                                                            items = f.lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+                                                            icons = f.il.Images.Count
+                                                            f.BeginInvoke(New Action(Sub() f.btClose.PerformClick()))
+                                                        End Sub)
+                       Program.Click(ThemeMap.Main.mnbSee)
+                       If t = "unique" Then Assert.Equal({"A", "B", "C"}, items)
+                       Assert.Equal(3, icons)
+                   Next
+                   Assert.Equal(3, items.Length)
+                   Assert.StartsWith("100.000000 - ", items(0))
+                   Assert.EndsWith(" - 300.000000", items(2))
+                   Assert.Same(Nothing, mdlGlobal.range)
+               End Sub)
+    End Sub
+End Class
