@@ -82,7 +82,7 @@ Public Module ThemeMap
                                    End Sub)
     End Sub
 
-    Private Function Descendants(ByVal c As Control) As List(Of Control)
+    Public Function Descendants(ByVal c As Control) As List(Of Control)
         Dim l As New List(Of Control)
         For Each x As Control In c.Controls
             l.Add(x)
@@ -354,6 +354,160 @@ Public Class ThemeJobsTests
                    Assert.StartsWith("100.000000 - ", items(0))
                    Assert.EndsWith(" - 300.000000", items(2))
                    Assert.Same(Nothing, mdlGlobal.range)
+               End Sub)
+    End Sub
+    ''' <summary>Opens the active theme's properties; act fills the dialog, whose OK is then clicked.</summary>
+    Private Shared Sub Properties(Of T As Form)(ByVal theme As String, ByVal act As Action(Of T), ByVal ok As String)
+        ThemeMap.Activate(theme)
+        Dim failure As Exception = Nothing
+        Dialogs.WhenShown(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                    Try
+                                                                        act(f)
+                                                                        Press(CType(f.GetType().GetProperty(ok, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public).GetValue(f), Button))
+                                                                    Catch ex As Exception
+                                                                        failure = ex
+                                                                        f.Close()
+                                                                    End Try
+                                                                End Sub)))
+        Program.Click(ThemeMap.Main.mnbPropertiesLeg)
+        UI.Pump(200)
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString())
+    End Sub
+
+    ''' <summary>Clicks a button as the user does once its tab is shown.</summary>
+    Private Shared Sub Press(ByVal b As Button)
+        Program.CallMember(b, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Centre(ByVal b As System.Drawing.Bitmap) As Integer
+        Return b.GetPixel(b.Width \ 2, b.Height \ 2).ToArgb() And &HFFFFFF
+    End Function
+
+    <Fact>
+    Public Sub StylePropertiesChangeTheSymbolTheLegendIconAndTheQuery()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "areas", "query")
+                   Properties(Of frmStilo)("areas", Sub(f) f.PictureBoxcolorfill.BackColor = System.Drawing.Color.Red, "Button1")
+                   Assert.Equal(255UI, m.ptema(0).pTema.Symbol.Color)
+                   Assert.Equal(&HFF0000, Centre(m.ptema(0).Figura))
+                   ' The query tab's Edit Query opens frmStiloFilter; the new expression is run on OK.
+                   Properties(Of frmStilo)("query", Sub(f)
+                                                      Dialogs.WhenShown(Of frmStiloFilter)(Sub(q) q.BeginInvoke(New Action(Sub()
+                                                                                                                              q.ListBoxFields.SelectedIndex = 0
+                                                                                                                              q.RichTextBoxSQL.Text = "POP > 40 "
+                                                                                                                              q.ButtonOK.PerformClick()
+                                                                                                                          End Sub)))
+                                                      Press(f.btEditQuery)
+                                                      f.cbCaracter.SelectedItem = "A"c
+                                                  End Sub, "Button1")
+                   Assert.Equal(1, m.ptema(1).RecordsQuery.Count)
+                   Assert.Equal(-42.0, m.ptema(1).Rectangle.Left)
+                   Assert.Empty(Dialogs.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThematicPropertiesEditValuesRangesAndDots()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "unique", "range", "dot")
+                   ' Unique: a double click on a value opens frmStilos for its symbol.
+                   Properties(Of frmStiloTematico)("unique", Sub(f)
+                                                                 Dialogs.WhenShown(Of frmStilos)(Sub(s) s.BeginInvoke(New Action(Sub()
+                                                                                                                                    s.PictureBoxcolorfill.BackColor = System.Drawing.Color.Lime
+                                                                                                                                    s.btOK.PerformClick()
+                                                                                                                                End Sub)))
+                                                                 f.lvrender.Items(1).Selected = True
+                                                                 Program.CallMember(f, "lvrender_DoubleClick", f.lvrender, EventArgs.Empty)
+                                                             End Sub, "btOK")
+                   Dim vm = CType(CType(m.ptema(0).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ValueMapRenderer)
+                   Assert.Equal(CUInt(&HFF00), vm.Symbol(1).Color)
+                   ' Ranges: custom breaks from frmCustom; then equal intervals with a colour ramp.
+                   Properties(Of frmStiloTematico)("range", Sub(f)
+                                                               f.cbClassification.Text = f.msg(3)
+                                                               Dialogs.WhenShown(Of frmCustom)(Sub(c) c.BeginInvoke(New Action(Sub()
+                                                                                                                                  c.Controls.Find("textoMax0", True)(0).Text = "150"
+                                                                                                                                  c.btOk.PerformClick()
+                                                                                                                              End Sub)))
+                                                               Press(f.btCustom)
+                                                           End Sub, "btOK")
+                   Dim cb = Function() CType(CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ClassBreaksRenderer)
+                   Assert.Equal(150.0, cb().Break(0))
+                   Properties(Of frmStiloTematico)("range", Sub(f)
+                                                               f.cbClassification.Text = f.msg(2)
+                                                               f.cbApllyColorRange.Checked = True : f.pbCorInicial.BackColor = System.Drawing.Color.Blue : f.pbCorFinal.BackColor = System.Drawing.Color.Red
+                                                           End Sub, "btOK")
+                   Assert.Equal({166.666668, 233.333334}, {cb().Break(0), cb().Break(1)}.Select(Function(x) Math.Round(x, 6)))
+                   Assert.Equal({&HFF0000UI, 255UI}, {cb().Symbol(0).Color, cb().Symbol(2).Color})
+                   ' Dot density: colour and size.
+                   Properties(Of frmStiloTematico)("dot", Sub(f)
+                                                             f.pbDotColor.BackColor = System.Drawing.Color.Red
+                                                             f.nudDotSize.Value = 5
+                                                         End Sub, "btOK")
+                   Dim dot = CType(CType(m.ptema(2).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.DotDensityRenderer)
+                   Assert.Equal({255, 5}, {CInt(dot.DotColor), CInt(dot.DotSize)})
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LabelAndImagePropertiesChangeTheirLayers()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "label", "image")
+                   Properties(Of frmEditLabel)("label", Sub(f)
+                                                            f.ListBoxFields.SelectedItem = "POP"
+                                                            f.CheckBoxFlip.Checked = True
+                                                        End Sub, "ButtonOK")
+                   Dim lr = CType(m.ptema(0).pTema.Renderer, MapObjectsLT2.LabelRenderer)
+                   Assert.Equal("POP", lr.Field)
+                   Assert.True(lr.Flip)
+                   Properties(Of frmImageProp)("photo", Sub(f)
+                                                            f.CheckBox2.Checked = True
+                                                            f.Button4.BackColor = System.Drawing.Color.Blue
+                                                        End Sub, "Button1")
+                   Assert.True(m.ptema(1).pImagem.Transparent)
+                   Assert.Equal(&HFF0000UI, m.ptema(1).pImagem.TransparentColor)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PaletteRecoloursFillOrOutlineAndOthersColors()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "areas", "query")
+                   ThemeMap.Activate("areas")
+                   Program.Click(ThemeMap.Main.btFill)
+                   Program.Click(ThemeMap.Main.bt255_0_0)
+                   Assert.Equal(255UI, m.ptema(0).pTema.Symbol.Color)
+                   Assert.Equal(&HFF0000, Centre(m.ptema(0).Figura))
+                   Program.Click(ThemeMap.Main.btOutline)
+                   Program.Click(ThemeMap.Main.bt0_0_255)
+                   Assert.Equal(&HFF0000UI, m.ptema(0).pTema.Symbol.OutlineColor)
+                   Assert.Equal(255UI, m.ptema(0).pTema.Symbol.Color)
+                   ' A query theme: every class of its value map.
+                   ThemeMap.Activate("query")
+                   Program.Click(ThemeMap.Main.btFill)
+                   Dialogs.WhenShown(Of Form)(Sub(f)
+                                                  ThemeMap.Main.cd.Color = System.Drawing.Color.Lime
+                                                  f.BeginInvoke(New Action(Sub() ThemeMap.Descendants(f).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()))
+                                              End Sub)
+                   Program.Click(ThemeMap.Main.btAllColors)
+                   Dim vm = CType(CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ValueMapRenderer)
+                   Assert.All(Enumerable.Range(0, vm.ValueCount), Sub(i) Assert.Equal(CUInt(&HFF00), vm.Symbol(i).Color))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenameEditsTheActiveLegendRow()
+        UI.Run(Sub()
+                   Dim m = ThemeMap.Make(1, 0, "cities", "roads")
+                   ThemeMap.Activate("cities")
+                   Program.Click(ThemeMap.Main.mnbRename)
+                   ' The edit box lives in the list's own item area, which Windows Forms on Mono keeps out of Controls.
+                   Dim area = Program.GetField(m.Legenda1.ListView1, "item_control")
+                   Dim editor = CType(Program.GetField(area, "edit_text_box"), TextBox)
+                   editor.Text = "towns"
+                   Program.CallMember(editor, "OnEditingFinished", EventArgs.Empty)
+                   UI.Pump(200)
+                   Assert.Equal({"roads", "towns"}, ThemeMap.Rows())
+                   Assert.Equal("towns", m.ptema(0).NomeLegenda)
                End Sub)
     End Sub
 End Class
