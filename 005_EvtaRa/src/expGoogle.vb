@@ -175,7 +175,7 @@ Public Class expGoogle
             file.WriteLine("<Document>")
             ' The document name is the chosen file name without its folder: C:\dados\rios.kml
             ' gives rios.kml.
-            file.WriteLine("<name>" & path.FileName.Substring(path.FileName.LastIndexOf("\") + 1) & "</name>")
+            file.WriteLine("<name>" & IO.Path.GetFileName(path.FileName) & "</name>")
             Select Case TipoPrivilia
                 Case "NORMAL", "QUERY"
                     Dim newName As String

@@ -47,10 +47,10 @@ Public Module ThemeMap
                     f.BeginInvoke(New Action(Sub() f.ButtonOK.PerformClick()))
                 End Sub)
                 Program.Click(Main.mnbAddQuery)
-            Case "unique", "range", "dot"
+            Case "unique", "range", "dot", "prange"
                 Dialogs.WhenShown(Of frmTematico)(Sub(f)
-                    Pick(f.ComboBoxLayers, "areas")
-                    If theme = "range" Then f.RadioButtonRange.Checked = True
+                    Pick(f.ComboBoxLayers, If(theme = "prange", "cities", "areas"))
+                    If theme.EndsWith("range") Then f.RadioButtonRange.Checked = True
                     If theme = "dot" Then f.RadioButtonDot.Checked = True
                     f.ListBoxFields.SelectedIndex = f.ListBoxFields.Items.IndexOf(If(theme = "unique", "KIND", "POP"))
                     f.TextBoxQueryName.Text = theme
@@ -276,6 +276,7 @@ Public Class ThemeJobsTests
             ThemeMap.Make(1, 0, "cities", "roads", "areas", "query")
             Dim k = Kml("cities", "NAME", "POP", True)
             Assert.StartsWith("<?xml version=""1.0"" encoding=""UTF-8""?>", k)
+            Assert.Contains("<Document>" & vbLf & "<name>cities.kml</name>", k.Replace(vbCr, ""))
             Assert.Equal(5, Count(k, "<Placemark>"))
             Assert.Contains("<name><![CDATA[Alpha]]></name>" & vbCrLf & "<description><![CDATA[POP = 10]]></description>", k.Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
             Assert.Contains("<coordinates>-42,-16,0</coordinates>", k)
@@ -387,7 +388,11 @@ Public Class ThemeJobsTests
     Public Sub StylePropertiesChangeTheSymbolTheLegendIconAndTheQuery()
         UI.Run(Sub()
             Dim m = ThemeMap.Make(1, 0, "areas", "query")
-            Properties(Of frmStilo)("areas", Sub(f) f.PictureBoxcolorfill.BackColor = System.Drawing.Color.Red, "Button1")
+            Properties(Of frmStilo)("areas", Sub(f)
+                f.PictureBoxcolorfill.BackColor = System.Drawing.Color.Red
+                f.ComboBoxField.SelectedItem = "POP"
+            End Sub, "Button1")
+            Assert.Equal("POP", m.ptema(0).pLabel.Field)
             Assert.Equal(255UI, m.ptema(0).pTema.Symbol.Color)
             Assert.Equal(&HFF0000, Centre(m.ptema(0).Figura))
             ' The query tab's Edit Query opens frmStiloFilter; the new expression is run on OK.
@@ -417,10 +422,12 @@ Public Class ThemeJobsTests
                     s.btOK.PerformClick()
                 End Sub)))
                 f.lvrender.Items(1).Selected = True
+                f.ComboBoxField.SelectedItem = "NAME" : f.CheckBoxDisplay.Checked = True
                 Program.CallMember(f, "lvrender_DoubleClick", f.lvrender, EventArgs.Empty)
             End Sub, "btOK")
             Dim vm = CType(CType(m.ptema(0).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ValueMapRenderer)
             Assert.Equal(CUInt(&HFF00), vm.Symbol(1).Color)
+            Assert.Equal("NAME", CType(CType(m.ptema(0).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(1), MapObjectsLT2.LabelPlacer).Field)
             ' Ranges: custom breaks from frmCustom; then equal intervals with a colour ramp.
             Properties(Of frmStiloTematico)("range", Sub(f)
                 f.cbClassification.Text = f.msg(3)
@@ -438,6 +445,15 @@ Public Class ThemeJobsTests
             End Sub, "btOK")
             Assert.Equal({166.666668, 233.333334}, {cb().Break(0), cb().Break(1)}.Select(Function(x) Math.Round(x, 6)))
             Assert.Equal({&HFF0000UI, 255UI}, {cb().Symbol(0).Color, cb().Symbol(2).Color})
+            ' Point ranges by quantile with a size ramp.
+            ThemeMap.Add("prange")
+            Properties(Of frmStiloTematico)("prange", Sub(f)
+                f.cbClassification.Text = f.msg(1)
+                f.cbApplySize.Checked = True : f.nudSimboloInicial.Value = 2 : f.nudSimboloFinal.Value = 10
+            End Sub, "btOK")
+            Dim pr = CType(CType(m.ptema(3).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ClassBreaksRenderer)
+            Assert.Equal({2.0, 10.0}, {pr.Symbol(0).Size, pr.Symbol(pr.BreakCount).Size})
+            Assert.Equal("QUANTILE", m.ptema(3).TipoRange)
             ' Dot density: colour and size.
             Properties(Of frmStiloTematico)("dot", Sub(f)
                 f.pbDotColor.BackColor = System.Drawing.Color.Red
