@@ -10,29 +10,6 @@ Imports NetTopologySuite.IO.Esri
 ''' </summary>
 Public Module FileJobsKit
     ''' <summary>
-    ''' TestData.Shapes' layers (its areas give KIND a Char, which the dBASE writer refuses, so
-    ''' they are made here with a String): points, lines and polygons with NAME, POP and KIND.
-    ''' </summary>
-    Public Function Shapes() As String
-        Dim dir = TestData.NewFolder("fileshapes")
-        Dim gf As New GeometryFactory()
-        Dim cities, roads, areas As New List(Of IFeature)
-        For i = 0 To 4
-            cities.Add(New Feature(gf.CreatePoint(New Coordinate(-50 + i * 2, -20 + i)), New AttributesTable From {{"NAME", "C" & i}, {"POP", (i + 1) * 10}, {"KIND", If(i Mod 2 = 0, "A", "B")}}))
-        Next
-        roads.Add(New Feature(gf.CreateLineString({New Coordinate(-50, -20), New Coordinate(-46, -18), New Coordinate(-42, -16)}), New AttributesTable From {{"NAME", "North"}, {"LANES", 2}}))
-        For i = 0 To 2
-            Dim x = -51 + i * 4
-            areas.Add(New Feature(gf.CreatePolygon({New Coordinate(x, -21), New Coordinate(x, -17), New Coordinate(x + 3, -17), New Coordinate(x + 3, -21), New Coordinate(x, -21)}),
-                New AttributesTable From {{"NAME", "Area" & i}, {"POP", (i + 1) * 100}, {"KIND", ChrW(65 + i).ToString()}}))
-        Next
-        Shapefile.WriteAllFeatures(cities, IO.Path.Combine(dir, "cities.shp"))
-        Shapefile.WriteAllFeatures(roads, IO.Path.Combine(dir, "roads.shp"))
-        Shapefile.WriteAllFeatures(areas, IO.Path.Combine(dir, "areas.shp"))
-        Return dir
-    End Function
-
-    ''' <summary>
     ''' Installs a Letter-size printer "Test" the way Mono lists CUPS printers, as this machine has
     ''' none (print jobs need page settings, which Mono takes from an installed printer).
     ''' </summary>
@@ -96,7 +73,7 @@ Public Module FileJobsKit
     ''' text annotation; map 2: areas. Returns the connection folder.
     ''' </summary>
     Public Function Workspace(ByVal main As frmPrincipal) As String
-        Dim dir = Shapes()
+        Dim dir = TestData.Shapes()
         pconexao(0).Name = "Shapes"
         pconexao(0).Path = dir
         pconexao(0).Ativa = True

@@ -20,7 +20,7 @@ Public Class InsertJobsTests
     Public Sub NewConnectionOkAddsItAndApplyKeepsTheDialogOpenWithTheNextName()
         UI.Run(Sub()
             Dim main = Program.Start()
-            Dim dir1 = InsertData.Shapes(), dir2 = InsertData.Shapes()
+            Dim dir1 = TestData.Shapes(), dir2 = TestData.Shapes()
             Dim nextName As String = Nothing
             InsertData.OnShown(Of frmConexao)(Sub(f)
                 f.TextBoxFolder.Text = dir1
@@ -41,11 +41,11 @@ Public Class InsertJobsTests
     Public Sub NewConnectionRefusesBadNamesFoldersAndDuplicates()
         UI.Run(Sub()
             Dim main = Program.Start()
-            Dim dir = InsertData.Shapes()
+            Dim dir = TestData.Shapes()
             InsertData.Connect(main, dir)
             Dim empty = TestData.NewFolder("noshp")
             IO.File.WriteAllText(IO.Path.Combine(empty, "readme.txt"), "no shapefile here")
-            Dim tries = {({"", dir}), ({" Roads", dir}), ({New String("x"c, 51), dir}), ({"Other", empty & "/missing"}), ({"Other", empty}), ({"Other", dir}), ({"Connection 1", InsertData.Shapes()})}
+            Dim tries = {({"", dir}), ({" Roads", dir}), ({New String("x"c, 51), dir}), ({"Other", empty & "/missing"}), ({"Other", empty}), ({"Other", dir}), ({"Connection 1", TestData.Shapes()})}
             InsertData.OnShown(Of frmConexao)(Sub(f)
                 For Each t In tries
                     f.TextBoxName.Text = t(0)
@@ -67,7 +67,7 @@ Public Class InsertJobsTests
     Public Sub ConnectionManagerListsAddsEditsRenamesAndRemoves()
         UI.Run(Sub()
             Dim main = Program.Start()
-            Dim dir1 = InsertData.Shapes(), dir2 = InsertData.Shapes(), dir3 = InsertData.Shapes()
+            Dim dir1 = TestData.Shapes(), dir2 = TestData.Shapes(), dir3 = TestData.Shapes()
             InsertData.Connect(main, dir1)
             Dim rows As New List(Of String)
             Dim list = Function(g As frmGerConexoes) String.Join("|", g.ListViewConection.Items.Cast(Of ListViewItem).Select(Function(x) x.Text & "=" & x.SubItems(1).Text))
@@ -106,7 +106,7 @@ Public Class InsertJobsTests
     Public Sub ConnectionManagerRefusesToEditOrRemoveAConnectionInUse()
         UI.Run(Sub()
             Dim main = Program.Start()
-            Dim dir = InsertData.Shapes()
+            Dim dir = TestData.Shapes()
             InsertData.Connect(main, dir)
             InsertData.AddLayers(main, "roads")
             InsertData.OnShown(Of frmGerConexoes)(Sub(g)
@@ -127,7 +127,7 @@ Public Class InsertJobsTests
     Public Sub AddShapefileLayersPutsEachOnTopOfMapAndLegendAndSelectingOneMakesItActive()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             InsertData.AddLayers(main, "areas", "cities")
             Dim m = mdlGlobal.frmMapa(0)
             InsertData.OnShown(Of frmConexoes)(Sub(f)
@@ -150,7 +150,7 @@ Public Class InsertJobsTests
     Public Sub AddShapefileMarksFilesThatCannotBeOpenedAndRefusesToAddThem()
         UI.Run(Sub()
             Dim main = Program.Start()
-            Dim dir = InsertData.Shapes()
+            Dim dir = TestData.Shapes()
             IO.File.WriteAllText(IO.Path.Combine(dir, "broken.shp"), "not a shapefile")
             InsertData.Connect(main, dir)
             Dim shown As String() = Nothing
@@ -187,7 +187,7 @@ Public Class InsertJobsTests
     Public Sub AddLabelLayerDrawsAFieldAsText()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             InsertData.OnShown(Of frmLabel)(Sub(f)
                 f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf("cities")
                 f.ListBoxFields.SelectedItem = "NAME"
@@ -205,7 +205,7 @@ Public Class InsertJobsTests
     Public Sub AddQueryBuildsTheExpressionWithItsButtonsAndAddsTheMatchingFeatures()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             Dim values As String() = Nothing
             InsertData.OnShown(Of frmFilter)(Sub(f)
                 f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf("cities")
@@ -232,7 +232,7 @@ Public Class InsertJobsTests
     Public Sub QueryShowsDistinctQuotedTextValuesAndRefusesEmptyNoHitAndTooManyHits()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             Dim big = TestData.NewFolder("big")
             NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(Enumerable.Range(0, 32768).Select(Function(i) New NetTopologySuite.Features.Feature(New NetTopologySuite.Geometries.Point(i Mod 200, i \ 200), New NetTopologySuite.Features.AttributesTable From {{"N", i}})), IO.Path.Combine(big, "many.shp"))
             InsertData.Connect(main, big)
@@ -273,7 +273,7 @@ Public Class InsertJobsTests
     Public Sub AddThematicUniqueValuesGivesEachValueItsOwnSymbol()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             Dim vm = CType(InsertData.Thematic(main, "areas", Sub(f) f.ListBoxFields.SelectedItem = "KIND"), ValueMapRenderer)
             Dim m = mdlGlobal.frmMapa(0)
             Assert.Equal({"Thematic areas KIND"}, InsertData.Legend())
@@ -287,7 +287,7 @@ Public Class InsertJobsTests
     Public Sub AddThematicRangesByQuantileOrEqualIntervalRampColoursAndSizes()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             Dim ranges = Function(kind As String) CType(InsertData.Thematic(main, "cities", Sub(f)
                 f.RadioButtonRange.Checked = True
                 f.ListBoxFields.SelectedItem = "POP"
@@ -312,7 +312,7 @@ Public Class InsertJobsTests
     Public Sub AddThematicDotDensityAndFieldStatistics()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             Dim stats As New List(Of String)
             Dim dot = CType(InsertData.Thematic(main, "areas", Sub(f)
                 f.btStat.PerformClick()
@@ -333,7 +333,7 @@ Public Class InsertJobsTests
     Public Sub RemoveThemeTakesTheActiveThemeOffMapAndLegend()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.Connect(main, InsertData.Shapes())
+            InsertData.Connect(main, TestData.Shapes())
             For Each n In {"areas", "cities", "roads"}
                 InsertData.AddLayers(main, n)
             Next
@@ -408,14 +408,5 @@ Public Module InsertData
 
     Public Function Legend() As String()
         Return mdlGlobal.frmMapa(0).Legenda1.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) x.Text).ToArray()
-    End Function
-
-    Public Function Shapes() As String
-        Dim dir = TestData.NewFolder("shapes")
-        Dim pt = Function(x As Double, y As Double) New NetTopologySuite.Geometries.Coordinate(x, y)
-        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(Enumerable.Range(0, 5).Select(Function(i) Feature(gf.CreatePoint(pt(-50 + i * 2, -20 + i)), {"Alpha", "Beta", "Gamma", "Delta", "Epsilon"}(i), (i + 1) * 10, If(i Mod 2 = 0, "A", "B"))), IO.Path.Combine(dir, "cities.shp"))
-        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures({Feature(gf.CreateLineString({pt(-50, -20), pt(-46, -18)}), "North", 2, "A")}, IO.Path.Combine(dir, "roads.shp"))
-        NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(Enumerable.Range(0, 3).Select(Function(i) Feature(gf.CreatePolygon({pt(-51 + i * 4, -21), pt(-51 + i * 4, -17), pt(-48 + i * 4, -17), pt(-48 + i * 4, -21), pt(-51 + i * 4, -21)}), "Area" & i, (i + 1) * 100, "ABC".Substring(i, 1))), IO.Path.Combine(dir, "areas.shp"))
-        Return dir
     End Function
 End Module

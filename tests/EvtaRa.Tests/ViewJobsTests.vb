@@ -8,7 +8,7 @@ Imports NetTopologySuite.IO.Esri
 ''' mouse and keys of the X display, driven with xdotool as a user would.
 ''' </summary>
 Public Module ViewKit
-    ''' <summary>TestData.Shapes writes a Char field that the shapefile writer refuses, so the layers are made here.</summary>
+    ''' <summary>Areas and cities with NAME and POP only: the Information tool's field list is checked whole.</summary>
     Public Function Shapes() As String
         Dim gf As New GeometryFactory(), dir = TestData.NewFolder("view")
         Dim cities As New List(Of IFeature), areas As New List(Of IFeature)
