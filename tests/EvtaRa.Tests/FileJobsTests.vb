@@ -39,11 +39,11 @@ Public Module FileJobsKit
 
     ''' <summary>Types file into the next file dialog shown and presses its Open/Save button.</summary>
     Public Sub Pick(ByVal dlg As FileDialog, ByVal file As String)
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dialogs.WhenShown(Of Form)(Sub(f)
-                                       Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
                                        CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = file
                                        CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
-                                   End Sub)
+                                   End Sub, Function(f) f Is GetType(CommonDialog).GetField("form", flags).GetValue(dlg))
     End Sub
 
     ''' <summary>Adds a shapefile of the connection to a map as frmConexoes' Apply does.</summary>

@@ -79,10 +79,11 @@ Public Module Dialogs
         Next
     End Sub
 
-    ''' <summary>Runs act on the next shown form of type T, once.</summary>
-    Public Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+    ''' <summary>Runs act on the next shown form of type T (that which accepts), once.</summary>
+    Public Sub WhenShown(Of T As Form)(ByVal act As Action(Of T), Optional ByVal which As Func(Of T, Boolean) = Nothing)
         handlers.Add(Function(f As Form)
                          If Not TypeOf f Is T Then Return False
+                         If which IsNot Nothing AndAlso Not which(CType(f, T)) Then Return False
                          ' Run outside the timer's Tick, so that a dialog the action opens is answered too.
                          f.BeginInvoke(Sub() act(CType(f, T)))
                          Return True
