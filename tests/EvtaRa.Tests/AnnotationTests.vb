@@ -156,15 +156,6 @@ Public Module AnnotMap
         all.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
     End Sub
 
-    ''' <summary>Types file into the next file dialog and presses its Open/Save button (Mono's FileDialog).</summary>
-    Public Sub PickFile(ByVal dlg As FileDialog, ByVal file As String)
-        Dialogs.WhenShown(Of Form)(Sub(f)
-                                       Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-                                       CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = file
-                                       CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
-                                   End Sub)
-    End Sub
-
     ''' <summary>Help > Painel, its Normal/Master switch, close.</summary>
     Public Sub MasterMode(ByVal main As frmPrincipal)
         Dialogs.WhenShown(Of frmPainel)(Sub(f)
@@ -412,10 +403,10 @@ Public Class AnnotationTests
                    Assert.True(AnnotMap.Count(shot, AnnotMap.Green, P(200, 388), 40) > 30)
                    Assert.True(AnnotMap.Has(shot, AnnotMap.Blue, P(850, 250)) AndAlso AnnotMap.Has(shot, AnnotMap.Green, P(838, 244), 8))
                    Dim file = IO.Path.Combine(TestData.NewFolder("workspace"), "annot.gmp")
-                   AnnotMap.PickFile(main.dlgSaveGeoWorkspace, file)
+                   Dialogs.AnswerFile(file)
                    Program.Click(main.mnbSaveWorkspace)
                    Program.Click(main.mnbNewWorkspace)
-                   AnnotMap.PickFile(main.dlgOpenGeoWorkspace, file)
+                   Dialogs.AnswerFile(file)
                    Program.Click(main.mnbOpenWorkspace)
                    Assert.Empty(Dialogs.Messages)
                    Assert.NotSame(map, mdlGlobal.frmMapa(0))

@@ -37,15 +37,6 @@ Public Module FileJobsKit
         End Sub
     End Class
 
-    ''' <summary>Types file into the next file dialog shown and presses its Open/Save button.</summary>
-    Public Sub Pick(ByVal dlg As FileDialog, ByVal file As String)
-        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dialogs.WhenShown(Of Form)(Sub(f)
-                                       CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = file
-                                       CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
-                                   End Sub, Function(f) f Is GetType(CommonDialog).GetField("form", flags).GetValue(dlg))
-    End Sub
-
     ''' <summary>Adds a shapefile of the connection to a map as frmConexoes' Apply does.</summary>
     Public Sub AddLayer(ByVal map As Integer, ByVal file As String)
         numeroConexao = 0
@@ -102,7 +93,7 @@ Public Module FileJobsKit
 
     Public Function Saved(ByVal main As frmPrincipal, ByVal name As String) As String
         Dim file = IO.Path.Combine(TestData.NewFolder("ws"), name & ".gmp")
-        Pick(main.dlgSaveGeoWorkspace, file)
+        Dialogs.AnswerFile(file)
         Program.Click(main.mnbSaveWorkspace)
         Return file
     End Function
@@ -120,7 +111,7 @@ Public Module FileJobsKit
     End Function
 
     Public Sub Open(ByVal main As frmPrincipal, ByVal file As String)
-        Pick(main.dlgOpenGeoWorkspace, file)
+        Dialogs.AnswerFile(file)
         Program.Click(main.mnbOpenWorkspace)
         UI.Pump(200)
     End Sub
@@ -197,7 +188,7 @@ Public Class FileJobsTests
                    Workspace(main)
                    mdlGlobal.frmMapa(0).Activate()
                    Dim file = IO.Path.Combine(TestData.NewFolder("ws"), "other.gmp")
-                   Pick(main.dlgSaveGeoWorkspace, file)
+                   Dialogs.AnswerFile(file)
                    Program.Click(main.mnbSaveWorkspaceAs)
                    Assert.Equal("EvtaRa - other", main.Text)
                    Assert.Equal(1, mdlGlobal.Arquivo.status)
@@ -302,7 +293,7 @@ Public Class FileJobsTests
                    Program.Click(main.mnbCopy)
                    Assert.True(Clipboard.ContainsImage())
                    Dim file = IO.Path.Combine(TestData.NewFolder("export"), "map.bmp")
-                   Pick(m.dlgSalvarImagem, file)
+                   Dialogs.AnswerFile(file)
                    Program.Click(main.mnbExport)
                    Using b As New System.Drawing.Bitmap(file)
                        Assert.Equal(m.Map1.ClientSize, b.Size)

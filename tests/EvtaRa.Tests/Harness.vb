@@ -90,6 +90,18 @@ Public Module Dialogs
                      End Function)
     End Sub
 
+    ''' <summary>
+    ''' Answers the next file dialog (Open or Save) with a path and its Open/Save button.
+    ''' </summary>
+    Public Sub AnswerFile(ByVal file As String)
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        WhenShown(Of Form)(Sub(f)
+                               Dim dlg = f.GetType().GetField("owner", flags).GetValue(f)
+                               CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dlg), ComboBox).Text = file
+                               CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dlg), Button).PerformClick()
+                           End Sub, Function(f) TypeOf f.GetType().GetField("owner", flags)?.GetValue(f) Is FileDialog)
+    End Sub
+
     Private Sub watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watcher.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If seen.Contains(f) OrElse Not f.Visible Then Continue For
@@ -119,6 +131,8 @@ Public Module Program
         Next
         ' Keep the X pointer off the windows: without a window manager it would move over the map.
         Diagnostics.Process.Start("xdotool", "mousemove 0 0").WaitForExit()
+        ' Mono's file dialogs open on the user's Desktop folder and refuse every answer while it is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         GetType(mdlGlobal).TypeInitializer?.Invoke(Nothing, Nothing)
         Dialogs.Reset()
         Dim main = CType(FormatterServices.GetUninitializedObject(GetType(frmPrincipal)), frmPrincipal)

@@ -172,7 +172,7 @@ Public Class InsertJobsTests
     Public Sub AddImageTakesItsExtentFromTheWorldFile()
         UI.Run(Sub()
             Dim main = Program.Start()
-            InsertData.ChooseFile(TestData.Image())
+            Dialogs.AnswerFile(TestData.Image())
             Program.Click(main.mnbAddImage)
             UI.Pump(100)
             Dim m = mdlGlobal.frmMapa(0)
@@ -364,16 +364,6 @@ Public Module InsertData
             f.Button1.PerformClick()
         End Sub)
         Program.Click(main.mnbNewConection)
-    End Sub
-
-    ''' <summary>Answers the next file dialog with a file name, as typed in its name box.</summary>
-    Public Sub ChooseFile(ByVal file As String)
-        InsertData.OnShown(Of Form)(Sub(f)
-            Dim d = Program.GetField(f, "owner")
-            Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)
-            CType(field("fileNameComboBox"), ComboBox).Text = file
-            CType(field("openSaveButton"), Button).PerformClick()
-        End Sub)
     End Sub
 
     ''' <summary>Adds the named shapefiles of the first connection together with Insert > Add Map (they go in the dialog's list order).</summary>

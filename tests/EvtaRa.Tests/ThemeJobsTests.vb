@@ -65,19 +65,10 @@ Public Module ThemeMap
                 Program.Click(Main.mnbAddLabel)
             Case "image"
                 Dim file = TestData.Image()
-                FileDialog(file, "Open")
+                Dialogs.AnswerFile(file)
                 Program.Click(Main.mnbAddImage)
         End Select
         UI.Pump(100)
-    End Sub
-
-    ''' <summary>Answers the next file dialog with a path and its Open/Save button.</summary>
-    Public Sub FileDialog(ByVal file As String, ByVal button As String)
-        Dialogs.WhenShown(Of Form)(Sub(f)
-            Dim all = Descendants(f)
-            all.Where(Function(c) c.GetType() Is GetType(ComboBox)).ElementAt(1).Text = file
-            f.BeginInvoke(New Action(Sub() all.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()))
-        End Sub)
     End Sub
 
     Public Function Descendants(ByVal c As Control) As List(Of Control)
@@ -254,7 +245,7 @@ Public Class ThemeJobsTests
     Private Shared Function Kml(ByVal theme As String, Optional ByVal nome As String = "NAME", Optional ByVal desc As String = "", Optional ByVal comCampo As Boolean = False) As String
         ThemeMap.Activate(theme)
         Dim file = IO.Path.Combine(TestData.NewFolder("kml"), theme & ".kml")
-        ThemeMap.FileDialog(file, "Save")
+        Dialogs.AnswerFile(file)
         Dialogs.WhenShown(Of frmFieldList)(Sub(f)
             f.cbNome.Text = nome : f.cbDescricao.Text = desc : f.chCampo.Checked = comCampo
             f.BeginInvoke(New Action(Sub() f.btOK.PerformClick()))
