@@ -22,7 +22,7 @@ Public Class InsertJobsTests
             Dim main = Program.Start()
             Dim dir1 = TestData.Shapes(), dir2 = TestData.Shapes()
             Dim nextName As String = Nothing
-            InsertData.OnShown(Of frmConexao)(Sub(f)
+            Dialogs.WhenShown(Of frmConexao)(Sub(f)
                 f.TextBoxFolder.Text = dir1
                 f.ButtonApply.PerformClick()
                 nextName = f.TextBoxName.Text
@@ -46,7 +46,7 @@ Public Class InsertJobsTests
             Dim empty = TestData.NewFolder("noshp")
             IO.File.WriteAllText(IO.Path.Combine(empty, "readme.txt"), "no shapefile here")
             Dim tries = {({"", dir}), ({" Roads", dir}), ({New String("x"c, 51), dir}), ({"Other", empty & "/missing"}), ({"Other", empty}), ({"Other", dir}), ({"Connection 1", TestData.Shapes()})}
-            InsertData.OnShown(Of frmConexao)(Sub(f)
+            Dialogs.WhenShown(Of frmConexao)(Sub(f)
                 For Each t In tries
                     f.TextBoxName.Text = t(0)
                     f.TextBoxFolder.Text = t(1)
@@ -71,16 +71,16 @@ Public Class InsertJobsTests
             InsertData.Connect(main, dir1)
             Dim rows As New List(Of String)
             Dim list = Function(g As frmGerConexoes) String.Join("|", g.ListViewConection.Items.Cast(Of ListViewItem).Select(Function(x) x.Text & "=" & x.SubItems(1).Text))
-            InsertData.OnShown(Of frmGerConexoes)(Sub(g)
+            Dialogs.WhenShown(Of frmGerConexoes)(Sub(g)
                 rows.Add(list(g))
-                InsertData.OnShown(Of frmConexao)(Sub(f)
+                Dialogs.WhenShown(Of frmConexao)(Sub(f)
                     f.TextBoxFolder.Text = dir2
                     f.Button1.PerformClick()
                 End Sub)
                 g.btNew.PerformClick()
                 rows.Add(list(g))
                 g.ListViewConection.Items(1).Selected = True
-                InsertData.OnShown(Of frmConexao)(Sub(f)
+                Dialogs.WhenShown(Of frmConexao)(Sub(f)
                     f.TextBoxName.Text = "Rivers"
                     f.TextBoxFolder.Text = dir3
                     f.ButtonApply.PerformClick()
@@ -109,7 +109,7 @@ Public Class InsertJobsTests
             Dim dir = TestData.Shapes()
             InsertData.Connect(main, dir)
             InsertData.AddLayers(main, "roads")
-            InsertData.OnShown(Of frmGerConexoes)(Sub(g)
+            Dialogs.WhenShown(Of frmGerConexoes)(Sub(g)
                 g.ListViewConection.Items(0).Selected = True
                 g.ButtonRename.PerformClick()
                 g.ButtonRemove.PerformClick()
@@ -130,7 +130,7 @@ Public Class InsertJobsTests
             InsertData.Connect(main, TestData.Shapes())
             InsertData.AddLayers(main, "areas", "cities")
             Dim m = mdlGlobal.frmMapa(0)
-            InsertData.OnShown(Of frmConexoes)(Sub(f)
+            Dialogs.WhenShown(Of frmConexoes)(Sub(f)
                 f.ListBoxFile.ClearSelected()
                 f.ListBoxFile.SelectedIndex = f.ListBoxFile.Items.IndexOf("roads")
                 Program.CallMember(f, "ListBoxFile_DoubleClick", f.ListBoxFile, EventArgs.Empty)
@@ -154,7 +154,7 @@ Public Class InsertJobsTests
             IO.File.WriteAllText(IO.Path.Combine(dir, "broken.shp"), "not a shapefile")
             InsertData.Connect(main, dir)
             Dim shown As String() = Nothing
-            InsertData.OnShown(Of frmConexoes)(Sub(f)
+            Dialogs.WhenShown(Of frmConexoes)(Sub(f)
                 shown = f.ListBoxFile.Items.Cast(Of String).OrderBy(Function(x) x).ToArray()
                 f.ListBoxFile.SelectedIndex = f.ListBoxFile.Items.IndexOf("broken (Disable)")
                 f.ButtonOK.PerformClick()
@@ -188,7 +188,7 @@ Public Class InsertJobsTests
         UI.Run(Sub()
             Dim main = Program.Start()
             InsertData.Connect(main, TestData.Shapes())
-            InsertData.OnShown(Of frmLabel)(Sub(f)
+            Dialogs.WhenShown(Of frmLabel)(Sub(f)
                 f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf("cities")
                 f.ListBoxFields.SelectedItem = "NAME"
                 f.ButtonOK.PerformClick()
@@ -207,7 +207,7 @@ Public Class InsertJobsTests
             Dim main = Program.Start()
             InsertData.Connect(main, TestData.Shapes())
             Dim values As String() = Nothing
-            InsertData.OnShown(Of frmFilter)(Sub(f)
+            Dialogs.WhenShown(Of frmFilter)(Sub(f)
                 f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf("cities")
                 f.ListBoxFields.SelectedItem = "POP"
                 f.ButtonValues.PerformClick()
@@ -237,7 +237,7 @@ Public Class InsertJobsTests
             NetTopologySuite.IO.Esri.Shapefile.WriteAllFeatures(Enumerable.Range(0, 32768).Select(Function(i) New NetTopologySuite.Features.Feature(New NetTopologySuite.Geometries.Point(i Mod 200, i \ 200), New NetTopologySuite.Features.AttributesTable From {{"N", i}})), IO.Path.Combine(big, "many.shp"))
             InsertData.Connect(main, big)
             Dim values As String() = Nothing, sql As String = Nothing
-            InsertData.OnShown(Of frmFilter)(Sub(f)
+            Dialogs.WhenShown(Of frmFilter)(Sub(f)
                 f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf("cities")
                 f.ListBoxFields.SelectedItem = "KIND"
                 f.ButtonValues.PerformClick()
@@ -359,7 +359,7 @@ Public Module InsertData
     End Function
 
     Public Sub Connect(ByVal main As frmPrincipal, ByVal dir As String)
-        InsertData.OnShown(Of frmConexao)(Sub(f)
+        Dialogs.WhenShown(Of frmConexao)(Sub(f)
             f.TextBoxFolder.Text = dir
             f.Button1.PerformClick()
         End Sub)
@@ -368,7 +368,7 @@ Public Module InsertData
 
     ''' <summary>Adds the named shapefiles of the first connection together with Insert > Add Map (they go in the dialog's list order).</summary>
     Public Sub AddLayers(ByVal main As frmPrincipal, ByVal ParamArray names() As String)
-        InsertData.OnShown(Of frmConexoes)(Sub(f)
+        Dialogs.WhenShown(Of frmConexoes)(Sub(f)
             f.ListBoxFile.ClearSelected()
             For Each n In names
                 f.ListBoxFile.SetSelected(f.ListBoxFile.Items.IndexOf(n), True)
@@ -380,7 +380,7 @@ Public Module InsertData
 
     ''' <summary>Insert > Add Thematic on a layer of the first connection; returns the renderer of the new top theme.</summary>
     Public Function Thematic(ByVal main As frmPrincipal, ByVal layer As String, ByVal setUp As Action(Of frmTematico)) As Object
-        InsertData.OnShown(Of frmTematico)(Sub(f)
+        Dialogs.WhenShown(Of frmTematico)(Sub(f)
             f.ComboBoxLayers.SelectedIndex = f.ComboBoxLayers.Items.IndexOf(layer)
             setUp(f)
             f.ButtonOK.PerformClick()
@@ -389,12 +389,6 @@ Public Module InsertData
         Dim m = mdlGlobal.frmMapa(0)
         Return CType(m.ptema(m.Map1.Layers.Count - 1).pTema.Renderer, GroupRenderer).Renderer(0)
     End Function
-
-    ''' <summary>Dialogs.WhenShown, with act run from the form's message queue, so that the message boxes and
-    ''' dialogs it opens are answered in turn.</summary>
-    Public Sub OnShown(Of T As Form)(ByVal act As Action(Of T))
-        Dialogs.WhenShown(Of T)(Sub(f) f.BeginInvoke(Sub() act(f)))
-    End Sub
 
     Public Function Legend() As String()
         Return mdlGlobal.frmMapa(0).Legenda1.ListView1.Items.Cast(Of ListViewItem).Select(Function(x) x.Text).ToArray()
