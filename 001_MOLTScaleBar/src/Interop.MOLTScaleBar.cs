@@ -583,32 +583,3 @@ namespace MOLTScaleBar
         suCentimeters = 1,
     }
 }
-
-namespace VBRUN
-{
-    public enum BorderStyleConstants
-    {
-        vbBSNone = 0,
-        vbFixedSingle = 1,
-    }
-
-    public enum MousePointerConstants
-    {
-        vbDefault = 0,
-        vbArrow = 1,
-        vbCrosshair = 2,
-        vbIbeam = 3,
-        vbSizePointer = 5,
-        vbSizeNESW = 6,
-        vbSizeNS = 7,
-        vbSizeNWSE = 8,
-        vbSizeWE = 9,
-        vbUpArrow = 10,
-        vbHourglass = 11,
-        vbNoDrop = 12,
-        vbArrowHourglass = 13,
-        vbArrowQuestion = 14,
-        vbSizeAll = 15,
-        vbCustom = 99,
-    }
-}

@@ -23,8 +23,7 @@ namespace MapObjectsLT2
         moExportEMF,
         moExportBMP,
         moExportClipboardEMF,
-        moExportClipboardBMP,
-        miExportMapClipboard = moExportClipboardBMP
+        moExportClipboardBMP
     }
 
     [Guid("ABC866D7-7C46-11D3-9F75-00C04F796AAD")]

@@ -30,7 +30,5 @@ namespace MapObjectsLT2
         moLabel = 56,
         moHotLink = 57,
         moPencil = 58,
-        miHourglass = moHourglass,
-        moHelpPointer = moArrowQuestion,
     }
 }

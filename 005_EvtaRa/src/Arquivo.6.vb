@@ -67,7 +67,8 @@ Partial Public Class Arquivo
                     retorno = True ' addVetorial true
                     With .ptema(temas)
                         ' Path keeps File_Path up to, but not including, the last separator.
-                        ' Example: "C:\dados\rios.shp" gives "C:\dados".
+                        ' Example: "C:\dados\rios.shp" gives "C:\dados". File_Path must contain a
+                        ' separator, or LastIndexOf returns -1 and Substring throws.
                         .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOfAny({"\"c, "/"c}))
 
                         .EscalaMax = TemaCorrente.EscalaMax

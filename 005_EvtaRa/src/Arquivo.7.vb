@@ -20,7 +20,8 @@ Partial Public Class Arquivo
                     addRaster = True
                     'Definicao das caracteristicas
                     With .ptema(ilayer)
-                        ' For example, "C:\maps\city.tif" gives "C:\maps".
+                        ' File_Path must contain a separator. With none, LastIndexOf gives -1 and
+                        ' Substring throws. For example, "C:\maps\city.tif" gives "C:\maps".
                         .Path = TemaCorrente.File_Path.Substring(0, TemaCorrente.File_Path.LastIndexOfAny({"\"c, "/"c}))
                         .EscalaMax = TemaCorrente.EscalaMax
                         .EscalaMin = TemaCorrente.EscalaMin

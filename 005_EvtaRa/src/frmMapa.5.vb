@@ -62,7 +62,8 @@ Partial Public Class frmMapa
     End Sub
     ''' <summary>
     ''' Starts a scale bar drag. PanelMove is dragged in place of the real panel, which stays put; the
-    ''' position is copied back on release.
+    ''' position is copied back on release. The panel stays shown while dragged for this platform:
+    ''' under X a hidden control loses the pointer grab.
     ''' </summary>
     Private Sub Panelscala_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelEscala.MouseDown
         Me.Activate()
@@ -188,6 +189,8 @@ Partial Public Class frmMapa
 		    Legenda2.Location = Legenda1.Location
 		    LabelMoveLegend.Location = LabelLegenda.Location
 
+            ' Legenda1 and LabelLegenda stay shown while Legenda2 is dragged, for this platform:
+            ' under X a hidden control loses the pointer grab.
             Legenda2.vindoarrastar = True
             Legenda2.iniciar2()
 

@@ -23,8 +23,8 @@ Partial Public Class frmRenders
             tipos = tipo
         Else
             tipos = tipo
-            Me.render = New ClassBreaksRendererClass
-            Me.render = render.Renderer(0)
+            range = New ClassBreaksRendererClass
+            range = render.Renderer(0)
 
         End If
     End Sub
@@ -56,23 +56,23 @@ Partial Public Class frmRenders
             Dim stat As MapObjectsLT2.Statistics
             Dim Bit As Bitmap
             Dim valor As Double
-            stat = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Records.CalculateStatistics(render.Field)
-            lv.Columns.Item(0).Text = render.Field
+            stat = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pTema.Records.CalculateStatistics(range.Field)
+            lv.Columns.Item(0).Text = range.Field
             ' N breaks give N+1 classes, so the loop runs through BreakCount inclusive and reads
             ' symbols 0 to BreakCount.
-            For i As Integer = 0 To render.BreakCount
+            For i As Integer = 0 To range.BreakCount
                 If i = 0 Then
                     ' The first class starts at the field minimum and ends 0.000001 below the
                     ' first break, one step of the six-decimal display.
-                    lv.Items.Add(Math.Round(stat.Min, 6).ToString("0.000000") & " - " & Math.Round(render.Break(i) - 0.000001, 6).ToString("0.000000"))
-                ElseIf i = render.BreakCount Then
-                    valor = Math.Round(render.Break(i - 1), 6)
-                    lv.Items.Add(valor.ToString("0.000000") & " - " & Math.Round(stat.Max, 6).ToString("0.000000"))
+                    lv.Items.Add(Math.Round(stat.Min, 6).ToString("0.000000") & " - " & Math.Round(range.Break(i) - 0.000001, 6).ToString("0.000000"))
+                ElseIf i = range.BreakCount Then
+                    valor = Math.Round(range.Break(i - 1), 6)
+                    lv.Items.Add(valor.ToString("0.000000") & " - " & (Math.Round(stat.Max, 6) - (0.000001).ToString("0.000000")))
                 Else
-                    valor = Math.Round(render.Break(i - 1), 6)
-                    lv.Items.Add(valor.ToString("0.000000") & " - " & (Math.Round(render.Break(i), 6)).ToString("0.000000"))
+                    valor = Math.Round(range.Break(i - 1), 6)
+                    lv.Items.Add(valor.ToString("0.000000") & " - " & (Math.Round(range.Break(i), 6)).ToString("0.000000"))
                 End If
-                Dim symbol As New Figuras(1, 1, "ESPECIAL", render.Symbol(i))
+                Dim symbol As New Figuras(1, 1, "ESPECIAL", range.Symbol(i))
                 Bit = symbol.gerar
                 symbol = Nothing
 

@@ -398,7 +398,9 @@ Partial Public Class frmStiloTematico
         If janela.ok Then
             valores = janela.valores
             ' aplic reads the breaks back from the class boxes, so the new values go there first.
-            For i As Integer = 0 To valores.Length - 1 : caixaMin(i + 1).Text = Format(valores(i), "0.000000") : Next
+            For i As Integer = 0 To valores.Length - 1
+                caixaMin(i + 1).Text = Format(valores(i), "0.000000")
+            Next
             mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
 
             aplic()

@@ -1,5 +1,3 @@
-Imports System.Data
-
 ''' <summary>
 ''' Typed DataSet of the content catalogue (tables CodeLanguage, Category, CategoryDesc, Task and
 ''' Content), written by hand with the tables, columns and members that the pages and Content use.

@@ -20,7 +20,6 @@ Public Class ToolBar
     Implements IItemOwner, IBar
 
     Private ReadOnly mItems As ToolbarItemCollection
-    Private mImages As ImageList
     Private mOpen As Boolean = True
     Private mLine As Integer
     Private mOffset As Integer
@@ -38,20 +37,13 @@ Public Class ToolBar
         End Get
     End Property
 
-    Public Shadows Property ImageList As ImageList
+    Public Shadows Property ImageList As ImageList Implements IItemOwner.ItemImages
         Get
-            Return mImages
+            Return mItems.Images
         End Get
         Set(value As ImageList)
-            mImages = value
-            mItems.RefreshImages()
+            mItems.Images = value
         End Set
-    End Property
-
-    Private ReadOnly Property ItemImages As ImageList Implements IItemOwner.ItemImages
-        Get
-            Return mImages
-        End Get
     End Property
 
     Public Property Guid As Guid
@@ -96,7 +88,6 @@ Public Class MenuBar
     Implements IItemOwner, IBar
 
     Private ReadOnly mItems As ToolbarItemCollection
-    Private mImages As ImageList
     Private mOpen As Boolean = True
     Private mFlip As Boolean
 
@@ -112,20 +103,13 @@ Public Class MenuBar
         End Get
     End Property
 
-    Public Shadows Property ImageList As ImageList
+    Public Shadows Property ImageList As ImageList Implements IItemOwner.ItemImages
         Get
-            Return mImages
+            Return mItems.Images
         End Get
         Set(value As ImageList)
-            mImages = value
-            mItems.RefreshImages()
+            mItems.Images = value
         End Set
-    End Property
-
-    Private ReadOnly Property ItemImages As ImageList Implements IItemOwner.ItemImages
-        Get
-            Return mImages
-        End Get
     End Property
 
     Public Property Guid As Guid

@@ -16,6 +16,7 @@ Public Class ToolbarItemCollection
     Private ReadOnly mList As New List(Of ToolbarItemBase)
     Private ReadOnly mOwner As IItemOwner
     Private ReadOnly mTarget As ToolStripItemCollection
+    Private mImages As ImageList
 
     Friend Sub New(owner As IItemOwner, target As ToolStripItemCollection)
         mOwner = owner
@@ -39,6 +40,17 @@ Public Class ToolbarItemCollection
         Get
             Return mList(index)
         End Get
+    End Property
+
+    ''' <summary>A bar's image list, kept here for ToolBar and MenuBar alike; setting it gives the items their images again.</summary>
+    Friend Property Images As ImageList
+        Get
+            Return mImages
+        End Get
+        Set(value As ImageList)
+            mImages = value
+            RefreshImages()
+        End Set
     End Property
 
     Friend Sub RefreshImages()
