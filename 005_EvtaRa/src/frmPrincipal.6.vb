@@ -238,7 +238,13 @@ Partial Public Class frmPrincipal
                 ReDim tamanho(contamapa - 1)
                 For i = 0 To contamapa - 1
                     tamanho(i) = mdlGlobal.frmMapa(i).WindowState
+                    ' The saved size and positions are set again after Show: it rescales the window for this platform's font metrics, and Load moves the scale bar.
+                    Dim lido As Size = mdlGlobal.frmMapa(i).Size, posLegenda As Point = mdlGlobal.frmMapa(i).Legenda1.Location, posEscala As Point = mdlGlobal.frmMapa(i).PanelEscala.Location
                     mdlGlobal.frmMapa(i).Show()
+                    mdlGlobal.frmMapa(i).Size = lido
+                    mdlGlobal.frmMapa(i).Legenda1.Location = posLegenda
+                    mdlGlobal.frmMapa(i).LabelLegenda.Location = posLegenda
+                    mdlGlobal.frmMapa(i).PanelEscala.Location = posEscala
                     mdlGlobal.frmMapa(i).Legenda1.iniciar2()
                 Next i
                 Me.ResumeLayout()

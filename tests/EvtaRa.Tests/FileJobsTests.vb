@@ -137,6 +137,11 @@ Public Class FileJobsTests
                    Workspace(main)
                    Dim colours = Enumerable.Range(0, 3).Select(Function(i) mdlGlobal.frmMapa(0).ptema(i).pTema.Symbol.Color).ToArray()
                    mdlGlobal.frmMapa(0).Activate()
+                   Dim m = mdlGlobal.frmMapa(0)
+                   Program.Click(main.mnbScale)
+                   XMouse.Drag(m.LabelLegenda, New Drawing.Point(50, 10), New Drawing.Point(250, 70))
+                   XMouse.Drag(m.PanelEscala, New Drawing.Point(200, 5), New Drawing.Point(100, -45))
+                   Dim placed = (m.Size, m.Legenda1.Location, m.PanelEscala.Location)
                    Dim e = mdlGlobal.frmMapa(0).Map1.Extent
                    Dim extent = {e.Left + e.Width / 2, e.Top, e.Bottom}
                    Dim size = main.Size
@@ -159,6 +164,7 @@ Public Class FileJobsTests
                    Assert.True(m0.ptema(2).blnLabel)
                    Assert.IsAssignableFrom(Of LabelPlacer)(m0.ptema(2).pTema.Renderer)
                    Assert.Equal(size, main.Size)
+                   Assert.Equal(placed, (m0.Size, m0.Legenda1.Location, m0.PanelEscala.Location))
                    Assert.Equal(colours, Enumerable.Range(0, 3).Select(Function(i) m0.ptema(i).pTema.Symbol.Color).ToArray())
                    Assert.Equal({"cities", "roads", "areas"}, m0.Legenda1.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
                End Sub)
