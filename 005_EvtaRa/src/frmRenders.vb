@@ -36,6 +36,9 @@ Partial Public Class frmRenders
         Me.Text = mdlGlobal.frmMapa(indice).ptema(indicedomomento).NomeLegenda
         lv.Items.Clear()
         il.Images.Clear()
+        ' For Mono's ImageList: once its handle exists, it copies each icon as it is added, so the
+        ' icons below can be disposed right after.
+        Dim ilHandle As IntPtr = il.Handle
         If tipos = "UNIQUE" Then
             lv.Columns.Item(0).Text = unique.Field
             Dim bit As Bitmap

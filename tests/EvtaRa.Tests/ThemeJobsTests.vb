@@ -328,17 +328,22 @@ Public Class ThemeJobsTests
     Public Sub SeeThematicSymbolsListsValuesOrRangesWithIcons()
         UI.Run(Sub()
             ThemeMap.Make(1, 0, "unique", "range")
-            Dim items As String() = Nothing, icons As Integer
+            Dim items As String() = Nothing, icons As Integer, seen As Integer() = Nothing
             For Each t In {"unique", "range"}
                 ThemeMap.Activate(t)
                 Dialogs.WhenShown(Of frmRenders)(Sub(f)
                     items = f.lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
                     icons = f.il.Images.Count
+                    ' The centre of each row's icon as the list draws it on the screen.
+                    UI.Pump(200)
+                    seen = f.lv.Items.Cast(Of ListViewItem)().Select(Function(i) ScreenCentre(f.lv, i.GetBounds(ItemBoundsPortion.Icon))).ToArray()
                     f.BeginInvoke(New Action(Sub() f.btClose.PerformClick()))
                 End Sub)
                 Program.Click(ThemeMap.Main.mnbSee)
                 If t = "unique" Then Assert.Equal({"A", "B", "C"}, items)
                 Assert.Equal(3, icons)
+                Dim classes = CType(ThemeMap.Active().pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0)
+                Assert.Equal(Enumerable.Range(0, 3).Select(Function(j) Drawing.ColorTranslator.FromOle(CInt(classes.Symbol(j).Color)).ToArgb() And &HFFFFFF), seen)
             Next
             Assert.Equal(3, items.Length)
             Assert.StartsWith("100.000000 - ", items(0))
@@ -371,6 +376,16 @@ Public Class ThemeJobsTests
 
     Private Shared Function Centre(ByVal b As System.Drawing.Bitmap) As Integer
         Return b.GetPixel(b.Width \ 2, b.Height \ 2).ToArgb() And &HFFFFFF
+    End Function
+
+    ''' <summary>The centre pixel of rectangle r of control c, as the screen shows it.</summary>
+    Private Shared Function ScreenCentre(ByVal c As Control, ByVal r As Drawing.Rectangle) As Integer
+        Using b As New Drawing.Bitmap(r.Width, r.Height)
+            Using g = Drawing.Graphics.FromImage(b)
+                g.CopyFromScreen(c.PointToScreen(r.Location), Drawing.Point.Empty, r.Size)
+            End Using
+            Return Centre(b)
+        End Using
     End Function
 
     <Fact>
