@@ -289,9 +289,27 @@ Public Class FileJobsTests
                    Workspace(main)
                    Dim m = mdlGlobal.frmMapa(0)
                    m.Activate()
+                   m.ptema(0).pTema.Symbol.Color = CUInt(Drawing.ColorTranslator.ToOle(Drawing.Color.Blue))
                    Clipboard.Clear()
                    Program.Click(main.mnbCopy)
-                   Assert.True(Clipboard.ContainsImage())
+                   Dim psi As New Diagnostics.ProcessStartInfo("xclip", "-selection clipboard -t image/png -o")
+                   psi.UseShellExecute = False
+                   psi.RedirectStandardOutput = True
+                   Dim png As New IO.MemoryStream()
+                   Using p = Diagnostics.Process.Start(psi)
+                       ' Pumped, so that the program answers xclip where it holds the clipboard itself.
+                       Dim read = p.StandardOutput.BaseStream.CopyToAsync(png)
+                       Dim until = DateTime.Now.AddSeconds(5)
+                       Do Until read.IsCompleted OrElse DateTime.Now > until
+                           UI.Pump()
+                       Loop
+                       If Not p.HasExited Then p.Kill()
+                   End Using
+                   Using b As New System.Drawing.Bitmap(png)
+                       Assert.Equal(m.Map1.ClientSize, b.Size)
+                       Dim inArea = AnnotMap.Px(m, -41, -20)
+                       Assert.Equal(Drawing.Color.Blue.ToArgb(), b.GetPixel(inArea.X, inArea.Y).ToArgb())
+                   End Using
                    Dim file = IO.Path.Combine(TestData.NewFolder("export"), "map.bmp")
                    Dialogs.AnswerFile(file)
                    Program.Click(main.mnbExport)

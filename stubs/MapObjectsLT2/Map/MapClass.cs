@@ -2,6 +2,7 @@
 // the layers and the extent shown, draws them with GDI+ (see MapDrawing.cs), tracks shapes with the mouse in a
 // modal loop, exports, copies and prints what it draws, and raises the control's events.
 using System;
+using System.Diagnostics;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.Drawing.Printing;
@@ -214,7 +215,8 @@ namespace MapObjectsLT2
         }
 
         // BMP to a file or the clipboard. EMF only where GDI+ records metafiles (libgdiplus doesn't); the clipboard
-        // gets the picture as a bitmap then, the one image format it can take here.
+        // gets the picture as a bitmap then. Mono's X11 clipboard keeps no image, so on Linux xclip serves it as a
+        // PNG until another program takes the clipboard.
         public virtual void ExportMap(ExportMapConstants exportType, string outputFile, double scaleFactor)
         {
             Size size = Scaled(scaleFactor);
@@ -234,8 +236,19 @@ namespace MapObjectsLT2
                 File.Delete(outputFile);
                 throw new NotSupportedException("GDI+ here can't record EMF files.");
             }
-            if (exportType != ExportMapConstants.moExportBMP) Clipboard.SetImage(Picture(size.Width, size.Height));
-            else using (Bitmap bmp = Picture(size.Width, size.Height)) bmp.Save(outputFile, ImageFormat.Bmp);
+            if (exportType == ExportMapConstants.moExportBMP) using (Bitmap bmp = Picture(size.Width, size.Height)) bmp.Save(outputFile, ImageFormat.Bmp);
+            else if (Environment.OSVersion.Platform != PlatformID.Unix) Clipboard.SetImage(Picture(size.Width, size.Height));
+            else
+            {
+                string png = Path.GetTempFileName();
+                using (Bitmap bmp = Picture(size.Width, size.Height)) bmp.Save(png, ImageFormat.Png);
+                // xclip goes on in the background serving the clipboard, with the output it was given still open: pipes, not ours.
+                ProcessStartInfo xclip = new ProcessStartInfo("xclip", "-selection clipboard -t image/png -i \"" + png + "\"");
+                xclip.UseShellExecute = false;
+                xclip.RedirectStandardOutput = xclip.RedirectStandardError = true;
+                using (Process p = Process.Start(xclip)) p.WaitForExit();
+                File.Delete(png);
+            }
         }
 
         public virtual void ExportMap2(ExportMapConstants exportType, string outputFile, double scaleFactor, [Optional] object useSourceDepth)
