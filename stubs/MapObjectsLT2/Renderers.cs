@@ -129,7 +129,7 @@ namespace MapObjectsLT2
         public virtual bool PlaceAbove { get; set; }
         public virtual bool PlaceBelow { get; set; }
         public virtual bool PlaceOn { get; set; } = true;
-        public virtual bool DrawBackground { get; set; }
+        public virtual bool DrawBackground { get; set; } = true;
         public virtual string get_Value(short index) { return Value[index]; }
         public virtual void set_Value(short index, string p1) { Value[index] = p1; }
 

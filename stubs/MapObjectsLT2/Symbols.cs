@@ -6,13 +6,15 @@ namespace MapObjectsLT2
     {
         public virtual short Style { get; set; }
         public virtual uint Color { get; set; }
-        public virtual short Size { get; set; } = 1;
+        short? size;
+        // Until set: 7 pixels for a point, so that its fill shows inside its outline; 1 for a line or a fill.
+        public virtual short Size { get { return size ?? (short)(SymbolType == SymbolTypeConstants.moPointSymbol ? 7 : 1); } set { size = value; } }
         public virtual uint OutlineColor { get; set; }
         public virtual bool Outline { get; set; } = true;
         public virtual SymbolTypeConstants SymbolType { get; set; }
         public virtual double Rotation { get; set; }
         public virtual stdole.StdFont Font { get; set; } = new stdole.StdFont();
-        public virtual short CharacterIndex { get; set; }
+        public virtual short CharacterIndex { get; set; } = 33;
     }
 
     public partial class TextSymbolClass

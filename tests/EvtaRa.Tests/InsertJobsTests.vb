@@ -280,6 +280,10 @@ Public Class InsertJobsTests
             Assert.Equal({"TEMATICO", "UNIQUE"}, {m.ptema(0).Tipoprivilia, m.ptema(0).TipoTematico})
             Assert.Equal({"A", "B", "C"}, Enumerable.Range(0, vm.ValueCount).Select(Function(k) vm.Value(k)))
             Assert.Equal(3, Enumerable.Range(0, vm.ValueCount).Select(Function(k) vm.Symbol(k).Color).Distinct().Count())
+            ' On points: a town of class B is seen in that class's colour.
+            vm = CType(InsertData.Thematic(main, "cities", Sub(f) f.ListBoxFields.SelectedItem = "KIND"), ValueMapRenderer)
+            Assert.Equal("B", vm.Value(1))
+            Assert.Equal(Drawing.ColorTranslator.FromOle(CInt(vm.Symbol(1).Color)).ToArgb() And &HFFFFFF, ThemeMap.Seen(-48, -19))
         End Sub)
     End Sub
 

@@ -95,6 +95,17 @@ Public Module ThemeMap
     Public Function Active() As frmMapa.Tema
         Return Mapa().ptema(Mapa().TemaAtivo)
     End Function
+
+    ''' <summary>The colour (RGB) the screen shows at a map point of the first map, once it has drawn.</summary>
+    Public Function Seen(ByVal x As Double, ByVal y As Double) As Integer
+        UI.Pump(200)
+        Using b As New System.Drawing.Bitmap(1, 1)
+            Using g = System.Drawing.Graphics.FromImage(b)
+                g.CopyFromScreen(Mapa().Map1.PointToScreen(AnnotMap.Px(Mapa(), x, y)), System.Drawing.Point.Empty, b.Size)
+            End Using
+            Return b.GetPixel(0, 0).ToArgb() And &HFFFFFF
+        End Using
+    End Function
 End Module
 
 ''' <summary>TestData's shapes with KIND as text; f scales every coordinate, extra adds points to cities.</summary>
@@ -183,6 +194,12 @@ Public Class ThemeJobsTests
             Program.Click(ThemeMap.Main.mnbLabel)
             Assert.IsAssignableFrom(Of MapObjectsLT2.LabelPlacer)(m.ptema(0).pTema.Renderer)
             Assert.NotSame(m.ptema(0).pLabel, m.ptema(0).pTema.Renderer)
+            ' After labels on and off, a field is drawn in its own colour over the thematic below it.
+            ThemeMap.Add("areas")
+            ThemeMap.Activate("areas")
+            Program.Click(ThemeMap.Main.mnbLabel)
+            Program.Click(ThemeMap.Main.mnbLabel)
+            Assert.Equal(System.Drawing.ColorTranslator.FromOle(CInt(m.ptema(2).pTema.Symbol.Color)).ToArgb() And &HFFFFFF, ThemeMap.Seen(-49.5, -19))
             ' A thematic theme's group gains and loses the label placer.
             ThemeMap.Activate("unique")
             Dim grupo = CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer)
@@ -376,7 +393,7 @@ Public Class ThemeJobsTests
     <Fact>
     Public Sub StylePropertiesChangeTheSymbolTheLegendIconAndTheQuery()
         UI.Run(Sub()
-            Dim m = ThemeMap.Make(1, 0, "areas", "query")
+            Dim m = ThemeMap.Make(1, 0, "areas", "query", "cities")
             Properties(Of frmStilo)("areas", Sub(f)
                 f.PictureBoxcolorfill.BackColor = System.Drawing.Color.Red
                 f.ComboBoxField.SelectedItem = "POP"
@@ -384,6 +401,7 @@ Public Class ThemeJobsTests
             Assert.Equal("POP", m.ptema(0).pLabel.Field)
             Assert.Equal(255UI, m.ptema(0).pTema.Symbol.Color)
             Assert.Equal(&HFF0000, Centre(m.ptema(0).Figura))
+            Assert.Equal(&HFF0000, ThemeMap.Seen(-49.5, -19))
             ' The query tab's Edit Query opens frmStiloFilter; the new expression is run on OK.
             Properties(Of frmStilo)("query", Sub(f)
                 Dialogs.WhenShown(Of frmStiloFilter)(Sub(q) q.BeginInvoke(New Action(Sub()
@@ -392,10 +410,12 @@ Public Class ThemeJobsTests
                     q.ButtonOK.PerformClick()
                 End Sub)))
                 Press(f.btEditQuery)
-                f.cbCaracter.SelectedItem = "A"c
             End Sub, "Button1")
             Assert.Equal(1, m.ptema(1).RecordsQuery.Count)
             Assert.Equal(-42.0, m.ptema(1).Rectangle.Left)
+            ' A point layer, its character list as it opened: the town is drawn in its new colour.
+            Properties(Of frmStilo)("cities", Sub(f) f.PictureBoxcolorpoint.BackColor = System.Drawing.Color.Blue, "Button1")
+            Assert.Equal(&HFF, ThemeMap.Seen(-50, -20))
             Assert.Empty(Dialogs.Messages)
         End Sub)
     End Sub
