@@ -99,12 +99,7 @@ Public Module ThemeMap
     ''' <summary>The colour (RGB) the screen shows at a map point of the first map, once it has drawn.</summary>
     Public Function Seen(ByVal x As Double, ByVal y As Double) As Integer
         UI.Pump(200)
-        Using b As New System.Drawing.Bitmap(1, 1)
-            Using g = System.Drawing.Graphics.FromImage(b)
-                g.CopyFromScreen(Mapa().Map1.PointToScreen(AnnotMap.Px(Mapa(), x, y)), System.Drawing.Point.Empty, b.Size)
-            End Using
-            Return b.GetPixel(0, 0).ToArgb() And &HFFFFFF
-        End Using
+        Return ThemeJobsTests.ScreenCentre(Mapa().Map1, New System.Drawing.Rectangle(AnnotMap.Px(Mapa(), x, y), New System.Drawing.Size(1, 1)))
     End Function
 End Module
 
@@ -395,7 +390,7 @@ Public Class ThemeJobsTests
     End Function
 
     ''' <summary>The centre pixel of rectangle r of control c, as the screen shows it.</summary>
-    Private Shared Function ScreenCentre(ByVal c As Control, ByVal r As Drawing.Rectangle) As Integer
+    Friend Shared Function ScreenCentre(ByVal c As Control, ByVal r As Drawing.Rectangle) As Integer
         Using b As New Drawing.Bitmap(r.Width, r.Height)
             Using g = Drawing.Graphics.FromImage(b)
                 g.CopyFromScreen(c.PointToScreen(r.Location), Drawing.Point.Empty, r.Size)
