@@ -454,6 +454,7 @@ Public Class Legenda
         l.Size_Fonte = 8
         l.Campo_Ativo = camada.Records.TableDesc.FieldName(0)
         l.PlaceOn = True
+        l.DrawBackground = True
         l.AligmentH = MapObjectsLT2.AlignmentConstants.moAlignCenter
         l.AligmentV = MapObjectsLT2.AlignmentConstants.moAlignCenter
         With mdlGlobal.Arquivo

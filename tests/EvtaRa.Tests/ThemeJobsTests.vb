@@ -189,12 +189,14 @@ Public Class ThemeJobsTests
             Program.Click(ThemeMap.Main.mnbLabel)
             Assert.IsAssignableFrom(Of MapObjectsLT2.LabelPlacer)(m.ptema(0).pTema.Renderer)
             Assert.NotSame(m.ptema(0).pLabel, m.ptema(0).pTema.Renderer)
-            ' After labels on and off, a field is drawn in its own colour over the thematic below it.
+            ' With labels on, and after on and off, a field is drawn in its own colour over the thematic below it.
             ThemeMap.Add("areas")
             ThemeMap.Activate("areas")
+            Dim campo = System.Drawing.ColorTranslator.FromOle(CInt(m.ptema(2).pTema.Symbol.Color)).ToArgb() And &HFFFFFF
             Program.Click(ThemeMap.Main.mnbLabel)
+            Assert.Equal(campo, ThemeMap.Seen(-49.5, -19))
             Program.Click(ThemeMap.Main.mnbLabel)
-            Assert.Equal(System.Drawing.ColorTranslator.FromOle(CInt(m.ptema(2).pTema.Symbol.Color)).ToArgb() And &HFFFFFF, ThemeMap.Seen(-49.5, -19))
+            Assert.Equal(campo, ThemeMap.Seen(-49.5, -19))
             ' A thematic theme's group gains and loses the label placer.
             ThemeMap.Activate("unique")
             Dim grupo = CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer)
