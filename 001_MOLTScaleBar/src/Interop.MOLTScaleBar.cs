@@ -181,7 +181,7 @@ namespace MOLTScaleBar
         {
             lock (this)
             {
-                int count = this.m_aEventSinkHelpers.Count;
+                int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count)
                 {
@@ -231,7 +231,7 @@ namespace MOLTScaleBar
         {
             lock (this)
             {
-                int count = this.m_aEventSinkHelpers.Count;
+                int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count)
                 {
@@ -281,7 +281,7 @@ namespace MOLTScaleBar
         {
             lock (this)
             {
-                int count = this.m_aEventSinkHelpers.Count;
+                int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count)
                 {
@@ -331,7 +331,7 @@ namespace MOLTScaleBar
         {
             lock (this)
             {
-                int count = this.m_aEventSinkHelpers.Count;
+                int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count)
                 {
@@ -381,7 +381,7 @@ namespace MOLTScaleBar
         {
             lock (this)
             {
-                int count = this.m_aEventSinkHelpers.Count;
+                int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count)
                 {
@@ -431,7 +431,7 @@ namespace MOLTScaleBar
         {
             lock (this)
             {
-                int count = this.m_aEventSinkHelpers.Count;
+                int count = this.m_aEventSinkHelpers == null ? 0 : this.m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count)
                 {
