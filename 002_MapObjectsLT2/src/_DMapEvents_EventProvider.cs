@@ -28,7 +28,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -68,7 +68,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -108,7 +108,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -148,7 +148,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -188,7 +188,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -228,7 +228,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -268,7 +268,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -308,7 +308,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -348,7 +348,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -388,7 +388,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -428,7 +428,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -468,7 +468,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
@@ -508,7 +508,7 @@ namespace MapObjectsLT2
 		{
 			lock(this)
 			{
-				int nLen = m_aEventSinkHelpers.Count;
+				int nLen = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for( int i=0; i<nLen; i++)
 				{
 					_DMapEvents_SinkHelper varSink = ( _DMapEvents_SinkHelper )m_aEventSinkHelpers[i];
