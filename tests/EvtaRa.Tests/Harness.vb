@@ -137,7 +137,7 @@ Public Module Program
         Dialogs.Reset()
         Dim main = CType(FormatterServices.GetUninitializedObject(GetType(frmPrincipal)), frmPrincipal)
         GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(main, Nothing)
-        ' The field initializers of frmPrincipal.2.vb.
+        ' The field initializers of frmPrincipal.Constructor.vb.
         For Each name In {"blnSearch", "blnView", "blnAnotation", "blnPrint"}
             SetField(main, name, True)
         Next
