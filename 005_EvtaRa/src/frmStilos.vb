@@ -6,6 +6,8 @@ Imports System
 Imports System.Drawing
 Imports Microsoft.VisualBasic
 Imports MapObjectsLT2
+Imports System.Data.OleDb
+Imports System.Math
 Partial Public Class frmStilos
     Inherits System.Windows.Forms.Form
 
