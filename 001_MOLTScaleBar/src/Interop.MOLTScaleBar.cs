@@ -1,60 +1,60 @@
-using PIA = System.Runtime.InteropServices;
+using System.Runtime.InteropServices;
 
 namespace MOLTScaleBar
 {
     using System;
     using System.Collections;
 
-    [PIA.ComImport]
-    [PIA.GuidAttribute("865526FF-FB60-11D3-BA92-0080C749096F")]
-    [PIA.InterfaceTypeAttribute(PIA.ComInterfaceType.InterfaceIsIDispatch)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(4240)))]
+    [ComImport]
+    [GuidAttribute("865526FF-FB60-11D3-BA92-0080C749096F")]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
+    [TypeLibTypeAttribute(((System.Int16)(4240)))]
     public interface __sbScaleBar
     {
-        [PIA.PreserveSig]
-        [PIA.DispId(1)]
+        [PreserveSig]
+        [DispId(1)]
         void Changed();
 
-        [PIA.PreserveSig]
-        [PIA.DispId(2)]
+        [PreserveSig]
+        [DispId(2)]
         void Click();
 
-        [PIA.PreserveSig]
-        [PIA.DispId(3)]
+        [PreserveSig]
+        [DispId(3)]
         void DblClick();
 
-        [PIA.PreserveSig]
-        [PIA.DispId(4)]
-        void MouseDown([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+        [PreserveSig]
+        [DispId(4)]
+        void MouseDown([MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Button, [MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Shift, [MarshalAs(UnmanagedType.R4), In, Out] ref float X, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y);
 
-        [PIA.PreserveSig]
-        [PIA.DispId(5)]
-        void MouseMove([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+        [PreserveSig]
+        [DispId(5)]
+        void MouseMove([MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Button, [MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Shift, [MarshalAs(UnmanagedType.R4), In, Out] ref float X, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y);
 
-        [PIA.PreserveSig]
-        [PIA.DispId(6)]
-        void MouseUp([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+        [PreserveSig]
+        [DispId(6)]
+        void MouseUp([MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Button, [MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Shift, [MarshalAs(UnmanagedType.R4), In, Out] ref float X, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y);
     }
 
-    [PIA.ComVisible(false)]
+    [ComVisible(false)]
     public delegate void __sbScaleBar_ChangedEventHandler();
 
-    [PIA.ComVisible(false)]
+    [ComVisible(false)]
     public delegate void __sbScaleBar_ClickEventHandler();
 
-    [PIA.ComVisible(false)]
+    [ComVisible(false)]
     public delegate void __sbScaleBar_DblClickEventHandler();
 
-    [PIA.ComVisible(false)]
-    public delegate void __sbScaleBar_MouseDownEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+    [ComVisible(false)]
+    public delegate void __sbScaleBar_MouseDownEventHandler([MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Button, [MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Shift, [MarshalAs(UnmanagedType.R4), In, Out] ref float X, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y);
 
-    [PIA.ComVisible(false)]
-    public delegate void __sbScaleBar_MouseMoveEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+    [ComVisible(false)]
+    public delegate void __sbScaleBar_MouseMoveEventHandler([MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Button, [MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Shift, [MarshalAs(UnmanagedType.R4), In, Out] ref float X, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y);
 
-    [PIA.ComVisible(false)]
-    public delegate void __sbScaleBar_MouseUpEventHandler([PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Button, [PIA.MarshalAs(PIA.UnmanagedType.I2), PIA.In, PIA.Out] ref System.Int16 Shift, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y);
+    [ComVisible(false)]
+    public delegate void __sbScaleBar_MouseUpEventHandler([MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Button, [MarshalAs(UnmanagedType.I2), In, Out] ref System.Int16 Shift, [MarshalAs(UnmanagedType.R4), In, Out] ref float X, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y);
 
-    [PIA.GuidAttribute("865526FB-FB60-11D3-BA92-0080C749096F")]
+    [GuidAttribute("865526FB-FB60-11D3-BA92-0080C749096F")]
     public enum sbMapUnits
     {
 
@@ -65,7 +65,7 @@ namespace MOLTScaleBar
         muMeters = 2,
     }
 
-    [PIA.ClassInterfaceAttribute(PIA.ClassInterfaceType.None)]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public sealed class __sbScaleBar_SinkHelper : MOLTScaleBar.__sbScaleBar
     {
         public MOLTScaleBar.__sbScaleBar_MouseUpEventHandler m_MouseUpDelegate;
@@ -144,18 +144,18 @@ namespace MOLTScaleBar
 
     internal sealed partial class __sbScaleBar_EventProvider : MOLTScaleBar.__sbScaleBar_Event, System.IDisposable
     {
-        private PIA.UCOMIConnectionPointContainer m_ConnectionPointContainer;
+        private UCOMIConnectionPointContainer m_ConnectionPointContainer;
 
         private ArrayList m_aEventSinkHelpers;
 
-        private PIA.UCOMIConnectionPoint m_ConnectionPoint;
+        private UCOMIConnectionPoint m_ConnectionPoint;
 
         private void Init()
         {
-            PIA.UCOMIConnectionPoint connectionPoint = null;
+            UCOMIConnectionPoint connectionPoint = null;
             System.Guid iid = new System.Guid(new System.Byte[] { 255, 38, 85, 134, 96, 251, 211, 17, 186, 146, 0, 128, 199, 73, 9, 111 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
-            this.m_ConnectionPoint = ((PIA.UCOMIConnectionPoint)(connectionPoint));
+            this.m_ConnectionPoint = ((UCOMIConnectionPoint)(connectionPoint));
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -194,7 +194,7 @@ namespace MOLTScaleBar
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
                             if (count == 1)
                             {
-                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -244,7 +244,7 @@ namespace MOLTScaleBar
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
                             if (count == 1)
                             {
-                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -294,7 +294,7 @@ namespace MOLTScaleBar
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
                             if (count == 1)
                             {
-                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -344,7 +344,7 @@ namespace MOLTScaleBar
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
                             if (count == 1)
                             {
-                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -394,7 +394,7 @@ namespace MOLTScaleBar
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
                             if (count == 1)
                             {
-                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -444,7 +444,7 @@ namespace MOLTScaleBar
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
                             if (count == 1)
                             {
-                                PIA.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                                Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -461,7 +461,7 @@ namespace MOLTScaleBar
 
         public __sbScaleBar_EventProvider(object container)
         {
-            this.m_ConnectionPointContainer = ((PIA.UCOMIConnectionPointContainer)(container));
+            this.m_ConnectionPointContainer = ((UCOMIConnectionPointContainer)(container));
         }
 
         public void Dispose()
@@ -471,10 +471,10 @@ namespace MOLTScaleBar
         }
     }
 
-    [PIA.ComImport]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(4304)))]
-    [PIA.GuidAttribute("865526F8-FB60-11D3-BA92-0080C749096F")]
-    [PIA.InterfaceTypeAttribute(PIA.ComInterfaceType.InterfaceIsDual)]
+    [ComImport]
+    [TypeLibTypeAttribute(((System.Int16)(4304)))]
+    [GuidAttribute("865526F8-FB60-11D3-BA92-0080C749096F")]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     public interface _sbScaleBar
     {
         stdole.StdFont Font { get; set; }
@@ -501,17 +501,17 @@ namespace MOLTScaleBar
         float MinTicSpace { get; set; }
         bool AdjustForLatitude { get; set; }
 
-        [PIA.DispId(0x6003001C)]
+        [DispId(0x6003001C)]
         void Refresh();
 
-        [PIA.DispId(0x60030025)]
-        void PaintPicture([PIA.MarshalAs(PIA.UnmanagedType.Interface), PIA.In, PIA.Out] ref stdole.StdPicture Picture, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float X1, [PIA.MarshalAs(PIA.UnmanagedType.R4), PIA.In, PIA.Out] ref float Y1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height1, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object X2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Y2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Width2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Height2, [PIA.MarshalAs(PIA.UnmanagedType.Struct), PIA.In, PIA.Out, PIA.Optional] ref object Opcode);
+        [DispId(0x60030025)]
+        void PaintPicture([MarshalAs(UnmanagedType.Interface), In, Out] ref stdole.StdPicture Picture, [MarshalAs(UnmanagedType.R4), In, Out] ref float X1, [MarshalAs(UnmanagedType.R4), In, Out] ref float Y1, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object Width1, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object Height1, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object X2, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object Y2, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object Width2, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object Height2, [MarshalAs(UnmanagedType.Struct), In, Out, Optional] ref object Opcode);
     }
 
-    [PIA.ClassInterfaceAttribute(PIA.ClassInterfaceType.None)]
-    [PIA.TypeLibTypeAttribute(((System.Int16)(32)))]
-    [PIA.ComSourceInterfacesAttribute("MOLTScaleBar.__sbScaleBar\0\0")]
-    [PIA.GuidAttribute("865526F9-FB60-11D3-BA92-0080C749096F")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    [TypeLibTypeAttribute(((System.Int16)(32)))]
+    [ComSourceInterfacesAttribute("MOLTScaleBar.__sbScaleBar\0\0")]
+    [GuidAttribute("865526F9-FB60-11D3-BA92-0080C749096F")]
     public partial class sbScaleBarClass : MOLTScaleBar._sbScaleBar, MOLTScaleBar.sbScaleBar, MOLTScaleBar.__sbScaleBar_Event
     {
     }
@@ -520,7 +520,7 @@ namespace MOLTScaleBar
     {
     }
 
-    [PIA.ComVisible(false)]
+    [ComVisible(false)]
     public interface __sbScaleBar_Event
     {
         event __sbScaleBar_ChangedEventHandler Changed;
@@ -539,7 +539,7 @@ namespace MOLTScaleBar
         double MaxY { get; set; }
     }
 
-    [PIA.GuidAttribute("865526FE-FB60-11D3-BA92-0080C749096F")]
+    [GuidAttribute("865526FE-FB60-11D3-BA92-0080C749096F")]
     public enum sbAppearance
     {
 
@@ -548,7 +548,7 @@ namespace MOLTScaleBar
         sb3D = 1,
     }
 
-    [PIA.GuidAttribute("865526FA-FB60-11D3-BA92-0080C749096F")]
+    [GuidAttribute("865526FA-FB60-11D3-BA92-0080C749096F")]
     public enum sbScaleText
     {
 
@@ -561,7 +561,7 @@ namespace MOLTScaleBar
         RepresentativeFraction = 3,
     }
 
-    [PIA.GuidAttribute("865526FD-FB60-11D3-BA92-0080C749096F")]
+    [GuidAttribute("865526FD-FB60-11D3-BA92-0080C749096F")]
     public enum sbScaleBarUnits
     {
 
@@ -574,7 +574,7 @@ namespace MOLTScaleBar
         suKM = 3,
     }
 
-    [PIA.GuidAttribute("865526FC-FB60-11D3-BA92-0080C749096F")]
+    [GuidAttribute("865526FC-FB60-11D3-BA92-0080C749096F")]
     public enum sbScreenUnits
     {
 
