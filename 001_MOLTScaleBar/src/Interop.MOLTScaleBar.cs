@@ -8,7 +8,7 @@ namespace MOLTScaleBar
     [ComImport]
     [GuidAttribute("865526FF-FB60-11D3-BA92-0080C749096F")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibTypeAttribute(((System.Int16)(4240)))]
+    [TypeLibTypeAttribute(4240)]
     public interface __sbScaleBar
     {
         [PreserveSig]
@@ -155,7 +155,7 @@ namespace MOLTScaleBar
             UCOMIConnectionPoint connectionPoint = null;
             System.Guid iid = new System.Guid(new System.Byte[] { 255, 38, 85, 134, 96, 251, 211, 17, 186, 146, 0, 128, 199, 73, 9, 111 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
-            this.m_ConnectionPoint = ((UCOMIConnectionPoint)(connectionPoint));
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -188,7 +188,7 @@ namespace MOLTScaleBar
                     do
                     {
                         MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                        if (item.m_MouseUpDelegate != null && ((System.Delegate)(item.m_MouseUpDelegate)).Equals(((System.Delegate)(handler))))
+                        if (item.m_MouseUpDelegate != null && item.m_MouseUpDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
@@ -238,7 +238,7 @@ namespace MOLTScaleBar
                     do
                     {
                         MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                        if (item.m_MouseMoveDelegate != null && ((System.Delegate)(item.m_MouseMoveDelegate)).Equals(((System.Delegate)(handler))))
+                        if (item.m_MouseMoveDelegate != null && item.m_MouseMoveDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
@@ -288,7 +288,7 @@ namespace MOLTScaleBar
                     do
                     {
                         MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                        if (item.m_MouseDownDelegate != null && ((System.Delegate)(item.m_MouseDownDelegate)).Equals(((System.Delegate)(handler))))
+                        if (item.m_MouseDownDelegate != null && item.m_MouseDownDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
@@ -338,7 +338,7 @@ namespace MOLTScaleBar
                     do
                     {
                         MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                        if (item.m_DblClickDelegate != null && ((System.Delegate)(item.m_DblClickDelegate)).Equals(((System.Delegate)(handler))))
+                        if (item.m_DblClickDelegate != null && item.m_DblClickDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
@@ -388,7 +388,7 @@ namespace MOLTScaleBar
                     do
                     {
                         MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                        if (item.m_ClickDelegate != null && ((System.Delegate)(item.m_ClickDelegate)).Equals(((System.Delegate)(handler))))
+                        if (item.m_ClickDelegate != null && item.m_ClickDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
@@ -438,7 +438,7 @@ namespace MOLTScaleBar
                     do
                     {
                         MOLTScaleBar.__sbScaleBar_SinkHelper item = ((MOLTScaleBar.__sbScaleBar_SinkHelper)(this.m_aEventSinkHelpers[index]));
-                        if (item.m_ChangedDelegate != null && ((System.Delegate)(item.m_ChangedDelegate)).Equals(((System.Delegate)(handler))))
+                        if (item.m_ChangedDelegate != null && item.m_ChangedDelegate.Equals(handler))
                         {
                             this.m_aEventSinkHelpers.RemoveAt(index);
                             this.m_ConnectionPoint.Unadvise(item.m_dwCookie);
@@ -472,7 +472,7 @@ namespace MOLTScaleBar
     }
 
     [ComImport]
-    [TypeLibTypeAttribute(((System.Int16)(4304)))]
+    [TypeLibTypeAttribute(4304)]
     [GuidAttribute("865526F8-FB60-11D3-BA92-0080C749096F")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     public interface _sbScaleBar
@@ -509,7 +509,7 @@ namespace MOLTScaleBar
     }
 
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
-    [TypeLibTypeAttribute(((System.Int16)(32)))]
+    [TypeLibTypeAttribute(32)]
     [ComSourceInterfacesAttribute("MOLTScaleBar.__sbScaleBar\0\0")]
     [GuidAttribute("865526F9-FB60-11D3-BA92-0080C749096F")]
     public partial class sbScaleBarClass : MOLTScaleBar._sbScaleBar, MOLTScaleBar.sbScaleBar, MOLTScaleBar.__sbScaleBar_Event

@@ -543,7 +543,7 @@ namespace MapObjectsLT2
                                         0x6a, 0xad});
             m_ConnectionPointContainer.FindConnectionPoint(
                 ref connectionPointGuid, out cp);
-            m_ConnectionPoint = (UCOMIConnectionPoint)cp;
+            m_ConnectionPoint = cp;
             m_aEventSinkHelpers = new ArrayList();
         }
         
