@@ -107,29 +107,29 @@ Public Class frmEditLabel
             Me.CheckBoxSplined.Visible = False
         End If
 
-        ' Horizontal codes 4, 5 and 3 mean left, centre and right; vertical codes 2, 5 and 1 mean
-        ' top, centre and bottom. The same pairs are used in aplicar, so both places must change
-        ' together. If no pair matches, no anchor is checked and aplicar leaves the alignment
-        ' unset.
-        If MapDefLabel.Symbol(0).HorizontalAlignment = 4 And MapDefLabel.Symbol(0).VerticalAlignment = 2 Then
+        ' Each button names where the label sits around its point, so the label is aligned on
+        ' the opposite side: Top Left is right and bottom alignment. The same pairs are used in
+        ' aplicar, so both places must change together. If no pair matches, no anchor is checked
+        ' and aplicar leaves the alignment unset.
+        If MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignRight And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignBottom Then
             Me.RadioButtonTopLeft.Checked = True
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 5 And MapDefLabel.Symbol(0).VerticalAlignment = 2 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignCenter And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignBottom Then
             Me.RadioButtonTopCenter.Checked = True
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 3 And MapDefLabel.Symbol(0).VerticalAlignment = 2 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignLeft And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignBottom Then
             Me.RadioButtonTopRight.Checked = True
 
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 4 And MapDefLabel.Symbol(0).VerticalAlignment = 5 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignRight And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignCenter Then
             Me.RadioButtonCenterLeft.Checked = True
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 5 And MapDefLabel.Symbol(0).VerticalAlignment = 5 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignCenter And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignCenter Then
             Me.RadioButtonCenterCenter.Checked = True
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 3 And MapDefLabel.Symbol(0).VerticalAlignment = 5 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignLeft And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignCenter Then
             Me.RadioButtonCenterRight.Checked = True
 
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 4 And MapDefLabel.Symbol(0).VerticalAlignment = 1 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignRight And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignTop Then
             Me.RadioButtonBottomLeft.Checked = True
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 5 And MapDefLabel.Symbol(0).VerticalAlignment = 1 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignCenter And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignTop Then
             Me.RadioButtonBottomCenter.Checked = True
-        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = 3 And MapDefLabel.Symbol(0).VerticalAlignment = 1 Then
+        ElseIf MapDefLabel.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignLeft And MapDefLabel.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignTop Then
             Me.RadioButtonBottomRight.Checked = True
         End If
 
@@ -309,32 +309,32 @@ Public Class frmEditLabel
         labels.Symbol(0).Rotation = CDbl(Me.TextBoxRotation.Text)
 
         If RadioButtonTopLeft.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 4
-            labels.Symbol(0).VerticalAlignment = 2
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignRight
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignBottom
         ElseIf RadioButtonTopCenter.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 5
-            labels.Symbol(0).VerticalAlignment = 2
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignCenter
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignBottom
         ElseIf RadioButtonTopRight.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 3
-            labels.Symbol(0).VerticalAlignment = 2
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignLeft
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignBottom
         ElseIf RadioButtonCenterLeft.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 4
-            labels.Symbol(0).VerticalAlignment = 5
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignRight
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignCenter
         ElseIf RadioButtonCenterCenter.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 5
-            labels.Symbol(0).VerticalAlignment = 5
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignCenter
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignCenter
         ElseIf RadioButtonCenterRight.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 3
-            labels.Symbol(0).VerticalAlignment = 5
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignLeft
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignCenter
         ElseIf RadioButtonBottomLeft.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 4
-            labels.Symbol(0).VerticalAlignment = 1
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignRight
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignTop
         ElseIf RadioButtonBottomCenter.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 5
-            labels.Symbol(0).VerticalAlignment = 1
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignCenter
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignTop
         ElseIf RadioButtonBottomRight.Checked Then
-            labels.Symbol(0).HorizontalAlignment = 3
-            labels.Symbol(0).VerticalAlignment = 1
+            labels.Symbol(0).HorizontalAlignment = AlignmentConstants.moAlignLeft
+            labels.Symbol(0).VerticalAlignment = AlignmentConstants.moAlignTop
         End If
         labels.AllowDuplicates = CheckBoxAllow.Checked
         labels.Flip = CheckBoxFlip.Checked
