@@ -66,15 +66,13 @@ Partial Public Class frmStiloTematico
                     novounique.Symbol(i).Color = unique.Symbol(i).Color
                     novounique.Symbol(i).Size = unique.Symbol(i).Size
                     novounique.Symbol(i).Style = unique.Symbol(i).Style
-                    ' Outline and outline colour are not copied for symbol type 1, which renascer
-                    ' treats as lines.
-                    If novounique.Symbol(i).SymbolType <> 1 Then
+                    ' Outline and outline colour are not copied for line symbols.
+                    If novounique.Symbol(i).SymbolType <> MapObjectsLT2.SymbolTypeConstants.moLineSymbol Then
                         novounique.Symbol(i).Outline = unique.Symbol(i).Outline
                         novounique.Symbol(i).OutlineColor = unique.Symbol(i).OutlineColor
                     End If
-                    ' Character index, rotation and font are copied only for symbol type 0, the
-                    ' type renascer treats as points.
-                    If novounique.Symbol(i).SymbolType = 0 Then
+                    ' Character index, rotation and font are copied only for point symbols.
+                    If novounique.Symbol(i).SymbolType = MapObjectsLT2.SymbolTypeConstants.moPointSymbol Then
                         novounique.Symbol(i).CharacterIndex = unique.Symbol(i).CharacterIndex
                         novounique.Symbol(i).Rotation = unique.Symbol(i).Rotation
                         novounique.Symbol(i).Font = unique.Symbol(i).Font
@@ -263,7 +261,7 @@ Partial Public Class frmStiloTematico
             End If
 
             '***** aplica os tamanhos de simbolos no tema
-            If range.SymbolType = 0 Then
+            If range.SymbolType = MapObjectsLT2.SymbolTypeConstants.moPointSymbol Then
                 If cbApplySize.Checked Then
                     range.SizeSymbols(nudSimboloInicial.Value, nudSimboloFinal.Value)
                 End If
@@ -362,20 +360,20 @@ Partial Public Class frmStiloTematico
             letra.Field = "Nome"
             letra.UseDefault = True
 
-            ' Symbol type 2 previews on the area text layer, 1 on the line layer, and anything
-            ' else on the point layer.
+            ' A fill symbol previews on the area text layer, a line symbol on the line layer, and
+            ' anything else on the point layer.
             If tipodetematico = "UNIQUE" Then
-                If unique.SymbolType = 2 Then
+                If unique.SymbolType = MapObjectsLT2.SymbolTypeConstants.moFillSymbol Then
                     pareatext.Renderer = letra
-                ElseIf unique.SymbolType = 1 Then
+                ElseIf unique.SymbolType = MapObjectsLT2.SymbolTypeConstants.moLineSymbol Then
                     plinhatext.Renderer = letra
                 Else
                     ppontotext.Renderer = letra
                 End If
             Else
-                If range.SymbolType = 2 Then
+                If range.SymbolType = MapObjectsLT2.SymbolTypeConstants.moFillSymbol Then
                     pareatext.Renderer = letra
-                ElseIf range.SymbolType = 1 Then
+                ElseIf range.SymbolType = MapObjectsLT2.SymbolTypeConstants.moLineSymbol Then
                     plinhatext.Renderer = letra
                 Else
                     ppontotext.Renderer = letra

@@ -35,13 +35,13 @@ Partial Public Class frmStiloTematico
 
             Dim cont As Integer
 
-            ' The preview layer matches the symbol type of the theme: 2 is area, 1 is line, and
-            ' anything else is point.
+            ' The preview layer matches the symbol type of the theme: fill is area, line is line,
+            ' and anything else is point.
             If tipodetematico = "UNIQUE" Then
-                If unique.SymbolType = 2 Then
+                If unique.SymbolType = SymbolTypeConstants.moFillSymbol Then
                     MapText.Layers.Add(pareatext)
                     pareatext.Renderer = letra
-                ElseIf unique.SymbolType = 1 Then
+                ElseIf unique.SymbolType = SymbolTypeConstants.moLineSymbol Then
                     MapText.Layers.Add(plinhatext)
                     plinhatext.Renderer = letra
                 Else
@@ -61,10 +61,10 @@ Partial Public Class frmStiloTematico
                     End If
                 Next
             Else
-                If range.SymbolType = 2 Then
+                If range.SymbolType = SymbolTypeConstants.moFillSymbol Then
                     MapText.Layers.Add(pareatext)
                     pareatext.Renderer = letra
-                ElseIf range.SymbolType = 1 Then
+                ElseIf range.SymbolType = SymbolTypeConstants.moLineSymbol Then
                     MapText.Layers.Add(plinhatext)
                     plinhatext.Renderer = letra
                 Else
