@@ -248,9 +248,9 @@ Public Class expGoogle
                             pStylePolygon.OutlineColor = convertColor(mTema.Symbol.OutlineColor)
                             pStylePolygon.FillColor = convertColor(mTema.Symbol.Color)
                             pStylePolygon.OutlineWidth = convertSize(mTema.Symbol.Size)
-                            ' Symbol style 1 writes fill 0, and any other style fills. The outline
+                            ' A transparent fill writes fill 0, and any other style fills. The outline
                             ' follows the symbol's Outline flag.
-                            pStylePolygon.Fill = IIf(mTema.Symbol.Style = 1, 0, 1)
+                            pStylePolygon.Fill = IIf(mTema.Symbol.Style = MapObjectsLT2.FillStyleConstants.moTransparentFill, 0, 1)
                             pStylePolygon.Outline = IIf(mTema.Symbol.Outline, 1, 0)
                             pStylePolygon.writeStylePolygon(file)
                             While Not mRecords.EOF
@@ -354,7 +354,7 @@ Public Class expGoogle
                                         pStylePolygon.OutlineColor = convertColor(CType(mValueRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).OutlineColor)
                                         pStylePolygon.FillColor = convertColor(CType(mValueRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Color)
                                         pStylePolygon.OutlineWidth = convertSize(CType(mValueRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Size)
-                                        pStylePolygon.Fill = IIf(CType(mValueRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Style = 1, 0, 1)
+                                        pStylePolygon.Fill = IIf(CType(mValueRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Style = MapObjectsLT2.FillStyleConstants.moTransparentFill, 0, 1)
                                         pStylePolygon.Outline = IIf(CType(mValueRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Outline, 1, 0)
                                         pStylePolygon.writeStylePolygon(file)
                                         While Not pRecords.EOF
@@ -475,7 +475,7 @@ Public Class expGoogle
                                         pStylePolygon.OutlineColor = convertColor(CType(mBreakRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).OutlineColor)
                                         pStylePolygon.FillColor = convertColor(CType(mBreakRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Color)
                                         pStylePolygon.OutlineWidth = convertSize(CType(mBreakRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Size)
-                                        pStylePolygon.Fill = IIf(CType(mBreakRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Style = 1, 0, 1)
+                                        pStylePolygon.Fill = IIf(CType(mBreakRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Style = MapObjectsLT2.FillStyleConstants.moTransparentFill, 0, 1)
                                         pStylePolygon.Outline = IIf(CType(mBreakRenderer.Symbol(CShort(i)), MapObjectsLT2.Symbol).Outline, 1, 0)
                                         pStylePolygon.writeStylePolygon(file)
                                         While Not mRecords.EOF

@@ -220,9 +220,9 @@ Partial Public Class frmStilo
                 Me.PictureBox5.Visible = False
                 Me.PictureBoxoutlinecolorpoint.Visible = False
             End If
-            ' Font, character and rotation controls stay active only for style 4. They are only
-            ' disabled here, never enabled.
-            If simbolo.Style <> 4 Then
+            ' Font, character and rotation controls stay active only for TrueType markers. They
+            ' are only disabled here, never enabled.
+            If simbolo.Style <> MarkerStyleConstants.moTrueTypeMarker Then
                 Me.cbFontes.Enabled = False
                 Me.cbCaracter.Enabled = False
                 Me.tbRotation.Enabled = False

@@ -31,15 +31,15 @@ Partial Public Class frmStilos
         ElseIf gbPoint.Visible Then
             'MODO PONTO()()()()()
             carregarfontes()
-            ' Point styles 3 and 4 take no outline here, so the box is cleared and locked, as in
-            ' Panelsp4_Click and Panelsp5_Click.
-            If simbolo.Style = 4 Or simbolo.Style = 3 Then
+            ' Cross and TrueType markers take no outline here, so the box is cleared and locked, as
+            ' in Panelsp4_Click and Panelsp5_Click.
+            If simbolo.Style = MarkerStyleConstants.moTrueTypeMarker Or simbolo.Style = MarkerStyleConstants.moCrossMarker Then
                 cbOutlinePoint.Checked = False
                 cbOutlinePoint.Enabled = False
             End If
-            ' Font, character and rotation apply only to style 4, so every other point style opens
-            ' with them locked.
-            If Not simbolo.Style = 4 Then
+            ' Font, character and rotation apply only to TrueType markers, so every other point
+            ' style opens with them locked.
+            If Not simbolo.Style = MarkerStyleConstants.moTrueTypeMarker Then
                 cbFontes.Enabled = False
                 cbCaracter.Enabled = False
                 tbRotation.Enabled = False
