@@ -46,20 +46,20 @@ Public Class Figuras
             VM.Value(2) = "C"
             ' A and C get identical symbols. B differs from them only in fill colour, and all
             ' three share one outline colour.
-            CType(VM.Symbol(0), IMoSymbol).Style = 0
+            CType(VM.Symbol(0), IMoSymbol).Style = FillStyleConstants.moSolidFill
             CType(VM.Symbol(0), IMoSymbol).Color = Convert.ToUInt32(255)
             CType(VM.Symbol(0), IMoSymbol).OutlineColor = Convert.ToUInt32(255)
-            CType(VM.Symbol(1), IMoSymbol).Style = 0
+            CType(VM.Symbol(1), IMoSymbol).Style = FillStyleConstants.moSolidFill
             CType(VM.Symbol(1), IMoSymbol).Color = Convert.ToUInt32(16777215)
             CType(VM.Symbol(1), IMoSymbol).OutlineColor = Convert.ToUInt32(255)
-            CType(VM.Symbol(2), IMoSymbol).Style = 0
+            CType(VM.Symbol(2), IMoSymbol).Style = FillStyleConstants.moSolidFill
             CType(VM.Symbol(2), IMoSymbol).Color = Convert.ToUInt32(255)
             CType(VM.Symbol(2), IMoSymbol).OutlineColor = Convert.ToUInt32(255)
             CType(Me.Escala, IMoMapLayer).Renderer = VM
             VM = Nothing
 
             CType(CType(Me.Borda, IMoMapLayer).Symbol, IMoSymbol).OutlineColor = Convert.ToUInt32(16777215)
-            CType(CType(Me.Borda, IMoMapLayer).Symbol, IMoSymbol).Style = 1
+            CType(CType(Me.Borda, IMoMapLayer).Symbol, IMoSymbol).Style = FillStyleConstants.moTransparentFill
 
             ' Only stored here. Its properties are copied onto the sample layers in gerar.
             Me.simbolo = Symbol

@@ -24,7 +24,7 @@ Partial Public Class frmMapa
     Private Sub setarsimbolos()
         With symbolr
             .SymbolType = MapObjectsLT2.SymbolTypeConstants.moFillSymbol
-            .Style = 1
+            .Style = MapObjectsLT2.FillStyleConstants.moTransparentFill
             .OutlineColor = Convert.ToUInt32(16711680)
             .Size = 2
         End With
@@ -37,7 +37,7 @@ Partial Public Class frmMapa
         End With
         With symbolraio
             .SymbolType = MapObjectsLT2.SymbolTypeConstants.moFillSymbol
-            .Style = 1
+            .Style = MapObjectsLT2.FillStyleConstants.moTransparentFill
             .Color = Convert.ToUInt32(255)
             .OutlineColor = Convert.ToUInt32(255)
             .Size = 2
@@ -49,7 +49,7 @@ Partial Public Class frmMapa
         End With
         With symbole
             .SymbolType = MapObjectsLT2.SymbolTypeConstants.moFillSymbol
-            .Style = 1
+            .Style = MapObjectsLT2.FillStyleConstants.moTransparentFill
             .OutlineColor = Convert.ToUInt32(16711680)
             .Size = 2
         End With
@@ -61,7 +61,7 @@ Partial Public Class frmMapa
 
         With symbolponto
             .SymbolType = MapObjectsLT2.SymbolTypeConstants.moPointSymbol
-            .Style = 0
+            .Style = MapObjectsLT2.MarkerStyleConstants.moCircleMarker
             .Color = Convert.ToUInt32(16711680)
             .Size = 5
         End With

@@ -345,7 +345,7 @@ Partial Public Class frmStiloTematico
             ' dot colour and size.
             Dim s As New Symbol
             s.SymbolType = SymbolTypeConstants.moPointSymbol
-            s.Style = 0
+            s.Style = MarkerStyleConstants.moCircleMarker
             s.Color = dot.DotColor
             s.Size = dot.DotSize
             sizeValue = New Figuras(1, 1, "ESPECIAL", s)
