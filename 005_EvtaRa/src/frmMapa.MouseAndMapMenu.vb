@@ -303,7 +303,7 @@ Partial Public Class frmMapa
     End Sub
     Private Sub mnNewMap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnNewMap.Activate
         'FAZ AS VEZES DE NEW.CLICK
-        frmPrincipal.mnbNewMap_Activate(sender, e)
+        frmPrincipal.mnbNewWorkspace_Activate(sender, e)
     End Sub
     Private Sub mnCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnCopy.Activate
         ' An empty file name together with the clipboard constant sends an EMF copy of the map to

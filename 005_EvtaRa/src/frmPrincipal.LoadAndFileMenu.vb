@@ -135,7 +135,7 @@ Partial Public Class frmPrincipal
     End Sub
 
 
-    Sub mnbNewMap_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnbNewWorkspace.Activate
+    Sub mnbNewWorkspace_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnbNewWorkspace.Activate
         If mdlGlobal.Arquivo.salvarsimnao = True Then
             Select Case MsgBox(msg(6), MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Cancel
@@ -143,7 +143,7 @@ Partial Public Class frmPrincipal
                 Case MsgBoxResult.Yes
                     ' Saving can be cancelled by the user. cancelou then stops the new workspace
                     ' from replacing the unsaved one.
-                    mnbSaveMap_Activate(Nothing, Nothing)
+                    mnbSaveWorkspace_Activate(Nothing, Nothing)
                     If cancelou Then
                         Exit Sub
                     End If
@@ -731,7 +731,7 @@ Partial Public Class frmPrincipal
         If mdlGlobal.Arquivo.salvarsimnao = True Then
             Dim resposta As String = MsgBox(msg(8), MsgBoxStyle.YesNoCancel)
             If resposta = MsgBoxResult.Yes Then
-                mnbSaveMap_Activate(Nothing, Nothing)
+                mnbSaveWorkspace_Activate(Nothing, Nothing)
                 If cancelou = True Then
                     e.Cancel = True
                 End If

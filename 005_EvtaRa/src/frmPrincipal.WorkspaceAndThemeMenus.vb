@@ -66,7 +66,7 @@ Partial Public Class frmPrincipal
 	
 #Region "processar banco de dados GEOWORKSPACE"
 
-    Public Sub mnbSaveMap_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbSaveWorkspace.Activate
+    Public Sub mnbSaveWorkspace_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbSaveWorkspace.Activate
 
         'Declaração de variáveis locais
         Dim diretorio As String
@@ -183,7 +183,7 @@ Partial Public Class frmPrincipal
 	
 #Region "carregar novo documento"
 
-    Private Sub mnbOpenMap_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbOpenWorkspace.Activate
+    Private Sub mnbOpenWorkspace_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnbOpenWorkspace.Activate
         'Definição de estrutura local
         Dim i As Integer
         Dim qtdail As Integer
@@ -217,7 +217,7 @@ Partial Public Class frmPrincipal
                     Case MsgBoxResult.Cancel
                         Exit Sub
                     Case MsgBoxResult.Yes
-                        mnbSaveMap_Activate(Nothing, Nothing)
+                        mnbSaveWorkspace_Activate(Nothing, Nothing)
                         If cancelou Then Exit Sub
                 End Select
             End If

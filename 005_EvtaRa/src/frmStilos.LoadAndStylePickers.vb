@@ -9,7 +9,7 @@ Partial Public Class frmStilos
     ''' cbOutline_CheckedChanged and the point style handlers, which repeat them when the user
     ''' changes a choice.
     ''' </summary>
-    Private Sub frmStilo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmStilos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Visualizar Stilo
         If gbArea.Visible Then
             ' The outline colour and width controls show only while the outline is on, so a
@@ -620,7 +620,7 @@ Partial Public Class frmStilos
 
     ''' <summary>
     ''' The outline is set on the symbol first. The colour and width controls then follow it by the
-    ''' same rule as frmStilo_Load.
+    ''' same rule as frmStilos_Load.
     ''' </summary>
     Private Sub cbOutline_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbOutline.CheckedChanged
         simbolo.Outline = cbOutline.Checked
