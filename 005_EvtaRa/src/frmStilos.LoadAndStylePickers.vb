@@ -9,7 +9,7 @@ Partial Public Class frmStilos
     ''' cbOutline_CheckedChanged and the point style handlers, which repeat them when the user
     ''' changes a choice.
     ''' </summary>
-    Private Sub frmStilo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmStilos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Visualizar Stilo
         If gbArea.Visible Then
             ' The outline colour and width controls show only while the outline is on, so a
@@ -31,15 +31,15 @@ Partial Public Class frmStilos
         ElseIf gbPoint.Visible Then
             'MODO PONTO()()()()()
             carregarfontes()
-            ' Point styles 3 and 4 take no outline here, so the box is cleared and locked, as in
-            ' Panelsp4_Click and Panelsp5_Click.
-            If simbolo.Style = 4 Or simbolo.Style = 3 Then
+            ' Cross and TrueType markers take no outline here, so the box is cleared and locked, as
+            ' in Panelsp4_Click and Panelsp5_Click.
+            If simbolo.Style = MarkerStyleConstants.moTrueTypeMarker Or simbolo.Style = MarkerStyleConstants.moCrossMarker Then
                 cbOutlinePoint.Checked = False
                 cbOutlinePoint.Enabled = False
             End If
-            ' Font, character and rotation apply only to style 4, so every other point style opens
-            ' with them locked.
-            If Not simbolo.Style = 4 Then
+            ' Font, character and rotation apply only to TrueType markers, so every other point
+            ' style opens with them locked.
+            If Not simbolo.Style = MarkerStyleConstants.moTrueTypeMarker Then
                 cbFontes.Enabled = False
                 cbCaracter.Enabled = False
                 tbRotation.Enabled = False
@@ -620,7 +620,7 @@ Partial Public Class frmStilos
 
     ''' <summary>
     ''' The outline is set on the symbol first. The colour and width controls then follow it by the
-    ''' same rule as frmStilo_Load.
+    ''' same rule as frmStilos_Load.
     ''' </summary>
     Private Sub cbOutline_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbOutline.CheckedChanged
         simbolo.Outline = cbOutline.Checked
