@@ -71,6 +71,7 @@ Partial Public Class Arquivo
             ' is created; Versao is read by LerWorkspace, which therefore has to run first.
             MsgBox(msg(2), 48, msg(1))
             ok = False
+            Me.frmPrincipal.Cursor = Cursors.Default
             Exit Sub
         End If
 
