@@ -352,17 +352,17 @@ Partial Public Class Arquivo
 
 					Dim Reg As DataRowCollection = registro.Tables("PontoMeasure").Rows
 					Dim NomedCol As DataColumnCollection = registro.Tables("PontoMeasure").Columns
+					pontos = New MapObjectsLT2.Points
+					linhinha = New MapObjectsLT2.Line
 					For ci = 0 To Reg.Count - 1
 						Dim P1 As New MapObjectsLT2.Point
 						P1.X = CDbl(Reg.Item(ci).Item(NomedCol(1)))
 						P1.Y = CDbl(Reg.Item(ci).Item(NomedCol(2)))
-						' Points are written into the existing pontos collection in place, so
-						' pontos must already exist and hold at least as many points as the query
-						' returns, and linhinha must exist too.
-						pontos.Item(ci).X = P1.X
-						pontos.Item(ci).Y = P1.Y
+						' Each flagged map gets its own pontos collection, filled with the points
+						' the query returns.
+						pontos.Add(P1)
 					Next
-					' The same linhinha object is assigned to every flagged map.
+					' A new linhinha object is assigned to each flagged map.
 					linhinha.Parts = pontos
 
 					mdlGlobal.frmMapa(I).linham = linhinha
