@@ -37,7 +37,7 @@ Partial Public Class Arquivo
                 If .ptema(temas).Tipoprivilia = "QUERY" Then
                     '' colocando querynamanager
                     'se query estiver vazia avisa e nao carrega o tema
-                    Dim recordsTeste As MapObjectsLT2.Recordset = .ptema(temas).pTema.SearchExpression(TemaCorrente.StringQuery & "order by FeatureID")
+                    Dim recordsTeste As MapObjectsLT2.Recordset = .ptema(temas).pTema.SearchExpression(TemaCorrente.StringQuery & " order by FeatureID")
                     ' The query must return at least one record. 32767 is the largest Int16 value,
                     ' and the QUERY branch below creates one renderer entry and one label entry
                     ' per returned record, so larger results are refused.
