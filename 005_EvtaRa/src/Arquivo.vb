@@ -118,6 +118,7 @@ Partial Public Class Arquivo
     '------------------------------------------------------------------------------------------
     Public Function abrirArquivo() As Boolean
         lerArquivo()
+        Return True
     End Function
 
     '------------------------------------------------------------------------------------------
@@ -137,20 +138,25 @@ Partial Public Class Arquivo
         If Not sobrepor And objArquivoInfo.Exists Then
             ' Nothing is cleared or written when the file exists and overwriting is not allowed.
             Return False
-        ElseIf objArquivoInfo.Exists Then   ' Se sobrepoem
-            ' The existing file is removed before the working copy is prepared, so it is already
-            ' gone by the time the new data is written.
-            objArquivoInfo.Delete()         ' deleta o arquivo antes de salvar
         End If
 
         ' Order matters: the tables are cleared, the current data is written into the working
         ' copy, and only then is that copy placed in the target folder.
-        apagarDadosDescritivos()
+        Try
+            apagarDadosDescritivos()
+        Catch
+            Return False
+        End Try
 
         ''grava o arquivo
         gravaArquivo()
         ' The working copy is left in place after this copy, still holding the saved data.
-        copiarMolde(ProgramPath & "\System\molde_arq_temp.tpt", path & "\" & nomeArquivo & ".gmp")
+        copiarMolde(ProgramPath & "\System\molde_arq_temp.tpt", filePath & ".tmp")
+        ' The existing file is removed only after the new copy is ready beside it.
+        If objArquivoInfo.Exists Then   ' Se sobrepoem
+            objArquivoInfo.Delete()         ' deleta o arquivo antes de salvar
+        End If
+        File.Move(filePath & ".tmp", CStr(filePath))
         Return True
 
     End Function
@@ -178,7 +184,7 @@ Partial Public Class Arquivo
                  "Jet OLEDB:Compact Without Replica Repair=False;Jet OLEDB:SFP=False"
 
         ' All deletes share one Try, so the first failing delete skips the remaining tables. The
-        ' error is only shown to the user and not rethrown, so the caller carries on writing and
+        ' error is shown to the user and rethrown, so the caller stops before writing and
         ' copying.
         Try
             ' Abre a conexao
@@ -269,6 +275,7 @@ Partial Public Class Arquivo
             DrConexao.Close()
             strMsg = objError.Message
             MessageBox.Show(strMsg, msg(0), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
 
     End Sub
