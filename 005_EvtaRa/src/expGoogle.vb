@@ -165,11 +165,13 @@ Public Class expGoogle
             nome = frmCombos.cbNome.Text
             desc = frmCombos.cbDescricao.Text
             nameTipe = frmCombos.chCampo.Checked
+            frmCombos.Dispose()
             frmCombos = Nothing
             Dim count As Integer = 0
             ' False overwrites an existing file. StreamWriter writes UTF-8 by default, which
             ' matches the XML declaration.
             Dim file As New IO.StreamWriter(path.FileName, False)
+            Try
             file.WriteLine("<?xml version=" + """1.0""" + " encoding=" + """UTF-8""" + "?>")
             file.WriteLine("<kml xmlns=" & """http://earth.google.com/kml/2.1""" & ">")
             file.WriteLine("<Document>")
@@ -306,7 +308,7 @@ Public Class expGoogle
                                         pStylePoint.IconColor = convertColor(mValueRenderer.Symbol(CShort(i)).Color)
                                         pStylePoint.IconScale = convertSize(mValueRenderer.Symbol(CShort(i)).Size)
                                         pStylePoint.IconRotation = mValueRenderer.Symbol(CShort(i)).Rotation
-                                        pStylePoint.IconPath = convertIcon(mTema.Symbol.Style)
+                                        pStylePoint.IconPath = convertIcon(mValueRenderer.Symbol(CShort(i)).Style)
                                         pStylePoint.writeStylePoint(file)
                                         While Not pRecords.EOF
                                             pPointTmp = CType(pRecords.Fields.Item("Shape").Value, MapObjectsLT2.Point)
@@ -427,7 +429,7 @@ Public Class expGoogle
                                         pStylePoint.IconColor = convertColor(mBreakRenderer.Symbol(CShort(i)).Color)
                                         pStylePoint.IconScale = convertSize(mBreakRenderer.Symbol(CShort(i)).Size)
                                         pStylePoint.IconRotation = mBreakRenderer.Symbol(CShort(i)).Rotation
-                                        pStylePoint.IconPath = convertIcon(mTema.Symbol.Style)
+                                        pStylePoint.IconPath = convertIcon(mBreakRenderer.Symbol(CShort(i)).Style)
                                         pStylePoint.writeStylePoint(file)
                                         While Not mRecords.EOF
                                             pPointTmp = CType(mRecords.Fields.Item("Shape").Value, MapObjectsLT2.Point)
@@ -503,9 +505,12 @@ Public Class expGoogle
             End Select
             file.WriteLine("</Document>")
             file.WriteLine("</kml>")
-            file.Close()
+            Finally
+                file.Close()
+            End Try
             file = Nothing
         End If
+        path.Dispose()
         path = Nothing
     End Sub
 

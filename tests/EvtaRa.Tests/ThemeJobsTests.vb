@@ -303,7 +303,7 @@ Public Class ThemeJobsTests
     <Fact>
     Public Sub ExportUniqueAndRangeThemesWritesAStylePerValueAndAFolderPerClass()
         UI.Run(Sub()
-            ThemeMap.Make(1, 0, "unique", "range")
+            ThemeMap.Make(1, 0, "unique", "range", "prange")
             Dim k = Kml("unique")
             Assert.Equal(3, Count(k, "<Style id="))
             Assert.Equal(3, Count(k, "<Polygon>"))
@@ -312,6 +312,12 @@ Public Class ThemeJobsTests
             k = Kml("range")
             Assert.Equal({"Range 1", "Range 2", "Range 3"}, Regex.Matches(k, "<name>(Range \d)</name>").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).ToArray())
             Assert.Equal(3, Count(k, "<Polygon>"))
+            ' Point classes take the icon of their own marker style.
+            ThemeMap.Activate("prange")
+            Dim classes = CType(ThemeMap.Active().pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0)
+            For j = 0 To 2 : classes.Symbol(j).Style = j : Next
+            k = Kml("prange")
+            Assert.Equal(3, Regex.Matches(k, "<href>([^<]+)</href>").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).Distinct().Count())
         End Sub)
     End Sub
 
