@@ -60,6 +60,8 @@ Partial Public Class frmConexao
 
                         Else
                             MsgBox(msg(4), MsgBoxStyle.Exclamation, msg(0))
+                            Me.ok = False
+                            Exit Sub
                         End If
                     End If
                     mdlGlobal.Arquivo.salvarsimnao = True
@@ -89,7 +91,13 @@ Partial Public Class frmConexao
         If Me.FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
             pathconection = Me.FolderBrowserDialog1.SelectedPath
 
-            Dim ListaC As String() = Directory.GetFiles(Me.FolderBrowserDialog1.SelectedPath, "*.shp")
+            Dim ListaC As String() = Nothing
+            Try
+                ListaC = Directory.GetFiles(Me.FolderBrowserDialog1.SelectedPath, "*.shp")
+            Catch Ex As Exception
+                MsgBox(Ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
+            End Try
             Dim contab As Integer = ListaC.Length
             If contab > 0 Then
                 Me.TextBoxFolder.Text = Me.FolderBrowserDialog1.SelectedPath
@@ -185,7 +193,13 @@ Partial Public Class frmConexao
         If dirInfo.Exists Then
             ' Only the folder itself is searched, so shapefiles held only in subfolders do not
             ' count.
-            Dim ListaC As String() = Directory.GetFiles(Me.TextBoxFolder.Text, "*.shp")
+            Dim ListaC As String() = Nothing
+            Try
+                ListaC = Directory.GetFiles(Me.TextBoxFolder.Text, "*.shp")
+            Catch Ex As Exception
+                MsgBox(Ex.Message, MsgBoxStyle.Critical)
+                Return False
+            End Try
             Dim contab As Integer = ListaC.Length
             If contab > 0 Then
                 ehValido = True
