@@ -161,7 +161,13 @@ Public Class frmCustom
             Dim i As Integer
             Dim texto As TextBox
             texto = CType(sender, TextBox)
-            Dim teste As Double = Convert.ToDouble(texto.Text)
+            Dim teste As Double
+            If Not Double.TryParse(texto.Text, teste) Then
+                i = Array.IndexOf(caixaMin, texto)
+                texto.Text = Format$(Convert.ToDouble(caixaMax(i - 1).Text) + 0.000001, "0.000000")
+                executeMin = True
+                Exit Sub
+            End If
             ' The 0.000001 gap is removed first, so the value tested is the break this minimum
             ' implies.
             If teste - 0.000001 <= Convert.ToDouble(caixaMin(0).Text) Then
@@ -208,7 +214,13 @@ Public Class frmCustom
             Dim i As Integer
             Dim texto As TextBox
             texto = CType(sender, TextBox)
-            Dim teste As Double = Convert.ToDouble(texto.Text)
+            Dim teste As Double
+            If Not Double.TryParse(texto.Text, teste) Then
+                i = Array.IndexOf(caixaMax, texto)
+                texto.Text = Format$(Convert.ToDouble(caixaMin(i + 1).Text) - 0.000001, "0.000000")
+                executeMax = True
+                Exit Sub
+            End If
             If teste <= Convert.ToDouble(caixaMin(0).Text) Then
                 MsgBox("tem que ser maior que o numero inicial")
             Else
@@ -221,6 +233,7 @@ Public Class frmCustom
                             ' and has no handler, so caixaMax(i + 1) always exists.
                             If teste >= Convert.ToDouble(caixaMax(i + 1).Text) Then
                                 MsgBox("tem que ser menor que o proximo")
+                                texto.Text = Format$(Convert.ToDouble(caixaMin(i + 1).Text) - 0.000001, "0.000000")
                             Else
                                 If i <> 0 Then
                                     If teste <= Convert.ToDouble(caixaMax(i - 1).Text) Then
@@ -295,6 +308,7 @@ Public Class frmCustom
                     inicio(i)
 
                 End If
+                simbolos.Dispose()
                 Exit For
             End If
         Next

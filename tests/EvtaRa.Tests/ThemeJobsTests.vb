@@ -465,6 +465,17 @@ Public Class ThemeJobsTests
             End Sub, "btOK")
             Dim cb = Function() CType(CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ClassBreaksRenderer)
             Assert.Equal(150.0, cb().Break(0))
+            ' A maximum above the next break is refused and its box goes back to the old value.
+            Properties(Of frmStiloTematico)("range", Sub(f)
+                Dialogs.WhenShown(Of frmCustom)(Sub(c) c.BeginInvoke(New Action(Sub()
+                    Dim box = c.Controls.Find("textoMax0", True)(0)
+                    box.Text = "250"
+                    Program.CallMember(c, "perdeFocoMax", box, EventArgs.Empty)
+                    c.btOk.PerformClick()
+                End Sub)))
+                Press(f.btCustom)
+            End Sub, "btOK")
+            Assert.Equal(150.0, cb().Break(0))
             Properties(Of frmStiloTematico)("range", Sub(f)
                 f.cbClassification.Text = f.msg(2)
                 f.cbApllyColorRange.Checked = True : f.pbCorInicial.BackColor = System.Drawing.Color.Blue : f.pbCorFinal.BackColor = System.Drawing.Color.Red
