@@ -614,6 +614,7 @@ Public Class frmDados
             dt = New DataTable("Tabela")
             da.Fill(dt)
             testeConexao = True
+            queryColunas = col
 
         Catch ex As Exception
             MsgBox(msg(9), vbCritical)
@@ -680,6 +681,7 @@ Public Class frmDados
             IxLocaliza = 0
         End If
         If ilen = 0 Then
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
