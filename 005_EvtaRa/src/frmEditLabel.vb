@@ -56,7 +56,12 @@ Public Class frmEditLabel
 
         LabelNome.Text = mdlGlobal.frmMapa(indice).ptema(indicedomomento).NomeLegenda
         fonte = New stdole.StdFont
-        fonte = MapDefLabel.Symbol(0).Font
+        fonte.Name = MapDefLabel.Symbol(0).Font.Name
+        fonte.Size = MapDefLabel.Symbol(0).Font.Size
+        fonte.Bold = MapDefLabel.Symbol(0).Font.Bold
+        fonte.Italic = MapDefLabel.Symbol(0).Font.Italic
+        fonte.Underline = MapDefLabel.Symbol(0).Font.Underline
+        fonte.Strikethrough = MapDefLabel.Symbol(0).Font.Strikethrough
         rtbFont.Text = fonte.Name
         rtbFont.Font = mdlGlobal.frmMapa(indice).ptema(indicedomomento).pfoonte
 
