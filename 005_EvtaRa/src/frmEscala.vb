@@ -88,8 +88,8 @@ Public Class frmEscala
         Try
             ' With Option Strict Off the text is converted implicitly to Long; non-numeric text
             ' throws here, so msg(1) is shown and the layer is left unchanged.
-            er1 = CStr(ComboBox1.Text)
-            er2 = CStr(ComboBox2.Text)
+            er1 = CStr(ComboBox1.Text).Replace(".", "")
+            er2 = CStr(ComboBox2.Text).Replace(".", "")
         Catch ex As Exception
             MsgBox(msg(1), MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, msg(0))
             Return False
@@ -103,8 +103,8 @@ Public Class frmEscala
         End If
 
 
-		EscalaMin = CStr(ComboBox1.Text)
-		EscalaMax = CStr(ComboBox2.Text)
+		EscalaMin = er1
+		EscalaMax = er2
 
 		'seta as escalas
 		mdlGlobal.frmMapa(indice).ptema(indicedomomento).EscalaMin = EscalaMin

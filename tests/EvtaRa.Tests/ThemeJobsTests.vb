@@ -242,6 +242,16 @@ Public Class ThemeJobsTests
             Assert.Single(Dialogs.Messages)
             Assert.Equal({5000.0, 90000.0}, {m.ptema(0).EscalaMin, m.ptema(0).EscalaMax})
             Assert.True(m.ptema(0).blnTemaE)
+            ' The listed scales are written with dots between the thousands.
+            Dialogs.WhenShown(Of frmEscala)(Sub(f)
+                f.ComboBox1.SelectedItem = "1.000" : f.ComboBox2.SelectedItem = "1.000.000"
+                f.BeginInvoke(New Action(Sub()
+                    f.Button1.PerformClick()
+                    If f.Visible Then f.Close()
+                End Sub))
+            End Sub)
+            Program.Click(ThemeMap.Main.mnbScaleRange)
+            Assert.Equal({1000.0, 1000000.0}, {m.ptema(0).EscalaMin, m.ptema(0).EscalaMax})
         End Sub)
     End Sub
 
