@@ -56,7 +56,7 @@ Public Class frmFilter
         ' Requires at least one connection; with none, Items(0) throws.
         Me.ComboBoxConection.Text = CStr(Me.ComboBoxConection.Items(0))
         Me.Arquivos = System.IO.Directory.GetFiles(pconexao(0).Path, "*.shp")
-        If Not IsNothing(Me.Arquivos) Then
+        If Not IsNothing(Me.Arquivos) AndAlso Me.Arquivos.Length > 0 Then
             Me.ComboBoxLayers.Items.Clear()
             ' Every file gets an entry, even invalid or failing ones (suffixed by msg(13) or
             ' msg(14)). This keeps combo indexes equal to Arquivos indexes, which later lookups
@@ -80,7 +80,7 @@ Public Class frmFilter
                 lay1 = Nothing
 
             Next
-            ' Requires at least one .shp file in the connection folder. Setting Text to an item's
+            ' The connection folder holds at least one .shp file here. Setting Text to an item's
             ' exact string selects that item, so pos below is its index.
             Me.ComboBoxLayers.Text = CStr(Me.ComboBoxLayers.Items(0))
             Dim pos As Integer = Me.ComboBoxLayers.SelectedIndex
@@ -147,7 +147,9 @@ Public Class frmFilter
                 lay1 = Nothing
 
             Next
-            Me.ComboBoxLayers.Text = CStr(Me.ComboBoxLayers.Items(0))
+            If Me.ComboBoxLayers.Items.Count > 0 Then
+                Me.ComboBoxLayers.Text = CStr(Me.ComboBoxLayers.Items(0))
+            End If
         End If
 
         Me.RichTextBoxSQL.Clear()
@@ -358,11 +360,10 @@ Public Class frmFilter
                 Dim lista As Recordset
                 Dim SearchClausure As String
                 SearchClausure = retornaString(Me.RichTextBoxSQL.Text)
-                ' There is no separator before "order by". Operator and value buttons all leave a
-                ' trailing space, so an expression such as "POP > 10 " becomes "POP > 10 order by
-                ' FeatureID". Typed text that ends without a space would run together with
-                ' "order".
-                lista = layer.SearchExpression(SearchClausure & "order by FeatureID")
+                ' A space is placed before "order by", so an expression such as "POP > 10" becomes
+                ' "POP > 10 order by FeatureID". Typed text that ends without a space does not run
+                ' together with "order".
+                lista = layer.SearchExpression(SearchClausure & " order by FeatureID")
                 If lista.Count > 0 Then
                     ' 32767 is the largest Short value; larger results are refused before anything
                     ' is stored.
