@@ -192,5 +192,7 @@ Public Class frmGerConexoes
         edt.qualquee = -1
         edt.ShowDialog()
         iniciar()
+        ButtonRemove.Enabled = False
+        ButtonRename.Enabled = False
     End Sub
 End Class

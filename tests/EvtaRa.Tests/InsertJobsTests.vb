@@ -69,7 +69,7 @@ Public Class InsertJobsTests
             Dim main = Program.Start()
             Dim dir1 = TestData.Shapes(), dir2 = TestData.Shapes(), dir3 = TestData.Shapes()
             InsertData.Connect(main, dir1)
-            Dim rows As New List(Of String)
+            Dim rows As New List(Of String), removeAfterNew As Boolean = True
             Dim list = Function(g As frmGerConexoes) String.Join("|", g.ListViewConection.Items.Cast(Of ListViewItem).Select(Function(x) x.Text & "=" & x.SubItems(1).Text))
             Dialogs.WhenShown(Of frmGerConexoes)(Sub(g)
                 rows.Add(list(g))
@@ -79,6 +79,7 @@ Public Class InsertJobsTests
                 End Sub)
                 g.btNew.PerformClick()
                 rows.Add(list(g))
+                removeAfterNew = g.ButtonRemove.Enabled
                 g.ListViewConection.Items(1).Selected = True
                 Dialogs.WhenShown(Of frmConexao)(Sub(f)
                     f.TextBoxName.Text = "Rivers"
@@ -98,6 +99,7 @@ Public Class InsertJobsTests
             Program.Click(main.mnbManangerConection)
             Assert.Equal({"Connection 1=" & dir1, "Connection 1=" & dir1 & "|Connection 2=" & dir2, "Connection 1=" & dir1 & "|Rivers=" & dir3,
             "Roads=" & dir1 & "|Rivers=" & dir3, "Rivers=" & dir3}, rows)
+            Assert.False(removeAfterNew)
             Assert.Equal(1, contaconexao)
         End Sub)
     End Sub
