@@ -49,7 +49,7 @@ Public Class frmLabel
         End While
         ComboBoxConection.Text = ComboBoxConection.Items(0)
         Arquivos = System.IO.Directory.GetFiles(mdlGlobal.pconexao(0).Path, "*.shp")
-        If Not IsNothing(Arquivos) Then
+        If Not IsNothing(Arquivos) AndAlso Arquivos.Length > 0 Then
             ComboBoxLayers.Items.Clear()
             For Each caminho As String In Arquivos
                 Dim camada As New MapLayer
@@ -139,7 +139,9 @@ Public Class frmLabel
             Next
             ' The layer list is refilled, but the field list is rebuilt only through
             ' ComboBoxLayers_SelectedIndexChanged.
-            ComboBoxLayers.Text = ComboBoxLayers.Items(0)
+            If ComboBoxLayers.Items.Count > 0 Then
+                ComboBoxLayers.Text = ComboBoxLayers.Items(0)
+            End If
         End If
     End Sub
 
@@ -227,8 +229,8 @@ Public Class frmLabel
             LabelsName = TextBoxQueryName.Text
             CampoSelecionado = ListBoxFields.SelectedItem
             labels = New LabelRenderer
-            ' fonte is created in the Load handler only when the first layer is valid.
-            ' ButtonFont_Click changes that same object.
+            ' fonte is created in the Load handler only when the first layer is valid, or by
+            ' ButtonFont_Click if still missing. ButtonFont_Click changes that same object.
             labels.Symbol(0).Font = fonte
             Dim cor As System.Drawing.Color
             cor = rtbFont.ForeColor
@@ -394,6 +396,7 @@ Public Class frmLabel
             ' The renderer takes an stdole.StdFont, not a System.Drawing.Font, so each property is
             ' copied across one by one. The colour is not part of StdFont; it stays in
             ' rtbFont.ForeColor and is applied at OK.
+            If fonte Is Nothing Then fonte = New StdFont
             fonte.Bold = FontDialog1.Font.Bold
             fonte.Italic = FontDialog1.Font.Italic
             fonte.Size = FontDialog1.Font.Size
