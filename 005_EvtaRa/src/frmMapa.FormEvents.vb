@@ -340,6 +340,7 @@ Partial Public Class frmMapa
                         ' after the dialog closes.
                         strMapaAcao = "POINT"
                         form.ShowDialog()
+                        form.Dispose()
                         Tempo.Start()
 
                     End If
@@ -369,11 +370,11 @@ Partial Public Class frmMapa
 
             Me.ZoomRedo(9) = Me.Map1.Extent
         Else
-            ' The current extent is stored at the next free slot, and slots above it up to 8 are
+            ' The current extent is stored at the next free slot, and slots above it up to 9 are
             ' cleared so no later entries survive. For example, with a count of 3 the extent goes
-            ' into slot 3, slots 4 to 8 become Nothing, and the count becomes 4.
+            ' into slot 3, slots 4 to 9 become Nothing, and the count becomes 4.
             Me.ZoomRedo(Me.contazoomredo) = Me.Map1.Extent
-            For y As Integer = Me.contazoomredo + 1 To 8
+            For y As Integer = Me.contazoomredo + 1 To 9
                 Me.ZoomRedo(y) = Nothing
             Next y
             Me.contazoomredo = Me.contazoomredo + 1
