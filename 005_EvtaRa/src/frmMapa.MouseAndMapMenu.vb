@@ -466,7 +466,7 @@ Partial Public Class frmMapa
                 Map1.PrintMap(Me.Text, "", frmprintvetorial.RadioButton1.Checked)
             End If
 
-            novoprint.SetDefaultPrinter(oldprint)
+            If oldprint <> "" Then novoprint.SetDefaultPrinter(oldprint)
 
             novoprint = Nothing
         End If
