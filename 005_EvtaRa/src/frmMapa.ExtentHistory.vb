@@ -183,9 +183,9 @@ Partial Public Class frmMapa
                 zoomapresentado = 10
             End If
         Next j
-        ' At position 0 nothing can be undone, and redo needs at least one filled slot.
+        ' At position 0 nothing can be undone, and redo needs slot 1 to be filled.
         If contazoomredo = 0 Then
-            If zoomapresentado > 0 And zoomapresentado <= 10 Then
+            If zoomapresentado > 1 And zoomapresentado <= 10 Then
                 frmPrincipal.mnbRedoView.Enabled = True
             Else
                 frmPrincipal.mnbRedoView.Enabled = False
@@ -280,6 +280,7 @@ Partial Public Class frmMapa
         ' The dialog is modal, so this returns only after it closes.
         fr.indice = indice
         fr.ShowDialog()
+        fr.Dispose()
     End Sub
 
     Sub clickAnnotation()
