@@ -67,6 +67,10 @@ Partial Public Class frmMapa
     ''' per record of its saved query, with that field's value as the text.
     ''' </summary>
     Public Sub themeAnnotation()
+        If TemaAtivo < 0 Then
+            MsgBox(msg(7), MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         Dim frmCampos As New frmCampos(ptema(TemaAtivo).pTema)
         frmCampos.indice = indice
         frmCampos.TemaAtivo = TemaAtivo
