@@ -165,8 +165,9 @@ End Sub
 Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
     ' Opens modally, so this panel waits until frmTeste closes.
-    Dim a As New frmTeste
-    a.ShowDialog()
+    Using a As New frmTeste
+        a.ShowDialog()
+    End Using
 
 End Sub
 
