@@ -12,6 +12,7 @@ Partial Public Class frmPrincipal
     Dim blnPrint As Boolean = True
     Dim cancelou As Boolean = False
     Dim msg(35) As String
+    Private Shared mutexInstancia As System.Threading.Mutex
 
     <STAThread()> Public Shared Sub Main()
         System.Windows.Forms.Application.Run(New frmPrincipal)
@@ -122,6 +123,7 @@ Partial Public Class frmPrincipal
             MsgBox(msg(1))
             End
         End If
+        mutexInstancia = oMutex
 
         'carrega o idioma escolhido:
         traduz()
