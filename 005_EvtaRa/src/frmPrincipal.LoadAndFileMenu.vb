@@ -606,6 +606,7 @@ Partial Public Class frmPrincipal
     Private Sub mnbClose_Activate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnbClose.Activate
         ' A map window is closed through Current. Any other child, such as a data window, is
         ' closed directly.
+        If ActiveMdiChild Is Nothing Then Exit Sub
         If ActiveMdiChild.Name = "frmMapa" Then
 
             Current = ActiveMdiChild
@@ -621,6 +622,7 @@ Partial Public Class frmPrincipal
 
 
         ' Renaming either kind of window marks the workspace as unsaved.
+        If ActiveMdiChild Is Nothing Then Exit Sub
         If ActiveMdiChild.Name = "frmMapa" Then
 
 
@@ -705,7 +707,7 @@ Partial Public Class frmPrincipal
         mdlGlobal.frmGerConexoes.ShowDialog()
         ' Connections may have changed in the dialog, so the active map is refreshed. The
         ' workspace is marked as changed however the dialog was closed.
-        If contamapa > 0 Then
+        If contamapa > 0 AndAlso Not ActiveMdiChild Is Nothing AndAlso ActiveMdiChild.Name = "frmMapa" Then
             Current = ActiveMdiChild
             Current.ativacao()
         End If

@@ -122,6 +122,12 @@ Public Class InsertJobsTests
             Assert.Equal({"You cannot edit a connection that is being used", "You cannot remove a connection that is being used"}, Dialogs.Messages)
             Assert.Equal(1, contaconexao)
             Assert.Equal(dir, pconexao(0).Path)
+            ' Closing the manager while a data window is the active window leaves that window open.
+            mdlGlobal.frmMapa(0).Legenda1.ListView1.Items(0).Selected = True
+            Dim dados = WindowJobs.OpenData(main)
+            Dialogs.WhenShown(Of frmGerConexoes)(Sub(g) g.ButtonClose.PerformClick())
+            Program.Click(main.mnbManangerConection)
+            Assert.Same(dados, main.ActiveMdiChild)
         End Sub)
     End Sub
 
