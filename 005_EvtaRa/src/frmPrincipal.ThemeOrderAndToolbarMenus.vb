@@ -280,6 +280,7 @@ Partial Public Class frmPrincipal
             mnbClikAnnotation.Visible = False
             mnbApagaText.Visible = False
         End If
+        fp.Dispose()
         fp = Nothing
     End Sub
 
