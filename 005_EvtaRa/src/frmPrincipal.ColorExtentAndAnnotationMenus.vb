@@ -53,6 +53,8 @@ Partial Public Class frmPrincipal
             lang = "Error"
 
         End Try
+        splash.Dispose()
+        oleDbConnection_0.Dispose()
 
         Return lang
 
@@ -65,9 +67,15 @@ Partial Public Class frmPrincipal
         ' Only a real selection is written. The value goes under LocalMachine opened for writing,
         ' so saving it needs write rights there.
         If lang <> "Error" Then
-            reg = Registry.LocalMachine.OpenSubKey("SOFTWARE\\Privilia\EvtaRa\1.3.3", True)
-            reg.SetValue("Language", lang)
-            MsgBox(msg(24))
+            Try
+                reg = Registry.LocalMachine.OpenSubKey("SOFTWARE\\Privilia\EvtaRa\1.3.3", True)
+                If reg IsNot Nothing Then
+                    reg.SetValue("Language", lang)
+                    MsgBox(msg(24))
+                End If
+            Catch exception_0 As Exception
+                MsgBox(exception_0.Message, MsgBoxStyle.Critical)
+            End Try
         End If
     End Sub
 
