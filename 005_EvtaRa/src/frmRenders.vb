@@ -70,7 +70,7 @@ Partial Public Class frmRenders
                     lv.Items.Add(Math.Round(stat.Min, 6).ToString("0.000000") & " - " & Math.Round(range.Break(i) - 0.000001, 6).ToString("0.000000"))
                 ElseIf i = range.BreakCount Then
                     valor = Math.Round(range.Break(i - 1), 6)
-                    lv.Items.Add(valor.ToString("0.000000") & " - " & (Math.Round(stat.Max, 6) - (0.000001).ToString("0.000000")))
+                    lv.Items.Add(valor.ToString("0.000000") & " - " & Math.Round(stat.Max, 6).ToString("0.000000"))
                 Else
                     valor = Math.Round(range.Break(i - 1), 6)
                     lv.Items.Add(valor.ToString("0.000000") & " - " & (Math.Round(range.Break(i), 6)).ToString("0.000000"))

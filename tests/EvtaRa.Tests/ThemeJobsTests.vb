@@ -377,7 +377,7 @@ Public Class ThemeJobsTests
             Next
             Assert.Equal(3, items.Length)
             Assert.StartsWith("100.000000 - ", items(0))
-            Assert.EndsWith(" - 299.999999", items(2))
+            Assert.EndsWith(" - 300.000000", items(2))
         End Sub)
     End Sub
     ''' <summary>Opens the active theme's properties; act fills the dialog, whose OK is then clicked.</summary>
