@@ -129,9 +129,7 @@ Partial Public Class frmStilo
                         cbOutline.Checked = Symbol.Outline
 
 
-                        ' Each case sets the image index equal to the fill style number. Styles 5
-                        ' and 8 have no case, so for them the button keeps whatever image it
-                        ' already showed.
+                        ' Each case sets the image index equal to the fill style number.
                         Select Case Symbol.Style
 
                             Case 0 'solid
@@ -149,11 +147,17 @@ Partial Public Class frmStilo
                             Case 4 'vertical
                                 Buttonfillstyle.ImageIndex = 4
 
+                            Case 5
+                                Buttonfillstyle.ImageIndex = 5
+
                             Case 6 'horizontal
                                 Buttonfillstyle.ImageIndex = 6
 
                             Case 7 'diag cima direita
                                 Buttonfillstyle.ImageIndex = 7
+
+                            Case 8
+                                Buttonfillstyle.ImageIndex = 8
 
                             Case 9 'diagonal cruz
                                 Buttonfillstyle.ImageIndex = 9
