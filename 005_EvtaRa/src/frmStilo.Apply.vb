@@ -41,6 +41,7 @@ Partial Public Class frmStilo
                     'testar string query;
                     If Not (testeString()) Then
                         teste = False
+                        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
                         Exit Function
                     End If
                     mdlGlobal.frmMapa(ind).ptema(ato).StringQuery = txtString.Text
@@ -151,6 +152,7 @@ Partial Public Class frmStilo
                     'testar string query;
                     If Not (testeString()) Then
                         teste = False
+                        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
                         Exit Function
                     End If
                     mdlGlobal.frmMapa(ind).ptema(ato).StringQuery = txtString.Text
@@ -236,15 +238,16 @@ Partial Public Class frmStilo
                 Dim fonte As New stdole.StdFont
                 fonte.Name = cbFontes.Text
                 simbolofinal.Font = fonte
-                ' The character comes from the first char of cbCaracter. Empty text makes AscW
-                ' throw, and a code above 32767 overflows CShort. For example, "A" gives 65.
-                simbolofinal.CharacterIndex = CShort(AscW(cbCaracter.Text))
+                ' The character comes from the first char of cbCaracter. Empty text keeps the
+                ' current character, and a code above 32767 overflows CShort. For example, "A" gives 65.
+                If cbCaracter.Text <> "" Then simbolofinal.CharacterIndex = CShort(AscW(cbCaracter.Text))
                 simbolofinal.Rotation = tbRotation.Value
             ElseIf Tipoprivilia = "QUERY" Then
                 If fraseAtual <> txtString.Text Then
                     'testar string query;
                     If Not (testeString()) Then
                         teste = False
+                        mdlGlobal.frmMapa(indice).Cursor = Cursors.Default
                         Exit Function
                     End If
                     mdlGlobal.frmMapa(ind).ptema(ato).StringQuery = txtString.Text
@@ -300,7 +303,7 @@ Partial Public Class frmStilo
                 fonte.Name = cbFontes.Text
                 ' The query branch takes the font from pponto.Symbol rather than from cbFontes.
                 vmr.DefaultSymbol.Font = pponto.Symbol.Font
-                vmr.DefaultSymbol.CharacterIndex = CShort(AscW(cbCaracter.Text))
+                If cbCaracter.Text <> "" Then vmr.DefaultSymbol.CharacterIndex = CShort(AscW(cbCaracter.Text))
                 vmr.DefaultSymbol.Rotation = tbRotation.Value
 
                 simbolofinal.Color = vmr.DefaultSymbol.Color
