@@ -269,6 +269,7 @@ Partial Public Class frmStilo
 
     Private Sub carregarcaracter(ByVal fonte As String)
         Dim tamanho As Integer
+        tamanho = Me.cbCaracter.Height
         Try
             ' If the font cannot be built, the message is shown and the list keeps its previous
             ' font.
@@ -276,7 +277,6 @@ Partial Public Class frmStilo
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        tamanho = Me.cbCaracter.Height
         cbCaracter.Height = tamanho
     End Sub
 
@@ -303,7 +303,7 @@ Partial Public Class frmStilo
             If nudSize.Text = "" Then
                 letra.DefaultSymbol.Height = 0.001
             Else
-                letra.DefaultSymbol.Height() = CDbl(nudSize.Text)
+                letra.DefaultSymbol.Height() = CDbl(nudSize.Value)
             End If
             MapText.CtlRefresh()
             btApply.Enabled = True
