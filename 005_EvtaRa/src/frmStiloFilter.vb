@@ -234,10 +234,9 @@ Partial Public Class frmStiloFilter
                 Layer.File = nomedoarquivo
                 Dim joselito As String
                 joselito = retornaString(RichTextBoxSQL.Text)
-                ' Every piece appended by this form ends in a space, so the clause joins as "...
-                ' order by FeatureID". Typed text with no trailing space would run straight into
-                ' "order".
-                Results = Layer.SearchExpression(joselito & "order by FeatureID")
+                ' A space is always put before the clause, so it joins as "... order by FeatureID"
+                ' whether or not the typed text ends in a space.
+                Results = Layer.SearchExpression(joselito & " order by FeatureID")
 
                 If Results.Count > 0 Then
                     ' 32767 is the largest Short value, and msg(8) reports it as the limit. A
