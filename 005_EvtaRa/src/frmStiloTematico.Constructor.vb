@@ -212,12 +212,12 @@ Partial Public Class frmStiloTematico
                 CType(myRecordSet, IMoRecordset).MoveNext()
             Loop
 
-            ' The class count is capped at 100 and at the number of values read from the field.
-            ' With an empty table the maximum becomes 0.
+            ' The class count is capped at 100 and at the number of values read from the field,
+            ' but never below the renderer's current class count.
             If CType(myValor, IMoStrings).Count > 100 Then
                 nudRanges.Maximum = 100
             Else
-                nudRanges.Maximum = CType(myValor, IMoStrings).Count
+                nudRanges.Maximum = Math.Max(CType(myValor, IMoStrings).Count, range.BreakCount + 1)
             End If
 
             myItem = Nothing
