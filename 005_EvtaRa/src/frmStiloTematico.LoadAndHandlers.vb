@@ -584,7 +584,7 @@ Partial Public Class frmStiloTematico
             If nudSize.Text = "" Then
                 letra.DefaultSymbol.Height = 0.001
             Else
-                letra.DefaultSymbol.Height = nudSize.Text
+                letra.DefaultSymbol.Height = Convert.ToDouble(nudSize.Value)
             End If
             MapText.CtlRefresh()
             btApply.Enabled = True
