@@ -106,6 +106,9 @@ Partial Public Class frmStiloTematico
         il.Images.Clear()
         ' The image list and the panel are emptied so that image cont in il is the icon of class
         ' cont when the buttons take their images below.
+        Do While Me.panelRanges.Controls.Count > 0
+            Me.panelRanges.Controls(0).Dispose()
+        Loop
         Me.panelRanges.Controls.Clear()
 
         'redimensiona vetores
