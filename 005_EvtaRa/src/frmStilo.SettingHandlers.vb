@@ -239,6 +239,7 @@ Partial Public Class frmStilo
                 cbFontes.Items.Add(incfonte.Families(celula).Name)
             Next
         End With
+        incfonte.Dispose()
 
         ' If the name is in the list, selecting it raises cbFontes_SelectedIndexChanged, which
         ' replaces simbolo.Font with a new StdFont that has only the name set.

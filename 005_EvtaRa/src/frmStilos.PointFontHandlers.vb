@@ -36,6 +36,7 @@ Partial Public Class frmStilos
         For numero = 0 To fim - 1
             cbFontes.Items.Add(fontes.Families(numero).Name)
         Next
+        fontes.Dispose()
         ' If nomedafonte is not installed, no item is selected. A match fires
         ' cbFontes_SelectedIndexChanged, which replaces simbolo.Font before the character list is
         ' filled.
