@@ -149,8 +149,8 @@ Partial Public Class frmStilos
                 ' Minimum to Maximum range. The same holds at the other Value assignments below.
                 nudWeightArea.Value = Symbol.Size
                 cbOutline.Checked = Symbol.Outline
-                ' Style n selects image n. Styles 5, 8 and anything above 9 have no case, so the
-                ' button keeps the image set in the designer.
+                ' Style n selects image n. Styles above 9 have no case, so the button keeps the
+                ' image set in the designer.
                 Select Case Symbol.Style
                     Case 0
                         Buttonfillstyle.ImageIndex = 0
@@ -162,10 +162,14 @@ Partial Public Class frmStilos
                         Buttonfillstyle.ImageIndex = 3
                     Case 4
                         Buttonfillstyle.ImageIndex = 4
+                    Case 5
+                        Buttonfillstyle.ImageIndex = 5
                     Case 6
                         Buttonfillstyle.ImageIndex = 6
                     Case 7
                         Buttonfillstyle.ImageIndex = 7
+                    Case 8
+                        Buttonfillstyle.ImageIndex = 8
                     Case 9
                         Buttonfillstyle.ImageIndex = 9
                 End Select
