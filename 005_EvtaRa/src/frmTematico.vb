@@ -65,10 +65,10 @@ Public Class frmTematico
         'Associa e atualiza acombobox
         ComboBoxConection.Text = ComboBoxConection.Items.Item(0)
         ' Load lists only the first connection's folder. This requires pconexao to have at least
-        ' one entry, and Items.Item(0) requires at least one shapefile in that folder.
+        ' one entry; a folder with no shapefile leaves the lists empty.
         Arquivos = System.IO.Directory.GetFiles(pconexao(0).Path, "*.shp")
 
-        If Not IsNothing(Arquivos) Then
+        If Not IsNothing(Arquivos) AndAlso Arquivos.Length > 0 Then
             ComboBoxLayers.Items.Clear()
 
             ' Every file gets an entry, even one that is invalid or fails to load, so a
@@ -172,7 +172,7 @@ Public Class frmTematico
         index = ComboBoxConection.SelectedIndex
         Arquivos = System.IO.Directory.GetFiles(pconexao(index).Path, "*.shp")
         'Se o arquivo estiver vazio, nao entra
-        If Not IsNothing(Arquivos) Then
+        If Not IsNothing(Arquivos) AndAlso Arquivos.Length > 0 Then
             ComboBoxLayers.Items.Clear()
 
             ' Failed files are still added, with a suffix, to keep each combo index aligned with
@@ -213,8 +213,8 @@ Public Class frmTematico
     End Sub
     ''' <summary>
     ''' Rebuilds the field lists, statistics and mode controls for the layer selected in
-    ''' ComboBoxLayers. tema is set before the validity check, so it can hold a layer that is not
-    ''' valid.
+    ''' ComboBoxLayers. tema is set only for a valid layer, so otherwise it keeps the last valid
+    ''' one.
     ''' </summary>
     Public Sub atualizalistboxfields()
         Dim il As Integer = ComboBoxLayers.SelectedIndex
@@ -232,7 +232,7 @@ Public Class frmTematico
             MsgBox(msg(6), MsgBoxStyle.Critical, msg(0))
             Exit Sub
         End Try
-        tema = camada
+        If camada.Valid = True Then tema = camada
         If camada.Valid = True Then
             record = camada.Records
             Dim tabela As TableDesc = record.TableDesc
@@ -409,6 +409,10 @@ Public Class frmTematico
             Else
 
                 If RadioButtonDot.Checked Then
+                    If Not IsNumeric(tbDotValue.Text) Then
+                        Beep()
+                        Exit Sub
+                    End If
                     Tipo = "DOT"
                     dot = New DotDensityRenderer
                     dot.DotSize = nudDotSize.Value
@@ -496,9 +500,9 @@ Public Class frmTematico
 
         ' Convert.ToInt16 on a Char gives its character code.
         Dim ke As Integer = Convert.ToInt16(key)
-        ' Accepts only codes 46 to 57 ('.', '/' and the digits), backspace (8) and Ctrl+V (22).
+        ' Accepts only '.' (46), the digits (48 to 57), backspace (8) and Ctrl+V (22).
         ' Any other key beeps and is discarded.
-        If (ke < 46 Or ke > 57) And ke <> 8 And ke <> 22 Then
+        If (ke < 46 Or ke > 57 Or ke = 47) And ke <> 8 And ke <> 22 Then
 
 
             Beep()
@@ -578,14 +582,14 @@ Public Class frmTematico
             If RadioButtonRange.Checked = True Then
                 ButtonOK.Enabled = False
             Else
-                ButtonOK.Enabled = True
+                ButtonOK.Enabled = gbDot.Enabled Or Not RadioButtonDot.Checked
             End If
 
         Else
             ' Two ranges is the lowest useful split, and it matches the designer default.
             nudRanges.Minimum = 2
             nudRanges.Value = 2
-            ButtonOK.Enabled = True
+            ButtonOK.Enabled = gbDot.Enabled Or Not RadioButtonDot.Checked
         End If
         stat = Nothing
         rs = Nothing
