@@ -82,8 +82,8 @@ Public Class Content
         'SqlInsertCommand1
         '
         Me.SqlInsertCommand1.CommandText = "INSERT INTO Content(LanguageID, TaskID, CategoryID, Location, Name, Sort,Descrip" & _
-            "tion, ContentType, IsConverted, IsOnCD) VALUES (@LanguageID, @TaskID, @Category" & _
-            "ID, @Location, @Name, @Sort, @Description, @ContentType, @IsConverted, @IsOnCD)" & _
+            "tion, ContentType, IsConverted, IsOnCD, IsLocal) VALUES (@LanguageID, @TaskID, @Category" & _
+            "ID, @Location, @Name, @Sort, @Description, @ContentType, @IsConverted, @IsOnCD, @IsLocal)" & _
             "; SELECT ContentID, LanguageID, TaskID, CategoryID, Location, Name, Description" & _
             ", ContentType, IsConverted, IsOnCD, IsLocal FROM Content WHERE (ContentID = @@I" & _
             "DENTITY)"
@@ -220,9 +220,9 @@ Public Class Content
         'saves changes to the xml file (do nothing if no changes)
         Dim tempContentDS As ContentDS = CType(thisContentDS.Copy(), ContentDS)
         'for efficiency reasons, don't write items not on the cd to the file
-        For Each onecontent As ContentDS.ContentRow In tempContentDS.Content.Rows
-            ' Rows not on the CD are only marked deleted here, so the Rows collection being looped
-            ' over keeps its count.
+        For Each onecontent As ContentDS.ContentRow In tempContentDS.Content.Select()
+            ' The loop runs over an array of the rows, so deleting a row, which removes an added
+            ' row at once, does not change the collection being looped over.
             If Not onecontent.IsOnCD Then
                 onecontent.Delete()
             End If
