@@ -47,10 +47,13 @@ Public Class Welcome
         Dim allCDDrives As String
 
         'Check to see if registry holds correct values
-        Dim supportRegKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("JalroNo")
+        Dim softwareRegKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software")
+        Dim supportRegKey As RegistryKey = softwareRegKey.OpenSubKey("JalroNo")
+        softwareRegKey.Close()
         ' Without the JalroNo key, the CD drive list falls back to the AllCD application setting.
         If Not (supportRegKey Is Nothing) Then
             allCDDrives = CStr(supportRegKey.GetValue("CDDrives"))
+            supportRegKey.Close()
             Session("AllCD") = allCDDrives
         Else
             Session("AllCD") = ConfigurationSettings.AppSettings("AllCD")
@@ -67,6 +70,7 @@ Public Class Welcome
             Session("Version") = "Prof+"
         Else
             Session("Version") = "Standard"
+            regKey.Close()
         End If
 
     End Sub
