@@ -232,8 +232,8 @@ Public Class frmTematico
             MsgBox(msg(6), MsgBoxStyle.Critical, msg(0))
             Exit Sub
         End Try
-        If camada.Valid = True Then tema = camada
         If camada.Valid = True Then
+            tema = camada
             record = camada.Records
             Dim tabela As TableDesc = record.TableDesc
             
