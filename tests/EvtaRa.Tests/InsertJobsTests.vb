@@ -69,7 +69,7 @@ Public Class InsertJobsTests
             Dim main = Program.Start()
             Dim dir1 = TestData.Shapes(), dir2 = TestData.Shapes(), dir3 = TestData.Shapes()
             InsertData.Connect(main, dir1)
-            Dim rows As New List(Of String)
+            Dim rows As New List(Of String), removeAfterNew As Boolean = True
             Dim list = Function(g As frmGerConexoes) String.Join("|", g.ListViewConection.Items.Cast(Of ListViewItem).Select(Function(x) x.Text & "=" & x.SubItems(1).Text))
             Dialogs.WhenShown(Of frmGerConexoes)(Sub(g)
                 rows.Add(list(g))
@@ -79,6 +79,7 @@ Public Class InsertJobsTests
                 End Sub)
                 g.btNew.PerformClick()
                 rows.Add(list(g))
+                removeAfterNew = g.ButtonRemove.Enabled
                 g.ListViewConection.Items(1).Selected = True
                 Dialogs.WhenShown(Of frmConexao)(Sub(f)
                     f.TextBoxName.Text = "Rivers"
@@ -98,6 +99,7 @@ Public Class InsertJobsTests
             Program.Click(main.mnbManangerConection)
             Assert.Equal({"Connection 1=" & dir1, "Connection 1=" & dir1 & "|Connection 2=" & dir2, "Connection 1=" & dir1 & "|Rivers=" & dir3,
             "Roads=" & dir1 & "|Rivers=" & dir3, "Rivers=" & dir3}, rows)
+            Assert.False(removeAfterNew)
             Assert.Equal(1, contaconexao)
         End Sub)
     End Sub
@@ -120,6 +122,12 @@ Public Class InsertJobsTests
             Assert.Equal({"You cannot edit a connection that is being used", "You cannot remove a connection that is being used"}, Dialogs.Messages)
             Assert.Equal(1, contaconexao)
             Assert.Equal(dir, pconexao(0).Path)
+            ' Closing the manager while a data window is the active window leaves that window open.
+            mdlGlobal.frmMapa(0).Legenda1.ListView1.Items(0).Selected = True
+            Dim dados = WindowJobs.OpenData(main)
+            Dialogs.WhenShown(Of frmGerConexoes)(Sub(g) g.ButtonClose.PerformClick())
+            Program.Click(main.mnbManangerConection)
+            Assert.Same(dados, main.ActiveMdiChild)
         End Sub)
     End Sub
 

@@ -242,6 +242,16 @@ Public Class ThemeJobsTests
             Assert.Single(Dialogs.Messages)
             Assert.Equal({5000.0, 90000.0}, {m.ptema(0).EscalaMin, m.ptema(0).EscalaMax})
             Assert.True(m.ptema(0).blnTemaE)
+            ' The listed scales are written with dots between the thousands.
+            Dialogs.WhenShown(Of frmEscala)(Sub(f)
+                f.ComboBox1.SelectedItem = "1.000" : f.ComboBox2.SelectedItem = "1.000.000"
+                f.BeginInvoke(New Action(Sub()
+                    f.Button1.PerformClick()
+                    If f.Visible Then f.Close()
+                End Sub))
+            End Sub)
+            Program.Click(ThemeMap.Main.mnbScaleRange)
+            Assert.Equal({1000.0, 1000000.0}, {m.ptema(0).EscalaMin, m.ptema(0).EscalaMax})
         End Sub)
     End Sub
 
@@ -303,7 +313,7 @@ Public Class ThemeJobsTests
     <Fact>
     Public Sub ExportUniqueAndRangeThemesWritesAStylePerValueAndAFolderPerClass()
         UI.Run(Sub()
-            ThemeMap.Make(1, 0, "unique", "range")
+            ThemeMap.Make(1, 0, "unique", "range", "prange")
             Dim k = Kml("unique")
             Assert.Equal(3, Count(k, "<Style id="))
             Assert.Equal(3, Count(k, "<Polygon>"))
@@ -312,6 +322,12 @@ Public Class ThemeJobsTests
             k = Kml("range")
             Assert.Equal({"Range 1", "Range 2", "Range 3"}, Regex.Matches(k, "<name>(Range \d)</name>").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).ToArray())
             Assert.Equal(3, Count(k, "<Polygon>"))
+            ' Point classes take the icon of their own marker style.
+            ThemeMap.Activate("prange")
+            Dim classes = CType(ThemeMap.Active().pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0)
+            For j = 0 To 2 : classes.Symbol(j).Style = j : Next
+            k = Kml("prange")
+            Assert.Equal(3, Regex.Matches(k, "<href>([^<]+)</href>").Cast(Of Match)().Select(Function(x) x.Groups(1).Value).Distinct().Count())
         End Sub)
     End Sub
 
@@ -361,7 +377,7 @@ Public Class ThemeJobsTests
             Next
             Assert.Equal(3, items.Length)
             Assert.StartsWith("100.000000 - ", items(0))
-            Assert.EndsWith(" - 299.999999", items(2))
+            Assert.EndsWith(" - 300.000000", items(2))
         End Sub)
     End Sub
     ''' <summary>Opens the active theme's properties; act fills the dialog, whose OK is then clicked.</summary>
@@ -458,6 +474,17 @@ Public Class ThemeJobsTests
                 Press(f.btCustom)
             End Sub, "btOK")
             Dim cb = Function() CType(CType(m.ptema(1).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ClassBreaksRenderer)
+            Assert.Equal(150.0, cb().Break(0))
+            ' A maximum above the next break is refused and its box goes back to the old value.
+            Properties(Of frmStiloTematico)("range", Sub(f)
+                Dialogs.WhenShown(Of frmCustom)(Sub(c) c.BeginInvoke(New Action(Sub()
+                    Dim box = c.Controls.Find("textoMax0", True)(0)
+                    box.Text = "250"
+                    Program.CallMember(c, "perdeFocoMax", box, EventArgs.Empty)
+                    c.btOk.PerformClick()
+                End Sub)))
+                Press(f.btCustom)
+            End Sub, "btOK")
             Assert.Equal(150.0, cb().Break(0))
             Properties(Of frmStiloTematico)("range", Sub(f)
                 f.cbClassification.Text = f.msg(2)
