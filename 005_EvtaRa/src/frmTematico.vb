@@ -172,7 +172,7 @@ Public Class frmTematico
         index = ComboBoxConection.SelectedIndex
         Arquivos = System.IO.Directory.GetFiles(pconexao(index).Path, "*.shp")
         'Se o arquivo estiver vazio, nao entra
-        If Not IsNothing(Arquivos) AndAlso Arquivos.Length > 0 Then
+        If Not IsNothing(Arquivos) Then
             ComboBoxLayers.Items.Clear()
 
             ' Failed files are still added, with a suffix, to keep each combo index aligned with
@@ -199,7 +199,9 @@ Public Class frmTematico
 
             Next
             'associa eatualiza o combobox
-            ComboBoxLayers.Text = ComboBoxLayers.Items.Item(0)
+            If ComboBoxLayers.Items.Count > 0 Then
+                ComboBoxLayers.Text = ComboBoxLayers.Items.Item(0)
+            End If
         End If
     End Sub
 
