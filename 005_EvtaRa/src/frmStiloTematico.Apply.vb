@@ -389,7 +389,7 @@ Partial Public Class frmStiloTematico
         If range.BreakCount <> nudRanges.Value - 1 Then
             cbClassification.Text = msg(1)
             aplic()
-            cbClassification.Text = msg(2)
+            cbClassification.Text = msg(3)
         End If
         Dim janela As New frmCustom(range, mdlGlobal.frmMapa(indice).ptema(indicedomom).pTema)
         janela.ShowDialog()

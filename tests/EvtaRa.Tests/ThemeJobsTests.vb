@@ -492,6 +492,17 @@ Public Class ThemeJobsTests
             End Sub, "btOK")
             Assert.Equal({166.666668, 233.333334}, {cb().Break(0), cb().Break(1)}.Select(Function(x) Math.Round(x, 6)))
             Assert.Equal({&HFF0000UI, 255UI}, {cb().Symbol(0).Color, cb().Symbol(2).Color})
+            ' A new class count, then custom values: the custom breaks are kept.
+            Properties(Of frmStiloTematico)("range", Sub(f)
+                f.nudRanges.Value = 2
+                Dialogs.WhenShown(Of frmCustom)(Sub(c) c.BeginInvoke(New Action(Sub()
+                    c.Controls.Find("textoMax0", True)(0).Text = "140"
+                    c.btOk.PerformClick()
+                End Sub)))
+                Press(f.btCustom)
+            End Sub, "btOK")
+            Assert.Equal({1, 140.0}, {cb().BreakCount, cb().Break(0)})
+            Assert.Equal("CUSTOM", m.ptema(1).TipoRange)
             ' Point ranges by quantile with a size ramp.
             ThemeMap.Add("prange")
             Properties(Of frmStiloTematico)("prange", Sub(f)
