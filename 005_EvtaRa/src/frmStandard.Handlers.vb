@@ -38,7 +38,9 @@ Partial Public Class frmStandard
         Dim f2 As System.Drawing.Font
         With mdlGlobal.frmMapa(indice)
             'Label
-            f = New System.Drawing.Font(.symbolClickAnn.Font.Name, .symbolClickAnn.Font.Size)
+            f = New System.Drawing.Font(.symbolClickAnn.Font.Name, .symbolClickAnn.Font.Size, CType( _
+                IIf(.symbolClickAnn.Font.Bold, FontStyle.Bold, 0) Or IIf(.symbolClickAnn.Font.Italic, FontStyle.Italic, 0) Or _
+                IIf(.symbolClickAnn.Font.Underline, FontStyle.Underline, 0) Or IIf(.symbolClickAnn.Font.Strikethrough, FontStyle.Strikeout, 0), FontStyle))
             rtbClick.Text = f.Name
             rtbClick.Font = f
             'Cor
@@ -47,7 +49,9 @@ Partial Public Class frmStandard
             rtbClick.ForeColor = color
 
             'Label
-            f2 = New System.Drawing.Font(.symbolThemeAnn.Font.Name, .symbolThemeAnn.Font.Size)
+            f2 = New System.Drawing.Font(.symbolThemeAnn.Font.Name, .symbolThemeAnn.Font.Size, CType( _
+                IIf(.symbolThemeAnn.Font.Bold, FontStyle.Bold, 0) Or IIf(.symbolThemeAnn.Font.Italic, FontStyle.Italic, 0) Or _
+                IIf(.symbolThemeAnn.Font.Underline, FontStyle.Underline, 0) Or IIf(.symbolThemeAnn.Font.Strikethrough, FontStyle.Strikeout, 0), FontStyle))
             rtbTheme.Text = f2.Name
             rtbTheme.Font = f2
             'Cor
@@ -120,8 +124,8 @@ Partial Public Class frmStandard
 
         f.Map1.ScrollBars = cbScroll.CheckState
 
-        ' The text is converted implicitly to a number, so non-numeric text throws here.
-        f.Map1.RefreshCount = txtRefreshCount.Text
+        ' Text that is not a number leaves the refresh count as it was.
+        If IsNumeric(txtRefreshCount.Text) Then f.Map1.RefreshCount = txtRefreshCount.Text
 
         ' Comparing against the state recorded at load means the scale bar is toggled only when
         ' the user changed the box, since mnScale_Click flips the current state rather than

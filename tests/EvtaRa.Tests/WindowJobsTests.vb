@@ -94,6 +94,26 @@ Public Class WindowJobsTests
                    Assert.False(m.Map1.ScrollBars)
                    Assert.Equal(7, CInt(m.Map1.RefreshCount))
                    Assert.Equal(Not scale, m.mnScale.Checked)
+                   ' A count that is not a number keeps the old one, and the rest still applies; a bold
+                   ' label font confirmed unchanged in the font dialog stays bold.
+                   m.symbolClickAnn.Font.Bold = True
+                   Dialogs.WhenShown(Of frmStandard)(Sub(f)
+                                                         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                                         Dialogs.WhenShown(Of Form)(Sub(d) CType(GetType(FontDialog).GetField("okButton", flags).GetValue(f.fd), Button).PerformClick(),
+                                                                                    Function(d) d.GetType().GetField("owner", flags)?.GetValue(d) Is f.fd)
+                                                         Program.CallMember(f.btFonteClick, "OnClick", EventArgs.Empty)
+                                                         f.txtRefreshCount.Text = "many"
+                                                         f.cbDisplayScale.Checked = scale
+                                                         Try
+                                                             f.btOk.PerformClick()
+                                                         Finally
+                                                             f.Close()
+                                                         End Try
+                                                     End Sub)
+                   Program.Click(main.mnbStandard)
+                   Assert.Equal(7, CInt(m.Map1.RefreshCount))
+                   Assert.Equal(scale, m.mnScale.Checked)
+                   Assert.True(m.symbolClickAnn.Font.Bold)
                End Sub)
     End Sub
 
