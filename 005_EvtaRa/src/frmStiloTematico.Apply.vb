@@ -395,10 +395,12 @@ Partial Public Class frmStiloTematico
         janela.ShowDialog()
         If janela.ok Then
             valores = janela.valores
-            ' aplic reads the breaks back from the class boxes, so the new values go there first.
+            ' aplic reads the breaks back from the class boxes, so the new values go there first,
+            ' and applies them only under the Custom classification.
             For i As Integer = 0 To valores.Length - 1
                 caixaMin(i + 1).Text = Format(valores(i), "0.000000")
             Next
+            cbClassification.Text = msg(3)
             mdlGlobal.frmMapa(indice).Cursor = Cursors.WaitCursor
 
             aplic()

@@ -464,9 +464,8 @@ Public Class ThemeJobsTests
             Dim vm = CType(CType(m.ptema(0).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(0), MapObjectsLT2.ValueMapRenderer)
             Assert.Equal(CUInt(&HFF00), vm.Symbol(1).Color)
             Assert.Equal("NAME", CType(CType(m.ptema(0).pTema.Renderer, MapObjectsLT2.GroupRenderer).Renderer(1), MapObjectsLT2.LabelPlacer).Field)
-            ' Ranges: custom breaks from frmCustom; then equal intervals with a colour ramp.
+            ' Ranges: custom breaks from frmCustom on a quantile theme; then equal intervals with a colour ramp.
             Properties(Of frmStiloTematico)("range", Sub(f)
-                f.cbClassification.Text = f.msg(3)
                 Dialogs.WhenShown(Of frmCustom)(Sub(c) c.BeginInvoke(New Action(Sub()
                     c.Controls.Find("textoMax0", True)(0).Text = "150"
                     c.btOk.PerformClick()
