@@ -38,9 +38,7 @@ Partial Public Class frmStandard
         Dim f2 As System.Drawing.Font
         With mdlGlobal.frmMapa(indice)
             'Label
-            f = New System.Drawing.Font(.symbolClickAnn.Font.Name, .symbolClickAnn.Font.Size, CType( _
-                IIf(.symbolClickAnn.Font.Bold, FontStyle.Bold, 0) Or IIf(.symbolClickAnn.Font.Italic, FontStyle.Italic, 0) Or _
-                IIf(.symbolClickAnn.Font.Underline, FontStyle.Underline, 0) Or IIf(.symbolClickAnn.Font.Strikethrough, FontStyle.Strikeout, 0), FontStyle))
+            f = New System.Drawing.Font(.symbolClickAnn.Font.Name, .symbolClickAnn.Font.Size, estilo(.symbolClickAnn.Font))
             rtbClick.Text = f.Name
             rtbClick.Font = f
             'Cor
@@ -49,9 +47,7 @@ Partial Public Class frmStandard
             rtbClick.ForeColor = color
 
             'Label
-            f2 = New System.Drawing.Font(.symbolThemeAnn.Font.Name, .symbolThemeAnn.Font.Size, CType( _
-                IIf(.symbolThemeAnn.Font.Bold, FontStyle.Bold, 0) Or IIf(.symbolThemeAnn.Font.Italic, FontStyle.Italic, 0) Or _
-                IIf(.symbolThemeAnn.Font.Underline, FontStyle.Underline, 0) Or IIf(.symbolThemeAnn.Font.Strikethrough, FontStyle.Strikeout, 0), FontStyle))
+            f2 = New System.Drawing.Font(.symbolThemeAnn.Font.Name, .symbolThemeAnn.Font.Size, estilo(.symbolThemeAnn.Font))
             rtbTheme.Text = f2.Name
             rtbTheme.Font = f2
             'Cor
@@ -73,6 +69,14 @@ Partial Public Class frmStandard
         End With
 
     End Sub
+
+    ''' <summary>
+    ''' The bold, italic, underline and strikeout of a StdFont, the styles the font buttons write back.
+    ''' </summary>
+    Private Function estilo(ByVal fonte As StdFont) As FontStyle
+        Return CType(IIf(fonte.Bold, FontStyle.Bold, 0) Or IIf(fonte.Italic, FontStyle.Italic, 0) Or _
+            IIf(fonte.Underline, FontStyle.Underline, 0) Or IIf(fonte.Strikethrough, FontStyle.Strikeout, 0), FontStyle)
+    End Function
 
     Private Sub btThemeFonte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btThemeFonte.Click
         fd.Color = rtbTheme.ForeColor
